@@ -1,0 +1,67 @@
+Partial Class AdmIndicadores
+    Inherits System.Windows.Forms.Form
+#Region "Código generado por el Diseñador de Windows Forms "
+    Public WithEvents _cboOpComparacion1ID_4 As System.Windows.Forms.ComboBox
+    Public WithEvents _lblCodigoID_8 As System.Windows.Forms.Label
+    Public WithEvents _lblCodigoID_9 As System.Windows.Forms.Label
+    Public WithEvents _fraUsarID_2 As System.Windows.Forms.Panel
+    Public WithEvents _cboOpComparacion1ID_2 As System.Windows.Forms.ComboBox
+    Public WithEvents _txtValor1ID_2 As System.Windows.Forms.TextBox
+    Public WithEvents _cboOpLogico1ID_2 As System.Windows.Forms.ComboBox
+    Public WithEvents _cboOpComparacion2ID_2 As System.Windows.Forms.ComboBox
+    Public WithEvents _txtValor2ID_2 As System.Windows.Forms.TextBox
+    Public WithEvents _lblCodigoID_4 As System.Windows.Forms.Label
+    Public WithEvents _lblCodigoID_5 As System.Windows.Forms.Label
+    Public WithEvents _fraUsarID_0 As System.Windows.Forms.Panel
+    Public WithEvents _txtValor1ID_0 As System.Windows.Forms.TextBox
+    Public WithEvents _txtValor2ID_0 As System.Windows.Forms.TextBox
+    Public WithEvents _cboOpComparacion1ID_0 As System.Windows.Forms.ComboBox
+    Public WithEvents _cboOpLogico1ID_0 As System.Windows.Forms.ComboBox
+    Public WithEvents _cboOpComparacion2ID_0 As System.Windows.Forms.ComboBox
+    Public WithEvents _lblCodigoID_0 As System.Windows.Forms.Label
+    Public WithEvents _lblCodigoID_1 As System.Windows.Forms.Label
+    Public WithEvents _chkEstadoUsarID_5 As System.Windows.Forms.CheckBox
+    Public WithEvents _chkEstadoUsarID_2 As System.Windows.Forms.CheckBox
+    Public WithEvents _chkEstadoUsarID_0 As System.Windows.Forms.CheckBox
+    Public WithEvents _fraUsarID_5 As System.Windows.Forms.Panel
+    Public WithEvents _txtValor2ID_5 As System.Windows.Forms.TextBox
+    Public WithEvents _cboOpComparacion2ID_5 As System.Windows.Forms.ComboBox
+    Public WithEvents _cboOpLogico1ID_5 As System.Windows.Forms.ComboBox
+    Public WithEvents _txtValor1ID_5 As System.Windows.Forms.TextBox
+    Public WithEvents _cboOpComparacion1ID_5 As System.Windows.Forms.ComboBox
+    Public WithEvents _lblCodigoID_10 As System.Windows.Forms.Label
+    Public WithEvents _lblCodigoID_11 As System.Windows.Forms.Label
+    Public WithEvents _fraUsarID_3 As System.Windows.Forms.Panel
+    Public WithEvents _txtValor2ID_3 As System.Windows.Forms.TextBox
+    Public WithEvents _cboOpComparacion2ID_3 As System.Windows.Forms.ComboBox
+    Public WithEvents _cboOpLogico1ID_3 As System.Windows.Forms.ComboBox
+    Public WithEvents _txtValor1ID_3 As System.Windows.Forms.TextBox
+    Public WithEvents _cboOpComparacion1ID_3 As System.Windows.Forms.ComboBox
+    Public WithEvents _lblCodigoID_6 As System.Windows.Forms.Label
+    Public WithEvents _lblCodigoID_7 As System.Windows.Forms.Label
+    Public WithEvents _fraUsarID_1 As System.Windows.Forms.Panel
+    Public WithEvents _cboOpComparacion1ID_1 As System.Windows.Forms.ComboBox
+    Public WithEvents _txtValor1ID_1 As System.Windows.Forms.TextBox
+    Public WithEvents _cboOpLogico1ID_1 As System.Windows.Forms.ComboBox
+    Public WithEvents _cboOpComparacion2ID_1 As System.Windows.Forms.ComboBox
+    Public WithEvents _txtValor2ID_1 As System.Windows.Forms.TextBox
+    Public WithEvents _lblCodigoID_2 As System.Windows.Forms.Label
+    Public WithEvents _lblCodigoID_3 As System.Windows.Forms.Label
+    Public WithEvents _chkEstadoUsarID_4 As System.Windows.Forms.CheckBox
+    Public WithEvents _chkEstadoUsarID_3 As System.Windows.Forms.CheckBox
+    Public WithEvents _chkEstadoUsarID_1 As System.Windows.Forms.CheckBox
+    Public WithEvents _lblTitulosID_0 As System.Windows.Forms.Label
+    Public WithEvents _lblTitulosID_3 As System.Windows.Forms.Label
+    Public WithEvents _lblTitulosID_4 As System.Windows.Forms.Label
+    Public WithEvents _txtIBaseID_2 As System.Windows.Forms.TextBox
+    Public WithEvents _txtIBaseID_1 As System.Windows.Forms.TextBox
+    Public WithEvents _txtIBaseID_0 As System.Windows.Forms.TextBox
+    Public WithEvents LabelPlantillaDerivado As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents _lblIBaseID_7 As System.Windows.Forms.Label
+    Public WithEvents _lblIBaseID_2 As System.Windows.Forms.Label
+    Public WithEvents _lblIBaseID_1 As System.Windows.Forms.Label
+    Public WithEvents _lblIBaseID_0 As System.Windows.Forms.Label
+    Friend WithEvents PnMenus As System.Windows.Forms.Panel
+#End Region 
+End Class

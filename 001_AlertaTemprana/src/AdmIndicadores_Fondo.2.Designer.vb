@@ -1,0 +1,66 @@
+Partial Class AdmIndicadores_Fondo
+	Inherits System.Windows.Forms.Form
+#Region "Código generado por el Diseñador de Windows Forms "
+	Public WithEvents fraIndBase As System.Windows.Forms.GroupBox
+	Public WithEvents CmbMenu As System.Windows.Forms.Button
+	Public WithEvents CmbOrdenBase As System.Windows.Forms.ComboBox
+	Public WithEvents _txtIBase_0 As System.Windows.Forms.TextBox
+	Public WithEvents _txtIBase_1 As System.Windows.Forms.TextBox
+    Public WithEvents fraIBase As System.Windows.Forms.GroupBox
+    Public WithEvents _chkEstadoUsar_4 As System.Windows.Forms.CheckBox
+    Public WithEvents _chkEstadoUsar_3 As System.Windows.Forms.CheckBox
+	Public WithEvents _fraUsar_4 As System.Windows.Forms.Panel
+	Public WithEvents _cboOpLogico3_4 As System.Windows.Forms.ComboBox
+	Public WithEvents _cboOpComparacion4_4 As System.Windows.Forms.ComboBox
+	Public WithEvents _txtValor4_4 As System.Windows.Forms.TextBox
+	Public WithEvents _cboOpLogico2_4 As System.Windows.Forms.ComboBox
+	Public WithEvents _cboOpComparacion3_4 As System.Windows.Forms.ComboBox
+	Public WithEvents _txtValor3_4 As System.Windows.Forms.TextBox
+	Public WithEvents _txtDescripcion_4 As System.Windows.Forms.TextBox
+	Public WithEvents _cboOpComparacion1_4 As System.Windows.Forms.ComboBox
+	Public WithEvents _cboOpLogico1_4 As System.Windows.Forms.ComboBox
+	Public WithEvents _cboOpComparacion2_4 As System.Windows.Forms.ComboBox
+	Public WithEvents _txtValor1_4 As System.Windows.Forms.TextBox
+	Public WithEvents _txtValor2_4 As System.Windows.Forms.TextBox
+	Public WithEvents _lblCodigo4_4 As System.Windows.Forms.Label
+	Public WithEvents _lblCodigo3_4 As System.Windows.Forms.Label
+	Public WithEvents _lblCodigo2_4 As System.Windows.Forms.Label
+	Public WithEvents _lblCodigo_4 As System.Windows.Forms.Label
+	Public WithEvents _fraUsar_3 As System.Windows.Forms.Panel
+	Public WithEvents _cboOpLogico3_3 As System.Windows.Forms.ComboBox
+	Public WithEvents _cboOpComparacion4_3 As System.Windows.Forms.ComboBox
+	Public WithEvents _txtValor4_3 As System.Windows.Forms.TextBox
+	Public WithEvents _cboOpLogico2_3 As System.Windows.Forms.ComboBox
+	Public WithEvents _cboOpComparacion3_3 As System.Windows.Forms.ComboBox
+	Public WithEvents _txtValor3_3 As System.Windows.Forms.TextBox
+	Public WithEvents _txtDescripcion_3 As System.Windows.Forms.TextBox
+	Public WithEvents _cboOpComparacion1_3 As System.Windows.Forms.ComboBox
+	Public WithEvents _cboOpLogico1_3 As System.Windows.Forms.ComboBox
+	Public WithEvents _cboOpComparacion2_3 As System.Windows.Forms.ComboBox
+	Public WithEvents _txtValor1_3 As System.Windows.Forms.TextBox
+	Public WithEvents _txtValor2_3 As System.Windows.Forms.TextBox
+	Public WithEvents _lblCodigo4_3 As System.Windows.Forms.Label
+	Public WithEvents _lblCodigo3_3 As System.Windows.Forms.Label
+	Public WithEvents _lblCodigo2_3 As System.Windows.Forms.Label
+	Public WithEvents _lblCodigo_3 As System.Windows.Forms.Label
+    Public WithEvents cboTipoRango As System.Windows.Forms.ComboBox
+	Public WithEvents _chkEstadoUsar_1 As System.Windows.Forms.CheckBox
+	Public WithEvents _chkEstadoUsar_2 As System.Windows.Forms.CheckBox
+	Public WithEvents _chkEstadoUsar_0 As System.Windows.Forms.CheckBox
+	Public WithEvents _fraUsar_0 As System.Windows.Forms.Panel
+	Public WithEvents _cboOpLogico3_0 As System.Windows.Forms.ComboBox
+	Public WithEvents _cboOpComparacion4_0 As System.Windows.Forms.ComboBox
+	Public WithEvents _txtValor4_0 As System.Windows.Forms.TextBox
+	Public WithEvents _txtValor3_0 As System.Windows.Forms.TextBox
+	Public WithEvents _cboOpComparacion3_0 As System.Windows.Forms.ComboBox
+	Public WithEvents _cboOpLogico2_0 As System.Windows.Forms.ComboBox
+	Public WithEvents _txtDescripcion_0 As System.Windows.Forms.TextBox
+	Public WithEvents _cboOpLogico1_0 As System.Windows.Forms.ComboBox
+	Public WithEvents _cboOpComparacion2_0 As System.Windows.Forms.ComboBox
+	Public WithEvents _cboOpComparacion1_0 As System.Windows.Forms.ComboBox
+	Public WithEvents _txtValor1_0 As System.Windows.Forms.TextBox
+	Public WithEvents _txtValor2_0 As System.Windows.Forms.TextBox
+	Public WithEvents _lblCodigo4_0 As System.Windows.Forms.Label
+	Public WithEvents _lblCodigo3_0 As System.Windows.Forms.Label
+#End Region 
+End Class

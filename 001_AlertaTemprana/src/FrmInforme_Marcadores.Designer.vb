@@ -1,0 +1,255 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmInforme_Marcadores
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+		MyBase.New()
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+	End Sub
+	'Form overrides dispose to clean up the component list.
+	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		Try
+			If Disposing Then
+				If Not components Is Nothing Then
+					components.Dispose()
+				End If
+			End If
+		Finally
+			MyBase.Dispose(Disposing)
+		End Try
+	End Sub
+	'Required by the Windows Form Designer
+	Private components As System.ComponentModel.IContainer
+	Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+	Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+	Public WithEvents _ListFecha_1 As System.Windows.Forms.CheckedListBox
+	Public WithEvents _ListFecha_0 As System.Windows.Forms.CheckedListBox
+	Public WithEvents CmdInstituciones As System.Windows.Forms.Button
+	Public WithEvents TxtInstitucion As System.Windows.Forms.TextBox
+	Public WithEvents cmbPlantilla As System.Windows.Forms.ComboBox
+	Public WithEvents Label3 As System.Windows.Forms.Label
+	Public WithEvents Fecha As System.Windows.Forms.Label
+	Public WithEvents Label2 As System.Windows.Forms.Label
+	Public WithEvents Label1 As System.Windows.Forms.Label
+	'NOTE: The following procedure is required by the Windows Form Designer
+	'It can be modified using the Windows Form Designer.
+	'Do not modify it using the code editor.
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+		Me.components = New System.ComponentModel.Container
+		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmInforme_Marcadores))
+		Me.Frame1 = New System.Windows.Forms.GroupBox
+		Me._ListFecha_1 = New System.Windows.Forms.CheckedListBox
+		Me._ListFecha_0 = New System.Windows.Forms.CheckedListBox
+		Me.CmdInstituciones = New System.Windows.Forms.Button
+		Me.TxtInstitucion = New System.Windows.Forms.TextBox
+		Me.cmbPlantilla = New System.Windows.Forms.ComboBox
+		Me.Label3 = New System.Windows.Forms.Label
+		Me.Fecha = New System.Windows.Forms.Label
+		Me.Label2 = New System.Windows.Forms.Label
+		Me.Label1 = New System.Windows.Forms.Label
+		Me.PnMenus = New System.Windows.Forms.Panel
+		Me.BtSalir = New System.Windows.Forms.Button
+		Me.BtAceptar = New System.Windows.Forms.Button
+		Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+		Me.Frame1.SuspendLayout()
+		Me.PnMenus.SuspendLayout()
+		Me.SuspendLayout()
+		'
+		'Frame1
+		'
+		Me.Frame1.BackColor = System.Drawing.Color.White
+		Me.Frame1.Controls.Add(Me._ListFecha_1)
+		Me.Frame1.Controls.Add(Me._ListFecha_0)
+		Me.Frame1.Controls.Add(Me.CmdInstituciones)
+		Me.Frame1.Controls.Add(Me.TxtInstitucion)
+		Me.Frame1.Controls.Add(Me.cmbPlantilla)
+		Me.Frame1.Controls.Add(Me.Label3)
+		Me.Frame1.Controls.Add(Me.Fecha)
+		Me.Frame1.Controls.Add(Me.Label2)
+		Me.Frame1.Controls.Add(Me.Label1)
+		Me.Frame1.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.Frame1.Location = New System.Drawing.Point(3, 2)
+		Me.Frame1.Name = "Frame1"
+		Me.Frame1.Padding = New System.Windows.Forms.Padding(0)
+		Me.Frame1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Frame1.Size = New System.Drawing.Size(505, 321)
+		Me.Frame1.TabIndex = 1
+		Me.Frame1.TabStop = False
+		Me.Frame1.Text = "Datos para Informe"
+		'
+		'_ListFecha_1
+		'
+		Me._ListFecha_1.BackColor = System.Drawing.Color.White
+		Me._ListFecha_1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+		Me._ListFecha_1.CheckOnClick = True
+		Me._ListFecha_1.Cursor = System.Windows.Forms.Cursors.Default
+		Me._ListFecha_1.ForeColor = System.Drawing.Color.Black
+		Me._ListFecha_1.Location = New System.Drawing.Point(278, 116)
+		Me._ListFecha_1.Name = "_ListFecha_1"
+		Me._ListFecha_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._ListFecha_1.Size = New System.Drawing.Size(217, 197)
+		Me._ListFecha_1.TabIndex = 9
+		'
+		'_ListFecha_0
+		'
+		Me._ListFecha_0.BackColor = System.Drawing.Color.White
+		Me._ListFecha_0.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+		Me._ListFecha_0.CheckOnClick = True
+		Me._ListFecha_0.Cursor = System.Windows.Forms.Cursors.Default
+		Me._ListFecha_0.ForeColor = System.Drawing.Color.Black
+		Me._ListFecha_0.Location = New System.Drawing.Point(10, 116)
+		Me._ListFecha_0.Name = "_ListFecha_0"
+		Me._ListFecha_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._ListFecha_0.Size = New System.Drawing.Size(217, 197)
+		Me._ListFecha_0.TabIndex = 8
+		'
+		'CmdInstituciones
+		'
+		Me.CmdInstituciones.BackColor = System.Drawing.SystemColors.Control
+		Me.CmdInstituciones.Cursor = System.Windows.Forms.Cursors.Default
+		Me.CmdInstituciones.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.CmdInstituciones.Location = New System.Drawing.Point(332, 70)
+		Me.CmdInstituciones.Name = "CmdInstituciones"
+		Me.CmdInstituciones.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.CmdInstituciones.Size = New System.Drawing.Size(25, 19)
+		Me.CmdInstituciones.TabIndex = 7
+		Me.CmdInstituciones.Text = "..."
+		Me.CmdInstituciones.UseVisualStyleBackColor = False
+		'
+		'TxtInstitucion
+		'
+		Me.TxtInstitucion.AcceptsReturn = True
+		Me.TxtInstitucion.BackColor = System.Drawing.Color.White
+		Me.TxtInstitucion.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+		Me.TxtInstitucion.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.TxtInstitucion.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.TxtInstitucion.Location = New System.Drawing.Point(8, 70)
+		Me.TxtInstitucion.MaxLength = 0
+		Me.TxtInstitucion.Name = "TxtInstitucion"
+		Me.TxtInstitucion.ReadOnly = True
+		Me.TxtInstitucion.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.TxtInstitucion.Size = New System.Drawing.Size(315, 20)
+		Me.TxtInstitucion.TabIndex = 6
+		'
+		'cmbPlantilla
+		'
+		Me.cmbPlantilla.BackColor = System.Drawing.Color.White
+		Me.cmbPlantilla.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmbPlantilla.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+		Me.cmbPlantilla.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.cmbPlantilla.Location = New System.Drawing.Point(8, 30)
+		Me.cmbPlantilla.Name = "cmbPlantilla"
+		Me.cmbPlantilla.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmbPlantilla.Size = New System.Drawing.Size(349, 21)
+		Me.cmbPlantilla.TabIndex = 1
+		'
+		'Label3
+		'
+		Me.Label3.BackColor = System.Drawing.Color.White
+		Me.Label3.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label3.Location = New System.Drawing.Point(280, 100)
+		Me.Label3.Name = "Label3"
+		Me.Label3.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label3.Size = New System.Drawing.Size(175, 17)
+		Me.Label3.TabIndex = 10
+		Me.Label3.Text = "Fecha Evaluación a Comparar"
+		'
+		'Fecha
+		'
+		Me.Fecha.BackColor = System.Drawing.Color.White
+		Me.Fecha.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Fecha.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Fecha.Location = New System.Drawing.Point(10, 100)
+		Me.Fecha.Name = "Fecha"
+		Me.Fecha.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Fecha.Size = New System.Drawing.Size(175, 17)
+		Me.Fecha.TabIndex = 4
+		Me.Fecha.Text = "Fecha Evaluación"
+		'
+		'Label2
+		'
+		Me.Label2.BackColor = System.Drawing.Color.White
+		Me.Label2.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label2.Location = New System.Drawing.Point(8, 56)
+		Me.Label2.Name = "Label2"
+		Me.Label2.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label2.Size = New System.Drawing.Size(141, 17)
+		Me.Label2.TabIndex = 3
+		Me.Label2.Text = "Institución"
+		'
+		'Label1
+		'
+		Me.Label1.BackColor = System.Drawing.Color.White
+		Me.Label1.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label1.Location = New System.Drawing.Point(8, 16)
+		Me.Label1.Name = "Label1"
+		Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label1.Size = New System.Drawing.Size(129, 17)
+		Me.Label1.TabIndex = 2
+		Me.Label1.Text = "Plantilla"
+		'
+		'PnMenus
+		'
+		Me.PnMenus.BackColor = System.Drawing.SystemColors.AppWorkspace
+		Me.PnMenus.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+		Me.PnMenus.Controls.Add(Me.BtSalir)
+		Me.PnMenus.Controls.Add(Me.BtAceptar)
+		Me.PnMenus.Dock = System.Windows.Forms.DockStyle.Bottom
+		Me.PnMenus.Location = New System.Drawing.Point(0, 327)
+		Me.PnMenus.Name = "PnMenus"
+		Me.PnMenus.Size = New System.Drawing.Size(511, 52)
+		Me.PnMenus.TabIndex = 64
+		'
+		'BtSalir
+		'
+		Me.BtSalir.BackColor = System.Drawing.SystemColors.ButtonFace
+		Me.BtSalir.Cursor = System.Windows.Forms.Cursors.Hand
+		Me.BtSalir.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+		Me.BtSalir.Image = CType(resources.GetObject("BtSalir.Image"), System.Drawing.Image)
+		Me.BtSalir.Location = New System.Drawing.Point(453, 1)
+		Me.BtSalir.Name = "BtSalir"
+		Me.BtSalir.Size = New System.Drawing.Size(45, 44)
+		Me.BtSalir.TabIndex = 55
+		Me.BtSalir.UseVisualStyleBackColor = False
+		'
+		'BtAceptar
+		'
+		Me.BtAceptar.BackColor = System.Drawing.SystemColors.ButtonFace
+		Me.BtAceptar.Cursor = System.Windows.Forms.Cursors.Hand
+		Me.BtAceptar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+		Me.BtAceptar.Image = CType(resources.GetObject("BtAceptar.Image"), System.Drawing.Image)
+		Me.BtAceptar.Location = New System.Drawing.Point(402, 1)
+		Me.BtAceptar.Name = "BtAceptar"
+		Me.BtAceptar.Size = New System.Drawing.Size(45, 44)
+		Me.BtAceptar.TabIndex = 51
+		Me.BtAceptar.UseVisualStyleBackColor = False
+		'
+		'FrmInforme_Marcadores
+		'
+		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.BackColor = System.Drawing.Color.White
+		Me.ClientSize = New System.Drawing.Size(511, 379)
+		Me.Controls.Add(Me.PnMenus)
+		Me.Controls.Add(Me.Frame1)
+		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+		Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+		Me.MaximizeBox = False
+		Me.Name = "FrmInforme_Marcadores"
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+		Me.Text = "FrmInforme_Marcadores"
+		Me.Frame1.ResumeLayout(False)
+		Me.Frame1.PerformLayout()
+		Me.PnMenus.ResumeLayout(False)
+		Me.ResumeLayout(False)
+
+	End Sub
+	Friend WithEvents PnMenus As System.Windows.Forms.Panel
+	Friend WithEvents BtSalir As System.Windows.Forms.Button
+	Friend WithEvents BtAceptar As System.Windows.Forms.Button
+#End Region 
+End Class
