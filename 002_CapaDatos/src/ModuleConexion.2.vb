@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 Module ModuleConexion
-    Public StringConexion As String
+    Public Property StringConexion As String
     Public MensajeErrorConexion As String
 
     Public Sub MensajeError(ByVal Estado As Integer, ByVal Sql As String)
