@@ -33,13 +33,13 @@ Public Class AdmFederacion
         ' it, so the grid always ends with one blank row, even when the list is empty.
         Grilla.Rows = 2
         Grilla.Cols = 3
-        Grilla.TextMatrix(0, 0) = BuscaIdioma(73, "Código")
-        Grilla.TextMatrix(0, 1) = BuscaIdioma(74, "Descripcion")
-        Grilla.TextMatrix(0, 2) = BuscaIdioma(477, "Perm.V.B.")
+        Grilla.set_TextMatrix(0, 0, BuscaIdioma(73, "Código"))
+        Grilla.set_TextMatrix(0, 1, BuscaIdioma(74, "Descripcion"))
+        Grilla.set_TextMatrix(0, 2, BuscaIdioma(477, "Perm.V.B."))
 
-        Grilla.ColWidth(0) = 600
-        Grilla.ColWidth(1) = 3780
-        Grilla.ColWidth(2) = 900
+        Grilla.set_ColWidth(0, 600)
+        Grilla.set_ColWidth(1, 3780)
+        Grilla.set_ColWidth(2, 900)
 
         ' After a save or delete the fields are cleared and disabled, so a row must be picked
         ' again before editing or deleting.
@@ -57,10 +57,10 @@ Public Class AdmFederacion
         ' The Collection is 1-based, hence 1 To Count.
         For w = 1 To Lista.Count
             Prueba = Lista.Item(w)
-            Grilla.TextMatrix((Grilla.Rows - 1), 0) = Prueba.Id_Institucion
-            Grilla.TextMatrix((Grilla.Rows - 1), 1) = Prueba.Descripcion
+            Grilla.set_TextMatrix((Grilla.Rows - 1), 0, Prueba.Id_Institucion)
+            Grilla.set_TextMatrix((Grilla.Rows - 1), 1, Prueba.Descripcion)
 
-            Grilla.TextMatrix((Grilla.Rows - 1), 2) = IIf(Prueba.Permitir_Bloqueo = 1, BuscaIdioma(533, "Si"), BuscaIdioma(606, "No"))
+            Grilla.set_TextMatrix((Grilla.Rows - 1), 2, IIf(Prueba.Permitir_Bloqueo = 1, BuscaIdioma(533, "Si"), BuscaIdioma(606, "No")))
             Grilla.Rows = Grilla.Rows + 1
         Next
 
@@ -136,14 +136,14 @@ Public Class AdmFederacion
     Private Sub Grilla_ClickEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grilla.ClickEvent
         ' A blank code cell marks the trailing empty row, and clicking it leaves the edit fields
         ' unchanged.
-        If Grilla.TextMatrix(Grilla.Row, 0) <> "" Then
+        If Grilla.get_TextMatrix(Grilla.Row, 0) <> "" Then
             txtCodigo.Enabled = False
             txtDescripcion.Enabled = False
-            txtCodigo.Text = Grilla.TextMatrix(Grilla.Row, 0)
-            txtDescripcion.Text = Grilla.TextMatrix(Grilla.Row, 1)
+            txtCodigo.Text = Grilla.get_TextMatrix(Grilla.Row, 0)
+            txtDescripcion.Text = Grilla.get_TextMatrix(Grilla.Row, 1)
             ' The check state is rebuilt from the translated display text, so this lookup must
             ' stay the same as the one used for column 2 when the grid is filled.
-            If UCase(Grilla.TextMatrix(Grilla.Row, 2)) = UCase(BuscaIdioma(533, "Si")) Then
+            If UCase(Grilla.get_TextMatrix(Grilla.Row, 2)) = UCase(BuscaIdioma(533, "Si")) Then
                 ChkBloqueo.Checked = True
             Else
                 ChkBloqueo.Checked = False

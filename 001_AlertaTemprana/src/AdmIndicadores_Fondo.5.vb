@@ -112,7 +112,7 @@ Partial Public Class AdmIndicadores_Fondo
         SQLs = SQLs & GId_Pais & ",'"
         ' Takes column 1 of the grid row at PosicionGrilla, so that position must point at a valid
         ' row before saving.
-        SQLs = SQLs & Replace(Trim(Grilla.TextMatrix(PosicionGrilla, 1)), "'", "''") & "',"
+        SQLs = SQLs & Replace(Trim(Grilla.get_TextMatrix(PosicionGrilla, 1)), "'", "''") & "',"
 
 
         ' An empty order is sent as 1.

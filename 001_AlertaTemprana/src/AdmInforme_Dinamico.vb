@@ -59,15 +59,15 @@ Public Class AdmInforme_Dinamico
         Dim i As Integer
 
         Grilla.Clear()
-        Grilla.TextMatrix(0, 0) = BuscaIdioma(73, "Código")
-        Grilla.TextMatrix(0, 1) = BuscaIdioma(74, "Descripción")
-        Grilla.TextMatrix(0, 2) = BuscaIdioma(47, "Estado")
-        Grilla.ColWidth(0) = 860
-        Grilla.ColWidth(1) = 7200
-        Grilla.ColWidth(2) = 1000
+        Grilla.set_TextMatrix(0, 0, BuscaIdioma(73, "Código"))
+        Grilla.set_TextMatrix(0, 1, BuscaIdioma(74, "Descripción"))
+        Grilla.set_TextMatrix(0, 2, BuscaIdioma(47, "Estado"))
+        Grilla.set_ColWidth(0, 860)
+        Grilla.set_ColWidth(1, 7200)
+        Grilla.set_ColWidth(2, 1000)
         ' Column 3 has zero width so it stays hidden. It holds the raw Estado that
         ' Grilla_ClickEvent loads into ChkEstado.
-        Grilla.ColWidth(3) = 0
+        Grilla.set_ColWidth(3, 0)
         col = ListarCN.Informe_Dinamico(GetItemData(cmbPlantilla, cmbPlantilla.SelectedIndex), GId_Pais, -1)
         ' Only header row 0 is kept, so the headers written above survive and each report is added
         ' after it.
@@ -75,11 +75,11 @@ Public Class AdmInforme_Dinamico
         For i = 1 To col.Count
             obj = col.Item(i)
             Grilla.Rows = Grilla.Rows + 1
-            Grilla.TextMatrix(Grilla.Rows - 1, 0) = CStr(obj.Id_Informe_Dinamico)
-            Grilla.TextMatrix(Grilla.Rows - 1, 1) = obj.Descripcion
+            Grilla.set_TextMatrix(Grilla.Rows - 1, 0, CStr(obj.Id_Informe_Dinamico))
+            Grilla.set_TextMatrix(Grilla.Rows - 1, 1, obj.Descripcion)
             ' Any Estado other than 1 is shown as blocked.
-            Grilla.TextMatrix(Grilla.Rows - 1, 2) = IIf(obj.Estado = 1, BuscaIdioma(269, "Activo"), BuscaIdioma(309, "Bloqueado"))
-            Grilla.TextMatrix(Grilla.Rows - 1, 3) = obj.Estado
+            Grilla.set_TextMatrix(Grilla.Rows - 1, 2, IIf(obj.Estado = 1, BuscaIdioma(269, "Activo"), BuscaIdioma(309, "Bloqueado")))
+            Grilla.set_TextMatrix(Grilla.Rows - 1, 3, obj.Estado)
         Next i
     End Sub
 
@@ -93,12 +93,12 @@ Public Class AdmInforme_Dinamico
     Private Sub Grilla_ClickEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Grilla.ClickEvent
         ' Row 0 is the header. A blank description marks a row with no report.
         If Grilla.row <> 0 Then
-            If Grilla.TextMatrix(Grilla.row, 1) <> "" Then
+            If Grilla.get_TextMatrix(Grilla.row, 1) <> "" Then
                 txtDescripcion.ReadOnly = True : ChkEstado.Enabled = False
-                txtCodigo.Text = Grilla.TextMatrix(Grilla.row, 0)
-                txtDescripcion.Text = Grilla.TextMatrix(Grilla.row, 1)
+                txtCodigo.Text = Grilla.get_TextMatrix(Grilla.row, 0)
+                txtDescripcion.Text = Grilla.get_TextMatrix(Grilla.row, 1)
                 ' Estado 1 maps to Checked and 0 to Unchecked.
-                ChkEstado.CheckState = CShort(Grilla.TextMatrix(Grilla.row, 3))
+                ChkEstado.CheckState = CShort(Grilla.get_TextMatrix(Grilla.row, 3))
             End If
         End If
     End Sub

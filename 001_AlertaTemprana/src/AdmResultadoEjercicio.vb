@@ -32,8 +32,8 @@ Public Class AdmResultadoEjercicio
         Grilla.Clear()
         Grilla.Rows = 2
 
-        Grilla.ColWidth(0) = 1800
-        Grilla.TextMatrix(0, 0) = Idioma.BuscaIdioma(73, "Código")
+        Grilla.set_ColWidth(0, 1800)
+        Grilla.set_TextMatrix(0, 0, Idioma.BuscaIdioma(73, "Código"))
 
         Dim Col_Param = CapaNegocio.ListarCN.Parametro(Globales.GId_Plantilla, Globales.GId_Pais)
         Dim Param As ObjetosBD.ParametroOBD
@@ -41,7 +41,7 @@ Public Class AdmResultadoEjercicio
         For i = 1 To Col_Param.Count
             Param = Col_Param.Item(i)
             Grilla.Rows = Grilla.Rows + 1
-            Grilla.TextMatrix(i, 0) = Param.Valor
+            Grilla.set_TextMatrix(i, 0, Param.Valor)
         Next
 
     End Sub

@@ -30,15 +30,15 @@ Public Class AdmTipoCooperativa
         ' Row 0 is the header and row 1 the first data row. Each record fills the last row and
         ' then adds one, so the grid always ends with an empty row; three records give Rows = 5.
         Grilla.Rows = 2
-        Grilla.TextMatrix(0, 0) = BuscaIdioma(73, "Código")
-        Grilla.TextMatrix(0, 1) = BuscaIdioma(74, "Descripcion")
+        Grilla.set_TextMatrix(0, 0, BuscaIdioma(73, "Código"))
+        Grilla.set_TextMatrix(0, 1, BuscaIdioma(74, "Descripcion"))
 
         ' FlexGrid widths are in twips; 600 is about 40 pixels at 96 DPI.
-        Grilla.ColWidth(0) = 600
-        Grilla.ColWidth(1) = 7000
+        Grilla.set_ColWidth(0, 600)
+        Grilla.set_ColWidth(1, 7000)
 
-        Grilla.ColAlignment(0) = 0
-        Grilla.ColAlignment(1) = 0
+        Grilla.set_ColAlignment(0, 0)
+        Grilla.set_ColAlignment(1, 0)
 
         txtCodigo.Enabled = False
         txtDescripcion.Enabled = False
@@ -52,8 +52,8 @@ Public Class AdmTipoCooperativa
         Tipo_Cooperativa = ListarCN.Tipo_Cooperativas(GId_Pais)
         For i = 1 To Tipo_Cooperativa.Count
             T_Cooperativa = Tipo_Cooperativa(i)
-            Grilla.TextMatrix(Grilla.Rows - 1, 0) = T_Cooperativa.Id_Tipo_Cooperativa
-            Grilla.TextMatrix(Grilla.Rows - 1, 1) = T_Cooperativa.Descripcion
+            Grilla.set_TextMatrix(Grilla.Rows - 1, 0, T_Cooperativa.Id_Tipo_Cooperativa)
+            Grilla.set_TextMatrix(Grilla.Rows - 1, 1, T_Cooperativa.Descripcion)
             Grilla.Rows = Grilla.Rows + 1
         Next
 
@@ -144,15 +144,15 @@ Public Class AdmTipoCooperativa
 
         ' Clicking the empty trailing row left by Llena_Grilla stops here, so the current
         ' selection is kept.
-        If Grilla.TextMatrix(Grilla.Row, 0) = "" Then
+        If Grilla.get_TextMatrix(Grilla.Row, 0) = "" Then
             Exit Sub
         End If
 
         txtCodigo.Enabled = False
         txtDescripcion.Enabled = False
 
-        txtCodigo.Text = Grilla.TextMatrix(Grilla.Row, 0)
-        txtDescripcion.Text = Grilla.TextMatrix(Grilla.Row, 1)
+        txtCodigo.Text = Grilla.get_TextMatrix(Grilla.Row, 0)
+        txtDescripcion.Text = Grilla.get_TextMatrix(Grilla.Row, 1)
 
     End Sub
 End Class

@@ -658,8 +658,8 @@ Public Class FrmVerEvaluacion
                         Detalle_Promedios.TxtMensaje.Text = Cta_Al.Formula
                         ' Line ends are normalised to CRLF: LF is dropped and each CR becomes
                         ' CRLF. "a" CR LF "b" stays as one break, while "a" LF "b" becomes "ab".
-                        Detalle_Promedios.TxtMensaje.Text = Replace$(Detalle_Promedios.TxtMensaje.Text, Chr$(10), "")
-                        Detalle_Promedios.TxtMensaje.Text = Replace$(Detalle_Promedios.TxtMensaje.Text, Chr$(13), Chr$(13) & Chr$(10))
+                        Detalle_Promedios.TxtMensaje.Text = Replace$(Detalle_Promedios.TxtMensaje.Text, Chr(10), "")
+                        Detalle_Promedios.TxtMensaje.Text = Replace$(Detalle_Promedios.TxtMensaje.Text, Chr(13), Chr(13) & Chr(10))
                         Detalle_Promedios.ShowDialog()
                     End If
                 End If
