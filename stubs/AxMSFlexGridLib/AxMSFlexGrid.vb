@@ -30,7 +30,7 @@ Public Class AxMSFlexGrid
         Sheet.RowHeadersVisible = False
         Sheet.MultiSelect = False
         Sheet.SelectionMode = DataGridViewSelectionMode.CellSelect
-        Sheet.RowTemplate.Height = 16
+        Sheet.RowTemplate.Height = 20
         Controls.Add(Sheet)
         Cols = 2
         Rows = 2
