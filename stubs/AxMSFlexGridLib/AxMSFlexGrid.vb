@@ -82,6 +82,7 @@ Public Class AxMSFlexGrid
 
     Private Shared Sub FixedStyle(ByVal Style As DataGridViewCellStyle)
         Style.BackColor = SystemColors.Control
+        Style.ForeColor = SystemColors.ControlText
         Style.SelectionBackColor = SystemColors.Control
         Style.SelectionForeColor = SystemColors.ControlText
     End Sub
