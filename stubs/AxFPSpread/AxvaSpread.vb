@@ -14,8 +14,6 @@ Public Class AxvaSpread
     Private WithEvents Editor As Control
     Private mMaxRows As Integer
     Private mMaxCols As Integer
-    Private mRow, mCol, mRow2, mCol2 As Integer
-    Private mBlockMode As Boolean
     Private mCellBorderColor As Color
     Private mTopRow As Integer = 1
     Private LastCell As DataGridViewCell
@@ -110,50 +108,11 @@ Public Class AxvaSpread
     End Property
 
     Public Property Row As Integer
-        Get
-            Return mRow
-        End Get
-        Set(ByVal value As Integer)
-            mRow = value
-        End Set
-    End Property
-
     Public Property Col As Integer
-        Get
-            Return mCol
-        End Get
-        Set(ByVal value As Integer)
-            mCol = value
-        End Set
-    End Property
-
     Public Property Row2 As Integer
-        Get
-            Return mRow2
-        End Get
-        Set(ByVal value As Integer)
-            mRow2 = value
-        End Set
-    End Property
-
     Public Property Col2 As Integer
-        Get
-            Return mCol2
-        End Get
-        Set(ByVal value As Integer)
-            mCol2 = value
-        End Set
-    End Property
-
     ' True: the cell settings act on the block Col,Row to Col2,Row2; False: on the cell Col,Row.
     Public Property BlockMode As Boolean
-        Get
-            Return mBlockMode
-        End Get
-        Set(ByVal value As Boolean)
-            mBlockMode = value
-        End Set
-    End Property
 
     Private Function CellText(ByVal c As Integer, ByVal r As Integer) As String
         If c < 0 OrElse r < 0 OrElse c > mMaxCols OrElse r > Sheet.RowCount Then Return ""
@@ -189,17 +148,17 @@ Public Class AxvaSpread
     Public Overrides Property Text As String
         Get
             If Sheet Is Nothing Then Return ""
-            Return CellText(mCol, mRow)
+            Return CellText(Col, Row)
         End Get
         Set(ByVal value As String)
-            SetCellText(mCol, mRow, value)
+            SetCellText(Col, Row, value)
         End Set
     End Property
 
     ' The data cells that the cell settings act on now.
     Private Iterator Function Addressed() As IEnumerable(Of DataGridViewCell)
-        Dim R1 As Integer = mRow, R2 As Integer = If(mBlockMode, mRow2, mRow)
-        Dim C1 As Integer = mCol, C2 As Integer = If(mBlockMode, mCol2, mCol)
+        Dim R1 As Integer = Row, R2 As Integer = If(BlockMode, Row2, Row)
+        Dim C1 As Integer = Col, C2 As Integer = If(BlockMode, Col2, Col)
         If R1 = -1 OrElse R2 = -1 Then R1 = 1 : R2 = mMaxRows
         If C1 = -1 OrElse C2 = -1 Then C1 = 1 : C2 = mMaxCols
         For r As Integer = Math.Max(Math.Min(R1, R2), 1) To Math.Min(Math.Max(R1, R2), Sheet.RowCount)
@@ -210,8 +169,8 @@ Public Class AxvaSpread
     End Function
 
     Private Function Current() As DataGridViewCell
-        If mRow < 1 OrElse mCol < 1 OrElse mRow > Sheet.RowCount OrElse mCol > Sheet.ColumnCount Then Return Nothing
-        Return Sheet(mCol - 1, mRow - 1)
+        If Row < 1 OrElse Col < 1 OrElse Row > Sheet.RowCount OrElse Col > Sheet.ColumnCount Then Return Nothing
+        Return Sheet(Col - 1, Row - 1)
     End Function
 
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
