@@ -28,7 +28,7 @@ Public Class MantenedoresTests
 
     Private Shared Function Federacion(ByVal Nombre As String) As Integer
         AgregarCN.Federacion(0, Nombre, P, 0)
-        Return ListarCN.Federacion(P).Cast(Of InstitucionOBD)().Single(Function(x) x.Descripcion = Nombre).Id_Institucion
+        Return Federacion_Id(Nombre)
     End Function
 
     <Fact>
@@ -202,5 +202,178 @@ Public Class MantenedoresTests
         ' Deleting the variable takes its values with it.
         EliminarCN.Variable_Global("VG1", "", T, P)
         Assert.Empty(ListarCN.Listar_Fechas_Detalle_Variable_Global(T, P))
+    End Sub
+
+    ' Needs an indicator of the template: both listings join Indicador.
+    <Fact>
+    Public Sub Ponderacion_de_calificacion_y_esquema_de_metas_por_indicador()
+        Const T As Integer = 774
+        EjecutarSentenciaCN.EjecutarSentencia("delete from Indicador where Id_Pais = 77 and Id_Plantilla = 774")
+        EjecutarSentenciaCN.EjecutarSentencia("insert into Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion) values (77, 774, 'IM1', 'Liquidez')")
+        AgregarCN.Ponderacion_Calificacion("IM1", "IM1*2", 10, T, P)
+        AgregarCN.Ponderacion_Calificacion("IM1", "IM1*3", 20, T, P)
+        Dim Ponderaciones = Function() Filas(Of Ponderacion_CalificacionOBD)(ListarCN.Ponderacion_Calificacion(T, P),
+                                Function(x) x.Id_Indicador & "/" & x.Descripcion & "/" & x.Formula & "/" & x.Porcentaje)
+        Assert.Equal({"IM1/Liquidez/IM1*3/20"}, Ponderaciones())
+        EliminarCN.Ponderacion_Calificacion("IM1", "", 0, T, P)
+        Assert.Empty(Ponderaciones())
+
+        AgregarCN.Esquema_MetasIndicador("IM1", T, P)
+        Assert.Equal({"IM1/Liquidez"}, Filas(Of IndicadorOBD)(ListarCN.Esquema_MetasIndicador(T, P), Function(x) x.Id_Indicador & "/" & x.Descripcion))
+        EliminarCN.Esquema_MetasIndicador("IM1", T, P)
+        Assert.Empty(ListarCN.Esquema_MetasIndicador(T, P))
+    End Sub
+
+    ' Code 1 with Orden 0 appends to the tab; code 4 inserts at the given Orden and moves the rest down.
+    <Fact>
+    Public Sub Esquema_agrega_al_final_e_inserta_antes_de_una_fila()
+        Const T As Integer = 775
+        EjecutarSentenciaCN.EjecutarSentencia("delete from Esquema where Id_Pais = 77")
+        Dim Lista = Function() ListarCN.Esquema(T, P, 1).Cast(Of EsquemaOBD)().ToList()
+        AgregarCN.Esquema(0, "Caja", "A1", 1, 0, 0, T, P, 1)
+        AgregarCN.Esquema(0, "Bancos", "A2", 1, 0, 0, T, P, 1)
+        AgregarCN.Esquema(0, "Fondos", "A15", 1, 1, 2, T, P, 4)
+        Assert.Equal({"Caja/1", "Fondos/2", "Bancos/3"}, Lista().Select(Function(x) x.Descripcion & "/" & x.Orden))
+        ModificarCN.Esquema(Lista()(1).Id_Esquema, "Fondos 2", "A16", 1, 0, 2, T, P)
+        EliminarCN.Esquema(Lista()(0).Id_Esquema, "", "", 1, 0, 1, T, P)
+        Assert.Equal({"Fondos 2/A16/0/2", "Bancos/A2/0/3"}, Lista().Select(Function(x) x.Descripcion & "/" & x.Id_Codigo & "/" & x.Suma & "/" & x.Orden))
+        Assert.Empty(ListarCN.Esquema(T, P, 2))
+    End Sub
+
+    ' UI/AdmCubo.vb reads the new Id_Cubo back and inserts lines above a chosen one (code 4).
+    <Fact>
+    Public Sub Cubo_devuelve_su_id_y_sus_lineas_se_insertan_antes_de_otra()
+        Const T As Integer = 776
+        Dim Cubo = CType(AgregarCN.Cubo(0, "Cab", "|", T, P)(1), CuboOBD).Id_Cubo
+        Dim Cubos = Function() Filas(Of CuboOBD)(ListarCN.Cubo(T, P), Function(x) x.Id_Cubo & "/" & x.Cabecera & "/" & x.Separador)
+        Assert.Equal({Cubo & "/Cab/|"}, Cubos())
+        Dim Lineas = Function() ListarCN.Detalle_Cubo(CStr(Cubo)).Cast(Of Detalle_CuboOBD)().ToList()
+        AgregarCN.Detalle_Cubo(0, Cubo, "A1", "a1", 1)
+        AgregarCN.Detalle_Cubo(0, Cubo, "A2", "a2", 1)
+        AgregarCN.Detalle_Cubo(Lineas()(1).Id_Detalle_Cubo, Cubo, "A15", "a15", 4)
+        Assert.Equal({"A1/a1", "A15/a15", "A2/a2"}, Lineas().Select(Function(x) x.Id_Codigo_Origen & "/" & x.Acronimo))
+        ModificarCN.Detalle_Cubo(Lineas()(0).Id_Detalle_Cubo, Cubo, "A1", "a1b")
+        EliminarCN.Detalle_Cubo(Lineas()(2).Id_Detalle_Cubo, 0, "", "")
+        Assert.Equal({"A1/a1b", "A15/a15"}, Lineas().Select(Function(x) x.Id_Codigo_Origen & "/" & x.Acronimo))
+        ModificarCN.Cubo(Cubo, "Cab 2", ";", T, P)
+        Assert.Equal({Cubo & "/Cab 2/;"}, Cubos())
+        EliminarCN.Cubo(Cubo, "", "", T, P)
+        Assert.Empty(Cubos())
+        Assert.Empty(Lineas())
+    End Sub
+
+    <Fact>
+    Public Sub Informes_dinamicos_y_marcadores()
+        Const T As Integer = 777
+        AgregarCN.Informe_Dinamico(0, "Inf M", T, P, 1)
+        Dim Inf = ListarCN.Informe_Dinamico(T, P, 1).Cast(Of Informe_DinamicoOBD)().Single().Id_Informe_Dinamico
+        ' Lines saved with Orden 0 go to the end of the report.
+        AgregarCN.Detalle_Informe_Dinamico(0, Inf, "Titulo", 0, "", 0)
+        AgregarCN.Detalle_Informe_Dinamico(0, Inf, "Caja", 0, "A101", 0)
+        Dim Lineas = Function() ListarCN.Detalle_Informe_Dinamico(Inf).Cast(Of Detalle_Informe_DinamicoOBD)().ToList()
+        Assert.Equal({"Titulo//1", "Caja/A101/2"}, Lineas().Select(Function(x) x.Texto & "/" & x.Codigo & "/" & x.Orden))
+        ModificarCN.Detalle_Informe_Dinamico(Lineas()(1).Id_Detalle_Informe_Dinamico, Inf, "Caja 2", 0, "A102", 2)
+        EliminarCN.Detalle_Informe_Dinamico(Lineas()(0).Id_Detalle_Informe_Dinamico, Inf, "", 0, "", 1)
+        Assert.Equal({"Caja 2/A102/2"}, Lineas().Select(Function(x) x.Texto & "/" & x.Codigo & "/" & x.Orden))
+        ModificarCN.Informe_Dinamico(Inf, "Inf M2", T, P, 0)
+        Assert.Equal({"Inf M2"}, Filas(Of Informe_DinamicoOBD)(ListarCN.Informe_Dinamico(T, P, 0), Function(x) x.Descripcion))
+        EliminarCN.Informe_Dinamico(Inf, "", T, P, 0)
+        Assert.Empty(ListarCN.Informe_Dinamico(T, P, -1))
+        Assert.Empty(Lineas())
+
+        Ciclo(Of MarcadorOBD)(Function() ListarCN.Marcador("M1", T, P, 5),
+            Function(x) x.Descripcion & "/" & x.Msg1 & "/" & x.Msg2 & "/" & x.Msg3 & "/" & x.Id_Codigo & "/" & x.Id_Tipo_Marcador,
+            "Marca/Bajo/Medio/Alto/A101/1", "Marca 2/B/M/A/A102/2",
+            Sub() CapaDatos.MarcadorCD.Mantenedor_Marcador("M1", "Marca", "Bajo", "Medio", "Alto", "A101", 1, 5, T, P, 1),
+            Sub() ModificarCN.Marcador("M1", "Marca 2", "B", "M", "A", "A102", 2, 5, T, P),
+            Sub() EliminarCN.Marcador("M1", "", "", "", "", "", 0, 5, T, P))
+    End Sub
+
+    ' The addressees travel as "id,id," (UI/AdmMensaje.vb); an edit rewrites them.
+    <Fact>
+    Public Sub Mensajes_llegan_a_las_instituciones_seleccionadas()
+        Dim Fed = Federacion("Fed Msg")
+        AgregarCN.Mensaje(0, "Aviso", "Texto", 2, 1, P, Fed & ",")
+        Dim Msg = ListarCN.Mensaje(P).Cast(Of MensajeOBD)().Single(Function(x) x.Descripcion = "Aviso")
+        Assert.Equal("Texto/2/1", Msg.Texto & "/" & Msg.Id_Tipo_Mensaje & "/" & Msg.Estado)
+        Assert.Equal(1, ListarCN.Listado_Mensajes_Instituciones(P, Msg.Id_Mensaje).Cast(Of InstitucionOBD)().Single(Function(x) x.Id_Institucion = Fed).Permitido)
+        Assert.Equal({"Aviso/Texto"}, Filas(Of MensajeOBD)(ListarCN.Busca_Mensaje(0, Fed, P), Function(x) x.Descripcion & "/" & x.Texto))
+        ModificarCN.Mensaje(Msg.Id_Mensaje, "Aviso 2", "Texto 2", 2, 1, P, "")
+        Assert.Empty(ListarCN.Busca_Mensaje(0, Fed, P))
+        Assert.Contains("Aviso 2/Texto 2", Filas(Of MensajeOBD)(ListarCN.Mensaje(P), Function(x) x.Descripcion & "/" & x.Texto))
+        EliminarCN.Mensaje(Msg.Id_Mensaje, "", "", 0, 0, P, "")
+        Assert.DoesNotContain(Msg.Id_Mensaje, ListarCN.Mensaje(P).Cast(Of MensajeOBD)().Select(Function(x) x.Id_Mensaje))
+        EliminarCN.Federacion(Fed, "", P, 0)
+    End Sub
+
+    ' Forecasts and goals return their new id; deleting a goal as FrmAbrirMetasMonitoreo does
+    ' (id and country only) removes it.
+    <Fact>
+    Public Sub Expectativas_y_metas()
+        Const T As Integer = 778, U As Integer = 7705
+        Dim Inst = Federacion("Fed Metas")
+        Dim Exp = CType(CapaDatos.ExpectativasCD.Mantenedor_Expectativas(0, "Exp", "Com", "15-12-2024", "31-01-2025", "", "", "", "", Inst, U, T, P, 1)(1), ExpectativaOBD).Id_Expectativa
+        Dim Expectativas = Function() Filas(Of ExpectativaOBD)(ListarCN.Expectativas(U, P), Function(x) x.Id_Expectativa & "/" & x.Descripcion & "/" & x.Descripcion_Institucion)
+        Assert.Equal({Exp & "/Exp/Fed Metas"}, Expectativas())
+        CapaDatos.ExpectativasCD.Mantenedor_Expectativas(Exp, "Exp 2", "Com", "15-12-2024", "28-02-2025", "", "", "", "", Inst, U, T, P, 2)
+        Assert.Equal({Exp & "/Exp 2/Fed Metas"}, Expectativas())
+        EliminarCN.Expectativas(Exp, "", "", "", "", "", "", "", "", 0, U, T, P)
+        Assert.Empty(Expectativas())
+
+        Dim Meta = CType(CapaDatos.MetasIndicadorCD.Mantenedor_MetasIndicador(0, "15-12-2024", 2030, U, Inst, 0, T, P, 1)(1), MetasIndicadorOBD).Id_MetasIndicador
+        Assert.True(ValidarCN.Buscar_MetasIndicador(U, Inst, 2030, T, P))
+        CapaDatos.Detalle_MetasIndicadorCD.Mantenedor_Detalle_MetasIndicador(Meta, "IM1", 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 2)
+        EliminarCN.MetasIndicador(Meta, "", 0, 0, 0, 0, T, P)
+        Assert.False(ValidarCN.Buscar_MetasIndicador(U, Inst, 2030, T, P))
+
+        Dim Mon = CType(CapaDatos.MetasMonitoreoCD.Mantenedor_MetasMonitoreo(0, "15-12-2024", 2030, U, Inst, 1, 0, T, P, 1)(1), MetasMonitoreoOBD).Id_MetasMonitoreo
+        Assert.True(ValidarCN.Buscar_MetasMonitoreo(U, Inst, 2030, T, P))
+        ModificarCN.MetasMonitoreo(Mon, "15-12-2024", 2031, U, Inst, 1, 1, T, P)
+        Assert.False(ValidarCN.Buscar_MetasMonitoreo(U, Inst, 2030, T, P))
+        Assert.True(ValidarCN.Buscar_MetasMonitoreo(U, Inst, 2031, T, P))
+        ModificarCN.Detalle_MetasMonitoreo(Mon, "A101", 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12)
+        EliminarCN.MetasMonitoreo(Mon, "", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, P)
+        Assert.False(ValidarCN.Buscar_MetasMonitoreo(U, Inst, 2031, T, P))
+        EliminarCN.Federacion(Inst, "", P, 0)
+    End Sub
+
+    <Fact>
+    Public Sub Bitacora_y_usuarios_en_linea()
+        EjecutarSentenciaCN.EjecutarSentencia("delete from Usuario where Id_Usuario = 7701")
+        EjecutarSentenciaCN.EjecutarSentencia("insert into Usuario (Id_Usuario, Id_Pais, Login, Nombre) values (7701, 77, 'mant77', 'Usuario M')")
+        CapaDatos.BitacoraCD.Graba_Bitacora(7701, 3, "Cambio M", P)
+        Assert.Contains("mant77/Mantención/Cambio M", Filas(Of BitacoraOBD)(ListarCN.Bitacora(0, 0, 3, P, 0), Function(x) x.Login & "/" & x.Descrip_Tipo_Bitacora & "/" & x.Descripcion))
+
+        Validacion_Usuario.Desbloquear_Usuario(7701, P)
+        EjecutarSentenciaCN.EjecutarSentencia("insert into Sesion_Usuario (Id_Pais, Id_Usuario, NombreComputador, Mac) values (77, 7701, 'pc', 'mac')")
+        Dim Sesion = ListarCN.Listado_Usuarios_en_Linea(P).Cast(Of UsuarioOBD)().Single()
+        Assert.Equal("7701/mant77/Usuario M", Sesion.Id_Usuario & "/" & Sesion.Login & "/" & Sesion.Nombre)
+        Assert.Matches("^\d\d-\d\d-\d{4}$", Sesion.Fecha)
+        Validacion_Usuario.Desbloquear_Usuario(7701, P)
+        Assert.Empty(ListarCN.Listado_Usuarios_en_Linea(P))
+    End Sub
+
+    ' The call as UI/AdmIndicadores_Fondo.5.vb writes it: five ranges of quoted text values.
+    Private Shared Sub Fondo(ByVal Id As String, ByVal Descripcion As String, ByVal Tipo As Integer, ByVal Arbol As String, ByVal Orden As String, ByVal Nuevo As Integer)
+        Dim Rango = "1,'Nivel',0,'1.5',2,0,'0',2,0,'0',2,0,'0',"
+        EjecutarSentenciaCN.EjecutarSentencia("SP_GRABA_INDICADOR_BASE_FONDO '" & Id & "','" & Descripcion & "'," & Tipo & ",0," &
+            String.Concat(Enumerable.Repeat(Rango, 5)) & "779," & P & ",'" & Arbol & "','" & Orden & "'," & Nuevo)
+    End Sub
+
+    ' A new indicator goes last under the selected one; an edit moves it to the chosen place among
+    ' its siblings, and Orden carries the number of places.
+    <Fact>
+    Public Sub Indicadores_de_fondo_se_ubican_y_reordenan_en_el_arbol()
+        EjecutarSentenciaCN.EjecutarSentencia("delete from Indicador_Fondo where Id_Pais = 77")
+        Fondo("F1", "Raiz", 1, "", "1", 1)
+        Fondo("F11", "Uno", 0, "F1", "1", 1)
+        Fondo("F12", "Dos", 0, "F1", "1", 1)
+        Fondo("F13", "Tres", 0, "F1", "2", 1)
+        Fondo("F13", "Tres b", 0, "F13", "1", 0)
+        Dim Arbol = ListarCN.Listar_Indicadores_Fondo(779, P).Cast(Of Indicador_FondoOBD)().ToList()
+        Assert.Equal({"F1/1/10/1", "F13/2/11/3", "F11/2/12/3", "F12/2/13/3"},
+                     Arbol.Select(Function(x) x.Id_Indicador & "/" & x.Nivel & "/" & x.Nivel1 & x.Nivel2 & "/" & x.Orden))
+        Assert.Equal("Tres b", Arbol(1).Descripcion)
+        Assert.Equal(1.5, Arbol(1).R4_Valor1)
     End Sub
 End Class

@@ -12,9 +12,9 @@ Module Program
             Dim Client As TcpClient = Listener.AcceptTcpClient()
             Spid += 1
             Dim Session As New TdsSession(Client, Spid, Settings("MariaDbServer"), CInt(Settings("MariaDbPort")))
-            Dim Hilo As New Thread(AddressOf Session.Run)
-            Hilo.IsBackground = True
-            Hilo.Start()
+            Dim Worker As New Thread(AddressOf Session.Run)
+            Worker.IsBackground = True
+            Worker.Start()
         Loop
     End Sub
 

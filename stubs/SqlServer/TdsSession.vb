@@ -130,7 +130,7 @@ Public Class TdsSession
             Dim Cs As New MySqlConnectionStringBuilder With {.Server = MariaDbServer, .Port = CUInt(MariaDbPort),
                 .UserID = User, .Password = Encoding.Unicode.GetString(Pw), .Database = Database, .Pooling = False,
                 .TreatTinyAsBoolean = False, .GuidFormat = MySqlGuidFormat.None, .ConvertZeroDateTime = True,
-                .DefaultCommandTimeout = 0}
+                .DefaultCommandTimeout = 0, .NoBackslashEscapes = True}
             Db = New MySqlConnection(Cs.ConnectionString)
             Db.Open()
             SessionSetup()
@@ -257,15 +257,6 @@ Public Class TdsSession
                 If Length = &HFFFF Then Return DBNull.Value
                 Pos += Length
                 Return Encoding.Unicode.GetString(B, Pos - Length, Length)
-            Case &H63                                     ' NTEXT
-                Pos += 9
-                Dim Pointer = B(Pos)
-                Pos += 1
-                If Pointer = 0 Then Return DBNull.Value
-                Pos += Pointer + 8
-                Dim Length = BitConverter.ToInt32(B, Pos)
-                Pos += 4 + Length
-                Return Encoding.Unicode.GetString(B, Pos - Length, Length)
         End Select
         Throw New NotSupportedException("Parameter type " & Type & " is not supported.")
     End Function
@@ -296,7 +287,7 @@ Public Class TdsSession
         Catch ex As MySqlException
             W.Error(ex.Number, 16, ex.Message)
             Status = TdsWriter.DoneError
-        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException OrElse TypeOf ex Is FormatException
+        Catch ex As Exception
             W.Error(50000, 16, ex.Message)
             Status = TdsWriter.DoneError
         End Try

@@ -31,3 +31,18 @@ if ! $sql -e "USE $db" >/dev/null 2>&1; then
   done
   $sql -e "CREATE USER IF NOT EXISTS 'alerta'@'127.0.0.1' IDENTIFIED BY 'alerta'; CREATE USER IF NOT EXISTS 'alerta'@'localhost' IDENTIFIED BY 'alerta'; GRANT ALL ON $db.* TO 'alerta'@'127.0.0.1'; GRANT ALL ON $db.* TO 'alerta'@'localhost'"
 fi
+# The stand-in is built with the solution; here it is only started, once (a lock keeps two callers
+# from starting two), and waited for until its port answers.
+exe="$here/bin/Debug/net48/SqlServer.exe"
+port=$(sed -n 's/.*key="ListenPort" value="\([0-9]*\)".*/\1/p' "$here/App.config")
+answers() { (exec 3<>"/dev/tcp/127.0.0.1/$port") 2>/dev/null; }
+(
+  flock 9
+  if ! answers; then
+    [ -f "$exe" ] || { echo "$exe is missing: build the solution first" >&2; exit 1; }
+    nohup mono "$exe" >"$data/sqlserver.log" 2>&1 9>&- &
+    echo $! >"$data/sqlserver.pid"
+    for i in $(seq 60); do answers && break; sleep 0.5; done
+    answers || { echo "the SQL Server stand-in did not start; see $data/sqlserver.log" >&2; exit 1; }
+  fi
+) 9>"$data/sqlserver.lock"

@@ -2,31 +2,48 @@ Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Imports CapaNegocio
-Public Class AdmSeleccionDatos
+Public Class FrmSeleccionDatos
     Inherits System.Windows.Forms.Form
 
-    Public Tipo_Dato
-    Private Sub AdmSeleccionDatos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Public AuxTipoListado As Integer
+    Public PId_Plantilla As Integer
+    Private Sub FrmSeleccionDatos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BtAceptar.Image = My.Resources.Resource1.aceptar
         BtSalir.Image = My.Resources.Resource1.Salir
         ToolTip1.SetToolTip(BtAceptar, Idioma.BuscaIdioma(185, "Aceptar"))
         ToolTip1.SetToolTip(BtSalir, Idioma.BuscaIdioma(67, "Salir"))
-        ' Tipo_Dato must be set before the form is shown: 1 loads accounts, 2 variables, 3
-        ' temporary variables. Any other value leaves the tree empty.
-        Select Case Tipo_Dato
+        ' Callers read the globals however the dialog closes, so each opening starts with none.
+        gstrCodigo_Seleccionado = ""
+        gstrTexto_Seleccionado = ""
+        ' AuxTipoListado and PId_Plantilla must be set before the form is shown: 1 loads
+        ' indicators, 2 accounts, 3 variables, 4 temporary variables of that template. Any other
+        ' value leaves the tree empty.
+        Select Case AuxTipoListado
             Case 1
-                Carga_Cuentas()
+                Carga_Indicadores()
             Case 2
-                Carga_Variables()
+                Carga_Cuentas()
             Case 3
+                Carga_Variables()
+            Case 4
                 Cargar_VarTemp()
         End Select
+    End Sub
+    Private Sub Carga_Indicadores()
+
+        Arbol.Nodes.Clear()
+        Arbol.Nodes.Add("Indicadores", Idioma.BuscaIdioma(0, "Indicadores")).Tag = "0"
+        Dim oIndicador As ObjetosBD.IndicadorOBD
+        For Each oIndicador In ListarCN.Indicadores(PId_Plantilla, GId_Pais, "")
+            Arbol.Nodes(0).Nodes.Add(oIndicador.Id_Indicador, oIndicador.Id_Indicador & " - " & oIndicador.Descripcion).Tag = oIndicador.Descripcion
+        Next
+        Arbol.Nodes(0).Expand()
     End Sub
     Private Sub Carga_Cuentas()
 
         Arbol.Nodes.Clear()
         Dim colCuentas As Collection
-        colCuentas = ListarCN.Cuentas(GId_Plantilla, GId_Pais)
+        colCuentas = ListarCN.Cuentas(PId_Plantilla, GId_Pais)
         Dim ocuenta As ObjetosBD.CuentaOBD
         Dim strTIPOCUENTA As String = ""
         For i As Integer = 1 To colCuentas.Count
@@ -51,7 +68,7 @@ Public Class AdmSeleccionDatos
         Arbol.Nodes.Clear()
         Arbol.Nodes.Add("Variables", Idioma.BuscaIdioma(121, "Variables"))
         Dim colVariable As Collection
-        colVariable = ListarCN.Variables(GId_Plantilla, GId_Pais)
+        colVariable = ListarCN.Variables(PId_Plantilla, GId_Pais)
         Dim ovariable As ObjetosBD.VariableOBD
         For i As Integer = 1 To colVariable.Count
             ovariable = colVariable.Item(i)
@@ -67,7 +84,7 @@ Public Class AdmSeleccionDatos
 
         Arbol.Nodes.Clear()
         Dim colVarTemp As Collection
-        colVarTemp = ListarCN.VarTemp(GId_Plantilla, GId_Pais)
+        colVarTemp = ListarCN.VarTemp(PId_Plantilla, GId_Pais)
         Dim oVarTemp As ObjetosBD.VarTempOBD
         For i As Integer = 1 To colVarTemp.Count
             oVarTemp = colVarTemp.Item(i)

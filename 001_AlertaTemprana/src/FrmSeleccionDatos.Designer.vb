@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class AdmSeleccionDatos
+Partial Class FrmSeleccionDatos
     Inherits System.Windows.Forms.Form
 
     'Form reemplaza a Dispose para limpiar la lista de componentes.
@@ -23,7 +23,7 @@ Partial Class AdmSeleccionDatos
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AdmSeleccionDatos))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmSeleccionDatos))
         Me.Arbol = New System.Windows.Forms.TreeView
         Me.PnMenus = New System.Windows.Forms.Panel
         Me.BtAceptar = New System.Windows.Forms.Button
@@ -79,7 +79,7 @@ Partial Class AdmSeleccionDatos
         Me.BtSalir.TabIndex = 55
         Me.BtSalir.UseVisualStyleBackColor = False
         '
-        'AdmSeleccionDatos
+        'FrmSeleccionDatos
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -91,7 +91,7 @@ Partial Class AdmSeleccionDatos
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "AdmSeleccionDatos"
+        Me.Name = "FrmSeleccionDatos"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.PnMenus.ResumeLayout(False)
         Me.ResumeLayout(False)

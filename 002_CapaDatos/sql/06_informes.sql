@@ -1,0 +1,820 @@
+-- Procedures of the AlertaTemprana database for templates, report tables, cube files, Word
+-- bookmarks, goals, expectations and user sessions, for MariaDB (load with the mysql client).
+-- Each procedure takes its IN parameters in the order its CapaDatos caller writes the arguments
+-- and returns the columns that caller reads, none of them NULL unless the caller allows it.
+-- Lists of ids or codes arrive as one text, each item followed by a comma ("120,121,").
+SET NAMES utf8mb4;
+
+-- Bookmark types, as SP_GENERA_MARCADORES reads them (see there).
+INSERT IGNORE INTO Tipo_Marcador (Id_Tipo_Marcador, Descripcion) VALUES
+  (1, 'Valor'), (2, 'Valor de comparación'), (3, 'Variación'), (4, 'Semáforo');
+
+DELIMITER $$
+
+-- ---------------------------------------------------------------- helpers
+-- The value of a code in an evaluation: an indicator, account, variable, temporary variable or
+-- stored extra variable of the evaluation, else the template's global variable at its month.
+-- NULL when the evaluation holds no such code.
+DROP FUNCTION IF EXISTS FN_INF_VALOR $$
+CREATE FUNCTION FN_INF_VALOR(p_Id_Evaluacion BIGINT, p_Codigo VARCHAR(50)) RETURNS DOUBLE READS SQL DATA
+BEGIN
+  RETURN COALESCE(
+    (SELECT Valor FROM Detalle_Evaluacion_Indicador WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_Indicador = p_Codigo),
+    (SELECT Valor FROM Detalle_Evaluacion_Cuenta WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_Cuenta = p_Codigo),
+    (SELECT Valor FROM Detalle_Evaluacion_Variable WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_Variable = p_Codigo),
+    (SELECT Valor FROM Detalle_Evaluacion_VarTemp WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_VarTemp = p_Codigo),
+    (SELECT Valor FROM Detalle_Evaluacion_Variable_Extra
+      WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_Variable_Extra = p_Codigo),
+    (SELECT D.Valor FROM Evaluacion E
+       JOIN Detalle_Variable_Global D ON D.Id_Pais = E.Id_Pais AND D.Id_Plantilla = E.Id_Plantilla
+        AND D.Id_Variable_Global = p_Codigo AND YEAR(D.Fecha_Contable) = YEAR(E.Fecha_Contable)
+        AND MONTH(D.Fecha_Contable) = MONTH(E.Fecha_Contable)
+      WHERE E.Id_Evaluacion = p_Id_Evaluacion LIMIT 1));
+END $$
+
+-- The name of a code of a template (indicator, account, variable of any kind), '' when unknown.
+DROP FUNCTION IF EXISTS FN_INF_DESCRIPCION $$
+CREATE FUNCTION FN_INF_DESCRIPCION(p_Id_Pais INT, p_Id_Plantilla INT, p_Codigo VARCHAR(50)) RETURNS VARCHAR(255)
+  READS SQL DATA
+BEGIN
+  RETURN COALESCE(
+    (SELECT Descripcion FROM Indicador WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_Indicador = p_Codigo),
+    (SELECT Descripcion FROM Cuenta WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_Cuenta = p_Codigo),
+    (SELECT Descripcion FROM Variable WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_Variable = p_Codigo),
+    (SELECT Descripcion FROM VarTemp WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_VarTemp = p_Codigo),
+    (SELECT Descripcion FROM Variable_Global
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_Variable_Global = p_Codigo),
+    (SELECT Descripcion FROM VarPeriodo_Anterior
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_VarPeriodo_Anterior = p_Codigo),
+    (SELECT Descripcion FROM VarAcumulado_Cuenta
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_VarAcumulado_Cuenta = p_Codigo),
+    (SELECT Descripcion FROM VarAcumulado_Variable
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_VarAcumulado_Variable = p_Codigo),
+    (SELECT Descripcion FROM VarAcumulado_VarTemp
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_VarAcumulado_VarTemp = p_Codigo),
+    (SELECT Descripcion FROM VarPromedio_Cuenta
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_VarPromedio_Cuenta = p_Codigo),
+    (SELECT Descripcion FROM VarPromedio_Variable
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_VarPromedio_Variable = p_Codigo),
+    (SELECT Descripcion FROM VarPromedio_VarTemp
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_VarPromedio_VarTemp = p_Codigo),
+    '');
+END $$
+
+DROP FUNCTION IF EXISTS FN_INF_MES $$
+CREATE FUNCTION FN_INF_MES(p_Mes INT) RETURNS VARCHAR(20) DETERMINISTIC
+  RETURN COALESCE(ELT(p_Mes, 'Enero', 'Febrero', 'Marzo', 'Abril', 'Mayo', 'Junio', 'Julio', 'Agosto', 'Septiembre',
+    'Octubre', 'Noviembre', 'Diciembre'), '') $$
+
+-- A number as a cube file holds it: a dot for decimals, at most six of them, no trailing zeros.
+DROP FUNCTION IF EXISTS FN_INF_NUMERO $$
+CREATE FUNCTION FN_INF_NUMERO(p_Valor DOUBLE) RETURNS VARCHAR(60) DETERMINISTIC
+  RETURN TRIM(TRAILING '.' FROM TRIM(TRAILING '0' FROM CAST(CAST(COALESCE(p_Valor, 0) AS DECIMAL(38, 6)) AS CHAR))) $$
+
+-- Whether a user sees an institution: every one of the country unless Usuario.Restriccion is
+-- set, else those of Restriccion_Usuario.
+DROP FUNCTION IF EXISTS FN_INF_VISIBLE $$
+CREATE FUNCTION FN_INF_VISIBLE(p_Id_Usuario INT, p_Id_Pais INT, p_Id_Institucion INT) RETURNS INT READS SQL DATA
+  RETURN COALESCE((SELECT Restriccion FROM Usuario WHERE Id_Usuario = p_Id_Usuario AND Id_Pais = p_Id_Pais), 0) = 0
+      OR EXISTS (SELECT 1 FROM Restriccion_Usuario
+                  WHERE Id_Pais = p_Id_Pais AND Id_Usuario = p_Id_Usuario AND Id_Institucion = p_Id_Institucion) $$
+
+-- ---------------------------------------------------------------- formulas
+-- The rating formulas of AdmInformeCalificacion are evaluated here, without building SQL from
+-- them: numbers, the variables of table Tmp_Inf_Variable (a name is an indicator code without
+-- its hyphens, in any letter case), + - * / % ^ (also **), comparisons = == <> != < > <= >=
+-- giving 1 or 0, AND OR NOT (also && || !), parentheses and the editor's functions IIF, SUM, MAX,
+-- MIN, INLIST, LN, LOG (base 10), INT (rounds down), SQR, EXP, ABS, SGN and RND.
+
+-- The token at p_Pos: p_Tipo 'N' number, 'I' name (upper-cased), 'O' operator (AND, OR, NOT
+-- upper-cased), 'E' end of the formula, 'X' a character no formula holds. p_Sig is where the
+-- token ends.
+DROP PROCEDURE IF EXISTS SP_INF_TOKEN $$
+CREATE PROCEDURE SP_INF_TOKEN(IN p_Formula TEXT, IN p_Pos INT, OUT p_Tipo CHAR(1), OUT p_Texto VARCHAR(200),
+  OUT p_Sig INT)
+BEGIN
+  DECLARE v_Resto VARCHAR(200);
+  WHILE p_Pos <= CHAR_LENGTH(p_Formula) AND SUBSTRING(p_Formula, p_Pos, 1) IN (' ', CHAR(9), CHAR(10), CHAR(13)) DO
+    SET p_Pos = p_Pos + 1;
+  END WHILE;
+  SET v_Resto = SUBSTRING(p_Formula, p_Pos, 200), p_Tipo = 'O', p_Texto = '';
+  IF p_Pos > CHAR_LENGTH(p_Formula) THEN
+    SET p_Tipo = 'E';
+  ELSEIF v_Resto REGEXP '^([0-9]|[.][0-9])' THEN
+    SET p_Tipo = 'N', p_Texto = REGEXP_SUBSTR(v_Resto, '^([0-9]+[.]?[0-9]*|[.][0-9]+)([eE][-+]?[0-9]+)?');
+  ELSEIF v_Resto REGEXP '^[A-Za-z_]' THEN
+    SET p_Texto = UPPER(REGEXP_SUBSTR(v_Resto, '^[A-Za-z_][A-Za-z0-9_]*'));
+    IF p_Texto NOT IN ('AND', 'OR', 'NOT') THEN SET p_Tipo = 'I'; END IF;
+  ELSEIF LEFT(v_Resto, 2) IN ('<=', '>=', '<>', '!=', '==', '&&', '||', '**') THEN
+    SET p_Texto = LEFT(v_Resto, 2);
+  ELSEIF LOCATE(LEFT(v_Resto, 1), '+-*/%^(),<>=!') > 0 THEN
+    SET p_Texto = LEFT(v_Resto, 1);
+  ELSE
+    SET p_Tipo = 'X';
+  END IF;
+  SET p_Sig = p_Pos + CHAR_LENGTH(p_Texto);
+END $$
+
+-- Reads the expression at p_Pos whose operators bind at least as tightly as p_Nivel (1 OR, 2
+-- AND, 3 comparisons, 4 + -, 5 * / %, 6 ^) and leaves p_Pos after it. A formula that can't be
+-- read sets @inf_error to 1 and p_Pos past its end; an undefined result (a division by zero, the
+-- logarithm of 0) is NULL.
+DROP PROCEDURE IF EXISTS SP_INF_EXPRESION $$
+CREATE PROCEDURE SP_INF_EXPRESION(IN p_Formula TEXT, INOUT p_Pos INT, IN p_Nivel INT, OUT p_Valor DOUBLE)
+BEGIN
+  DECLARE v_Tipo CHAR(1);
+  DECLARE v_Texto, v_Nombre VARCHAR(200);
+  DECLARE v_Sig, v_Nivel, v_N INT DEFAULT 0;
+  DECLARE v_Arg, v_A1, v_A2, v_A3, v_Suma, v_Max, v_Min DOUBLE;
+  DECLARE v_En INT DEFAULT 0;
+  SET p_Valor = NULL;
+  CALL SP_INF_TOKEN(p_Formula, p_Pos, v_Tipo, v_Texto, v_Sig);
+  IF v_Tipo = 'N' THEN
+    SET p_Valor = CAST(v_Texto AS DOUBLE), p_Pos = v_Sig;
+  ELSEIF v_Tipo = 'O' AND v_Texto IN ('-', '+', '!', 'NOT') THEN
+    SET p_Pos = v_Sig;
+    CALL SP_INF_EXPRESION(p_Formula, p_Pos, IF(v_Texto IN ('-', '+'), 6, 3), v_Arg);
+    SET p_Valor = CASE v_Texto WHEN '-' THEN -v_Arg WHEN '+' THEN v_Arg ELSE v_Arg = 0 END;
+  ELSEIF v_Tipo = 'O' AND v_Texto = '(' THEN
+    SET p_Pos = v_Sig;
+    CALL SP_INF_EXPRESION(p_Formula, p_Pos, 0, p_Valor);
+    CALL SP_INF_TOKEN(p_Formula, p_Pos, v_Tipo, v_Texto, v_Sig);
+    IF v_Texto = ')' THEN SET p_Pos = v_Sig; ELSE SET @inf_error = 1; END IF;
+  ELSEIF v_Tipo = 'I' THEN
+    SET v_Nombre = v_Texto, p_Pos = v_Sig;
+    CALL SP_INF_TOKEN(p_Formula, p_Pos, v_Tipo, v_Texto, v_Sig);
+    IF v_Tipo = 'O' AND v_Texto = '(' THEN
+      -- A function: its arguments, separated by commas.
+      SET p_Pos = v_Sig, v_Suma = 0;
+      argumentos: LOOP
+        CALL SP_INF_EXPRESION(p_Formula, p_Pos, 0, v_Arg);
+        SET v_N = v_N + 1;
+        IF v_N = 1 THEN SET v_A1 = v_Arg, v_Max = v_Arg, v_Min = v_Arg;
+        ELSE SET v_Max = GREATEST(v_Max, v_Arg), v_Min = LEAST(v_Min, v_Arg), v_En = v_En OR v_Arg = v_A1;
+        END IF;
+        IF v_N = 2 THEN SET v_A2 = v_Arg; ELSEIF v_N = 3 THEN SET v_A3 = v_Arg; END IF;
+        SET v_Suma = v_Suma + v_Arg;
+        CALL SP_INF_TOKEN(p_Formula, p_Pos, v_Tipo, v_Texto, v_Sig);
+        SET p_Pos = v_Sig;
+        IF v_Texto = ')' OR v_Texto <> ',' OR @inf_error = 1 THEN LEAVE argumentos; END IF;
+      END LOOP;
+      IF v_Texto <> ')' OR (v_Nombre = 'IIF' AND v_N <> 3) OR (v_N > 1 AND v_Nombre NOT IN ('IIF', 'SUM', 'MAX', 'MIN', 'INLIST'))
+         OR v_Nombre NOT IN ('IIF', 'SUM', 'MAX', 'MIN', 'INLIST', 'LN', 'LOG', 'INT', 'SQR', 'EXP', 'ABS', 'SGN', 'RND') THEN
+        SET @inf_error = 1;
+      ELSE
+        SET p_Valor = CASE v_Nombre WHEN 'IIF' THEN IF(v_A1 <> 0, v_A2, v_A3) WHEN 'SUM' THEN v_Suma
+          WHEN 'MAX' THEN v_Max WHEN 'MIN' THEN v_Min WHEN 'INLIST' THEN v_En WHEN 'LN' THEN LN(v_A1)
+          WHEN 'LOG' THEN LOG10(v_A1) WHEN 'INT' THEN FLOOR(v_A1) WHEN 'SQR' THEN SQRT(v_A1) WHEN 'EXP' THEN EXP(v_A1)
+          WHEN 'ABS' THEN ABS(v_A1) WHEN 'SGN' THEN SIGN(v_A1) ELSE RAND() * v_A1 END;
+      END IF;
+    ELSEIF EXISTS (SELECT 1 FROM Tmp_Inf_Variable WHERE Nombre = v_Nombre) THEN
+      SET p_Valor = (SELECT Valor FROM Tmp_Inf_Variable WHERE Nombre = v_Nombre);
+    ELSE
+      SET @inf_error = 1;
+    END IF;
+  ELSE
+    SET @inf_error = 1;
+  END IF;
+  -- The operators that follow, each with the operand that binds more tightly than it; ^ groups
+  -- to the right.
+  operadores: LOOP
+    IF @inf_error = 1 THEN
+      SET p_Pos = CHAR_LENGTH(p_Formula) + 1, p_Valor = NULL;
+      LEAVE operadores;
+    END IF;
+    CALL SP_INF_TOKEN(p_Formula, p_Pos, v_Tipo, v_Texto, v_Sig);
+    SET v_Nivel = CASE WHEN v_Tipo <> 'O' THEN 0 WHEN v_Texto IN ('OR', '||') THEN 1 WHEN v_Texto IN ('AND', '&&') THEN 2
+      WHEN v_Texto IN ('=', '==', '<>', '!=', '<', '>', '<=', '>=') THEN 3 WHEN v_Texto IN ('+', '-') THEN 4
+      WHEN v_Texto IN ('*', '/', '%') THEN 5 WHEN v_Texto IN ('^', '**') THEN 6 ELSE 0 END;
+    IF v_Nivel = 0 OR v_Nivel < p_Nivel THEN LEAVE operadores; END IF;
+    SET p_Pos = v_Sig;
+    CALL SP_INF_EXPRESION(p_Formula, p_Pos, IF(v_Nivel = 6, 6, v_Nivel + 1), v_Arg);
+    SET p_Valor = CASE v_Texto WHEN '+' THEN p_Valor + v_Arg WHEN '-' THEN p_Valor - v_Arg WHEN '*' THEN p_Valor * v_Arg
+      WHEN '/' THEN IF(v_Arg = 0, NULL, p_Valor / v_Arg) WHEN '%' THEN MOD(p_Valor, v_Arg)
+      WHEN '^' THEN POW(p_Valor, v_Arg) WHEN '**' THEN POW(p_Valor, v_Arg)
+      WHEN '<' THEN p_Valor < v_Arg WHEN '>' THEN p_Valor > v_Arg WHEN '<=' THEN p_Valor <= v_Arg
+      WHEN '>=' THEN p_Valor >= v_Arg WHEN '<>' THEN p_Valor <> v_Arg WHEN '!=' THEN p_Valor <> v_Arg
+      WHEN 'AND' THEN p_Valor <> 0 AND v_Arg <> 0 WHEN '&&' THEN p_Valor <> 0 AND v_Arg <> 0
+      WHEN 'OR' THEN p_Valor <> 0 OR v_Arg <> 0 WHEN '||' THEN p_Valor <> 0 OR v_Arg <> 0
+      ELSE p_Valor = v_Arg END;
+  END LOOP;
+END $$
+
+-- The value of a whole formula over the variables of Tmp_Inf_Variable; NULL when it can't be
+-- read or has no defined value.
+DROP PROCEDURE IF EXISTS SP_INF_EVALUA_FORMULA $$
+CREATE PROCEDURE SP_INF_EVALUA_FORMULA(IN p_Formula TEXT, OUT p_Valor DOUBLE)
+BEGIN
+  DECLARE v_Pos INT DEFAULT 1;
+  DECLARE v_Tipo CHAR(1);
+  DECLARE v_Texto VARCHAR(200);
+  DECLARE v_Sig INT;
+  DECLARE v_Profundidad INT DEFAULT @@SESSION.max_sp_recursion_depth;
+  SET @@SESSION.max_sp_recursion_depth = 100, @inf_error = 0;
+  CALL SP_INF_EXPRESION(p_Formula, v_Pos, 0, p_Valor);
+  CALL SP_INF_TOKEN(p_Formula, v_Pos, v_Tipo, v_Texto, v_Sig);
+  IF @inf_error = 1 OR v_Tipo <> 'E' THEN SET p_Valor = NULL; END IF;
+  SET @@SESSION.max_sp_recursion_depth = v_Profundidad;
+END $$
+
+-- ---------------------------------------------------------------- templates
+-- Copies a template under a new Id_Plantilla ("Copia de ..." , not current): its accounts,
+-- variables of every kind with the global variables' values, answers, indicators with their
+-- weights, rating weights, fund indicators, parameters, volatility, Z-score, statement scheme,
+-- indicator-goal scheme, cube with its lines, dynamic reports with their lines and bookmarks.
+-- Nothing is done for a template that doesn't exist.
+DROP PROCEDURE IF EXISTS SP_DUPLICA_PLANTILLA $$
+CREATE PROCEDURE SP_DUPLICA_PLANTILLA(IN p_Id_Plantilla INT, IN p_Id_Usuario INT, IN p_Id_Pais INT)
+BEGIN
+  DECLARE v_Nueva, v_Viejo, v_Nuevo INT;
+  DECLARE v_Fin INT DEFAULT 0;
+  DECLARE c_Cubos CURSOR FOR SELECT Id_Cubo FROM Cubo
+    WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla ORDER BY Id_Cubo;
+  DECLARE c_Informes CURSOR FOR SELECT Id_Informe_Dinamico FROM Informe_Dinamico
+    WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla ORDER BY Id_Informe_Dinamico;
+  DECLARE CONTINUE HANDLER FOR NOT FOUND SET v_Fin = 1;
+  IF EXISTS (SELECT 1 FROM Plantilla WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla) THEN
+    INSERT INTO Plantilla (Id_Pais, Descripcion, Id_Tipo_Plantilla, Fecha_Creacion, Fecha_Modificacion, Creado_Usuario,
+      Modificado_Usuario, Plantilla_Vigente, Id_Tipo_Cuadratura)
+      SELECT Id_Pais, LEFT(CONCAT('Copia de ', Descripcion), 255), Id_Tipo_Plantilla, NOW(), NOW(), p_Id_Usuario,
+        p_Id_Usuario, 0, Id_Tipo_Cuadratura
+      FROM Plantilla WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    SET v_Nueva = LAST_INSERT_ID();
+
+    -- Tables keyed by (Id_Pais, Id_Plantilla, code): their rows with the new template id.
+    DROP TEMPORARY TABLE IF EXISTS Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Cuenta WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Cuenta SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Variable WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Variable SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarTemp WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO VarTemp SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Variable_Global
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Variable_Global SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Detalle_Variable_Global
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Detalle_Variable_Global SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarPeriodo_Anterior
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO VarPeriodo_Anterior SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarAcumulado_Cuenta
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO VarAcumulado_Cuenta SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarAcumulado_Variable
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO VarAcumulado_Variable SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarAcumulado_VarTemp
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO VarAcumulado_VarTemp SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarPromedio_Cuenta
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO VarPromedio_Cuenta SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarPromedio_Variable
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO VarPromedio_Variable SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarPromedio_VarTemp
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO VarPromedio_VarTemp SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Respuesta WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Respuesta SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Indicador WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Indicador SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Ponderacion_Indicador
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Ponderacion_Indicador SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Ponderacion_Calificacion
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Ponderacion_Calificacion SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Indicador_Fondo
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Indicador_Fondo SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Parametro WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Parametro SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Volatilidad WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Volatilidad SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Zscore WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Zscore SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Esquema_MetasIndicador
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Esquema_MetasIndicador SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Marcador WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
+    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+    INSERT INTO Marcador SELECT * FROM Tmp_Inf_Copia;
+    DROP TEMPORARY TABLE Tmp_Inf_Copia;
+
+    -- Tables with their own ids: new ids in the same order.
+    INSERT INTO Esquema (Id_Pais, Id_Plantilla, Id_Tipo_Esquema, Descripcion, Id_Codigo, Suma, Orden)
+      SELECT Id_Pais, v_Nueva, Id_Tipo_Esquema, Descripcion, Id_Codigo, Suma, Orden FROM Esquema
+      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla ORDER BY Id_Esquema;
+    OPEN c_Cubos;
+    cubos: LOOP
+      FETCH c_Cubos INTO v_Viejo;
+      IF v_Fin = 1 THEN LEAVE cubos; END IF;
+      INSERT INTO Cubo (Id_Pais, Id_Plantilla, Cabecera, Separador)
+        SELECT Id_Pais, v_Nueva, Cabecera, Separador FROM Cubo WHERE Id_Cubo = v_Viejo;
+      SET v_Nuevo = LAST_INSERT_ID();
+      INSERT INTO Detalle_Cubo (Id_Cubo, Id_Codigo_Origen, Acronimo)
+        SELECT v_Nuevo, Id_Codigo_Origen, Acronimo FROM Detalle_Cubo WHERE Id_Cubo = v_Viejo ORDER BY Id_Detalle_Cubo;
+    END LOOP;
+    CLOSE c_Cubos;
+    SET v_Fin = 0;
+    OPEN c_Informes;
+    informes: LOOP
+      FETCH c_Informes INTO v_Viejo;
+      IF v_Fin = 1 THEN LEAVE informes; END IF;
+      INSERT INTO Informe_Dinamico (Id_Pais, Id_Plantilla, Descripcion, Estado)
+        SELECT Id_Pais, v_Nueva, Descripcion, Estado FROM Informe_Dinamico WHERE Id_Informe_Dinamico = v_Viejo;
+      SET v_Nuevo = LAST_INSERT_ID();
+      INSERT INTO Detalle_Informe_Dinamico (Id_Informe_Dinamico, Texto, Grupo, Codigo, Orden)
+        SELECT v_Nuevo, Texto, Grupo, Codigo, Orden FROM Detalle_Informe_Dinamico
+        WHERE Id_Informe_Dinamico = v_Viejo ORDER BY Id_Detalle_Informe_Dinamico;
+    END LOOP;
+    CLOSE c_Informes;
+    -- Last, so that the count the caller receives is that of the new template row.
+    UPDATE Plantilla SET Fecha_Modificacion = NOW() WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = v_Nueva;
+  END IF;
+END $$
+
+-- ---------------------------------------------------------------- report tables of the user
+-- Ranking of institutions at one month (Fecha_contable in any form FN_MANT_FECHA reads) on up to
+-- five indicators (an empty slot counts as 0): each institution's latest evaluation of that
+-- month on the template, among Instituciones ("5,12,13,"; empty: all) that the user sees. Rows
+-- are ordered by Ind1, then Ind2 ... each downwards when its Ord starts with D (DESC), else
+-- upwards, and numbered 1.. in Id_Num. Mejores / Peores above 0 keep only the first Mejores and
+-- the last Peores rows. The user's earlier rows are replaced.
+DROP PROCEDURE IF EXISTS SP_CARGA_TABLA_INFORME_RANKING $$
+CREATE PROCEDURE SP_CARGA_TABLA_INFORME_RANKING(IN p_Id_Usuario INT, IN p_Id_Plantilla INT, IN p_Id_Pais INT,
+  IN p_Fecha_contable VARCHAR(40), IN p_Instituciones TEXT, IN p_Ind1 VARCHAR(50), IN p_Ind2 VARCHAR(50),
+  IN p_Ind3 VARCHAR(50), IN p_Ind4 VARCHAR(50), IN p_Ind5 VARCHAR(50), IN p_Ord1 VARCHAR(10), IN p_Ord2 VARCHAR(10),
+  IN p_Ord3 VARCHAR(10), IN p_Ord4 VARCHAR(10), IN p_Ord5 VARCHAR(10), IN p_Mejores INT, IN p_Peores INT)
+BEGIN
+  DECLARE v_Fecha DATETIME DEFAULT FN_MANT_FECHA(p_Fecha_contable);
+  DECLARE v_Lista TEXT DEFAULT REPLACE(p_Instituciones, ' ', '');
+  DECLARE v_Total INT;
+  DECLARE s1 INT DEFAULT IF(UPPER(LEFT(TRIM(p_Ord1), 1)) = 'D', -1, 1);
+  DECLARE s2 INT DEFAULT IF(UPPER(LEFT(TRIM(p_Ord2), 1)) = 'D', -1, 1);
+  DECLARE s3 INT DEFAULT IF(UPPER(LEFT(TRIM(p_Ord3), 1)) = 'D', -1, 1);
+  DECLARE s4 INT DEFAULT IF(UPPER(LEFT(TRIM(p_Ord4), 1)) = 'D', -1, 1);
+  DECLARE s5 INT DEFAULT IF(UPPER(LEFT(TRIM(p_Ord5), 1)) = 'D', -1, 1);
+  DELETE FROM Informe_Ranking WHERE Id_Pais = p_Id_Pais AND Id_Usuario = p_Id_Usuario;
+  INSERT INTO Informe_Ranking (Id_Pais, Id_Plantilla, Id_Usuario, Id_Num, Institucion, Fecha_Contable,
+    Ind1, Ind2, Ind3, Ind4, Ind5, Id_Ind1, Id_Ind2, Id_Ind3, Id_Ind4, Id_Ind5, Ord1, Ord2, Ord3, Ord4, Ord5)
+    SELECT p_Id_Pais, p_Id_Plantilla, p_Id_Usuario,
+           ROW_NUMBER() OVER (ORDER BY s1 * R.V1, s2 * R.V2, s3 * R.V3, s4 * R.V4, s5 * R.V5, R.Descripcion, R.Id_Institucion),
+           R.Id_Institucion, DATE_FORMAT(R.Fecha_Contable, '%d-%m-%Y'), R.V1, R.V2, R.V3, R.V4, R.V5,
+           p_Ind1, p_Ind2, p_Ind3, p_Ind4, p_Ind5, p_Ord1, p_Ord2, p_Ord3, p_Ord4, p_Ord5
+      FROM (SELECT E.Id_Institucion, I.Descripcion, E.Fecha_Contable,
+                   COALESCE(FN_INF_VALOR(E.Id_Evaluacion, p_Ind1), 0) AS V1, COALESCE(FN_INF_VALOR(E.Id_Evaluacion, p_Ind2), 0) AS V2,
+                   COALESCE(FN_INF_VALOR(E.Id_Evaluacion, p_Ind3), 0) AS V3, COALESCE(FN_INF_VALOR(E.Id_Evaluacion, p_Ind4), 0) AS V4,
+                   COALESCE(FN_INF_VALOR(E.Id_Evaluacion, p_Ind5), 0) AS V5
+              FROM Evaluacion E
+              JOIN Institucion I ON I.Id_Pais = E.Id_Pais AND I.Id_Institucion = E.Id_Institucion
+             WHERE E.Id_Pais = p_Id_Pais AND E.Id_Plantilla = p_Id_Plantilla
+               AND YEAR(E.Fecha_Contable) = YEAR(v_Fecha) AND MONTH(E.Fecha_Contable) = MONTH(v_Fecha)
+               AND (v_Lista = '' OR FIND_IN_SET(E.Id_Institucion, v_Lista) > 0)
+               AND FN_INF_VISIBLE(p_Id_Usuario, p_Id_Pais, E.Id_Institucion)
+               AND E.Id_Evaluacion = (SELECT MAX(X.Id_Evaluacion) FROM Evaluacion X
+                                       WHERE X.Id_Pais = E.Id_Pais AND X.Id_Plantilla = E.Id_Plantilla
+                                         AND X.Id_Institucion = E.Id_Institucion
+                                         AND YEAR(X.Fecha_Contable) = YEAR(v_Fecha)
+                                         AND MONTH(X.Fecha_Contable) = MONTH(v_Fecha))) R;
+  SET v_Total = ROW_COUNT();
+  IF p_Mejores > 0 OR p_Peores > 0 THEN
+    DELETE FROM Informe_Ranking WHERE Id_Pais = p_Id_Pais AND Id_Usuario = p_Id_Usuario
+      AND Id_Num > p_Mejores AND Id_Num <= v_Total - p_Peores;
+  END IF;
+END $$
+
+-- The value of each code of Codigos ("code,code,") in each evaluation of Id_Evaluaciones
+-- ("123,124,"), for the chart reports of (Id_Pais, Id_Usuario); Orden is the code's place in the
+-- list. The user's earlier rows are replaced.
+DROP PROCEDURE IF EXISTS SP_CARGA_TABLA_INFORME_EVALUACION_GRAFICOS $$
+CREATE PROCEDURE SP_CARGA_TABLA_INFORME_EVALUACION_GRAFICOS(IN p_Id_Evaluaciones TEXT, IN p_Codigos TEXT,
+  IN p_Id_Pais INT, IN p_Id_Usuario INT)
+BEGIN
+  DECLARE v_Evaluaciones TEXT DEFAULT REPLACE(p_Id_Evaluaciones, ' ', '');
+  DECLARE v_Codigos TEXT DEFAULT REPLACE(p_Codigos, ' ', '');
+  DECLARE v_N INT DEFAULT 1 + CHAR_LENGTH(v_Codigos) - CHAR_LENGTH(REPLACE(v_Codigos, ',', ''));
+  DECLARE v_I INT DEFAULT 1;
+  DECLARE v_Codigo VARCHAR(50);
+  DELETE FROM Informe_Evaluacion_Graficos WHERE Id_Pais = p_Id_Pais AND Id_Usuario = p_Id_Usuario;
+  WHILE v_I <= v_N DO
+    SET v_Codigo = SUBSTRING_INDEX(SUBSTRING_INDEX(v_Codigos, ',', v_I), ',', -1);
+    IF v_Codigo <> '' THEN
+      INSERT INTO Informe_Evaluacion_Graficos (Id_Pais, Id_Usuario, Id_Evaluacion, Fecha_Contable, Institucion, Codigo,
+        Descripcion, Valor, Orden)
+        SELECT p_Id_Pais, p_Id_Usuario, E.Id_Evaluacion, E.Fecha_Contable, COALESCE(I.Descripcion, E.Descripcion),
+               v_Codigo, FN_INF_DESCRIPCION(E.Id_Pais, E.Id_Plantilla, v_Codigo),
+               COALESCE(FN_INF_VALOR(E.Id_Evaluacion, v_Codigo), 0), v_I
+          FROM Evaluacion E
+          LEFT JOIN Institucion I ON I.Id_Pais = E.Id_Pais AND I.Id_Institucion = E.Id_Institucion
+         WHERE E.Id_Pais = p_Id_Pais AND FIND_IN_SET(E.Id_Evaluacion, v_Evaluaciones) > 0;
+    END IF;
+    SET v_I = v_I + 1;
+  END WHILE;
+END $$
+
+-- The rating of the evaluations listed in Parametros ("120,121,"): for each weight of
+-- Ponderacion_Calificacion on the evaluation's template, its formula is evaluated over the
+-- evaluation's indicator values, and Puntaje = result * Porcentaje / 100 (0 when the formula has
+-- no value), so the rating of an evaluation is the sum of its Puntaje. Valor is the weighted
+-- indicator's own value. The user's earlier rows are replaced.
+DROP PROCEDURE IF EXISTS SP_CARGA_TABLE_INFORME_CALIFICACION $$
+CREATE PROCEDURE SP_CARGA_TABLE_INFORME_CALIFICACION(IN p_Parametros TEXT, IN p_Id_Usuario INT, IN p_Id_Pais INT)
+BEGIN
+  DECLARE v_Lista TEXT DEFAULT REPLACE(p_Parametros, ' ', '');
+  DECLARE v_Fin INT DEFAULT 0;
+  DECLARE v_Id, v_Anterior BIGINT DEFAULT 0;
+  DECLARE v_Indicador VARCHAR(50);
+  DECLARE v_Formula VARCHAR(2000);
+  DECLARE v_Nota DOUBLE;
+  DECLARE c_Pesos CURSOR FOR
+    SELECT E.Id_Evaluacion, P.Id_Indicador, P.Formula FROM Evaluacion E
+      JOIN Ponderacion_Calificacion P ON P.Id_Pais = E.Id_Pais AND P.Id_Plantilla = E.Id_Plantilla
+     WHERE E.Id_Pais = p_Id_Pais AND FIND_IN_SET(E.Id_Evaluacion, v_Lista) > 0
+     ORDER BY E.Id_Evaluacion, P.Id_Indicador;
+  DECLARE CONTINUE HANDLER FOR NOT FOUND SET v_Fin = 1;
+  DELETE FROM Informe_Calificacion WHERE Id_Pais = p_Id_Pais AND Id_Usuario = p_Id_Usuario;
+  CREATE TEMPORARY TABLE IF NOT EXISTS Tmp_Inf_Variable (Nombre VARCHAR(100) NOT NULL PRIMARY KEY, Valor DOUBLE);
+  OPEN c_Pesos;
+  pesos: LOOP
+    FETCH c_Pesos INTO v_Id, v_Indicador, v_Formula;
+    IF v_Fin = 1 THEN LEAVE pesos; END IF;
+    IF v_Id <> v_Anterior THEN
+      DELETE FROM Tmp_Inf_Variable;
+      INSERT IGNORE INTO Tmp_Inf_Variable (Nombre, Valor)
+        SELECT REPLACE(Id_Indicador, '-', ''), Valor FROM Detalle_Evaluacion_Indicador WHERE Id_Evaluacion = v_Id;
+      SET v_Anterior = v_Id;
+    END IF;
+    CALL SP_INF_EVALUA_FORMULA(v_Formula, v_Nota);
+    INSERT INTO Informe_Calificacion (Id_Pais, Id_Usuario, Id_Evaluacion, Institucion, Fecha_Contable, Id_Indicador,
+      Descripcion, Valor, Formula, Porcentaje, Puntaje)
+      SELECT p_Id_Pais, p_Id_Usuario, E.Id_Evaluacion, COALESCE(I.Descripcion, E.Descripcion), E.Fecha_Contable,
+             P.Id_Indicador, COALESCE(N.Descripcion, ''), COALESCE(D.Valor, 0), P.Formula, P.Porcentaje,
+             COALESCE(v_Nota, 0) * P.Porcentaje / 100
+        FROM Evaluacion E
+        JOIN Ponderacion_Calificacion P ON P.Id_Pais = E.Id_Pais AND P.Id_Plantilla = E.Id_Plantilla
+         AND P.Id_Indicador = v_Indicador
+        LEFT JOIN Institucion I ON I.Id_Pais = E.Id_Pais AND I.Id_Institucion = E.Id_Institucion
+        LEFT JOIN Indicador N ON N.Id_Pais = E.Id_Pais AND N.Id_Plantilla = E.Id_Plantilla AND N.Id_Indicador = P.Id_Indicador
+        LEFT JOIN Detalle_Evaluacion_Indicador D ON D.Id_Evaluacion = E.Id_Evaluacion AND D.Id_Indicador = P.Id_Indicador
+       WHERE E.Id_Evaluacion = v_Id;
+  END LOOP;
+  CLOSE c_Pesos;
+END $$
+
+-- For each listed evaluation of the template and each rating weight (Indicador_Informe), the
+-- indicators that its formula names (the code without hyphens, as AdmInformeCalificacion writes
+-- it) with their values in the evaluation.
+DROP PROCEDURE IF EXISTS SP_LISTADO_INDICADORES_CALIFICACION $$
+CREATE PROCEDURE SP_LISTADO_INDICADORES_CALIFICACION(IN p_Id_Evaluaciones TEXT, IN p_Id_Plantilla INT, IN p_Id_Pais INT)
+BEGIN
+  SELECT E.Id_Evaluacion, D.Id_Indicador, D.Valor, P.Formula, P.Id_Indicador AS Indicador_Informe
+    FROM Evaluacion E
+    JOIN Ponderacion_Calificacion P ON P.Id_Pais = E.Id_Pais AND P.Id_Plantilla = E.Id_Plantilla
+    JOIN Detalle_Evaluacion_Indicador D ON D.Id_Evaluacion = E.Id_Evaluacion
+   WHERE E.Id_Pais = p_Id_Pais AND E.Id_Plantilla = p_Id_Plantilla
+     AND FIND_IN_SET(E.Id_Evaluacion, REPLACE(p_Id_Evaluaciones, ' ', '')) > 0
+     AND LOCATE(CONCAT(' ', REPLACE(D.Id_Indicador, '-', ''), ' '),
+                CONCAT(' ', REGEXP_REPLACE(P.Formula, '[^A-Za-z0-9_]', ' '), ' ')) > 0
+   ORDER BY E.Id_Evaluacion, P.Id_Indicador, D.Id_Indicador;
+END $$
+
+-- The evaluations of the template that the user sees, one line each: Fecha "Marzo 2014" (the
+-- month shown in the list), Fecha_Contable dd-mm-yyyy, the institution. Fecha is a day of the
+-- wanted month ("20140325") or "0" for every month; Id_Tipo_Cooperativa and Id_Federacion 0 for
+-- all (a branch counts with its cooperative's type; a federation belongs to itself).
+DROP PROCEDURE IF EXISTS SP_LISTADO_INFORME_DISTINTAS_INSTITUCIONES $$
+CREATE PROCEDURE SP_LISTADO_INFORME_DISTINTAS_INSTITUCIONES(IN p_Id_Usuario INT, IN p_Id_Plantilla INT, IN p_Id_Pais INT,
+  IN p_Fecha VARCHAR(40), IN p_Id_Tipo_Cooperativa INT, IN p_Id_Federacion INT)
+BEGIN
+  DECLARE v_Fecha DATETIME DEFAULT IF(TRIM(p_Fecha) IN ('', '0'), NULL, FN_MANT_FECHA(p_Fecha));
+  SELECT CONCAT(FN_INF_MES(MONTH(E.Fecha_Contable)), ' ', YEAR(E.Fecha_Contable)) AS Fecha,
+         DATE_FORMAT(E.Fecha_Contable, '%d-%m-%Y') AS Fecha_Contable, E.Id_Institucion, I.Descripcion, E.Id_Evaluacion
+    FROM Evaluacion E
+    JOIN Institucion I ON I.Id_Pais = E.Id_Pais AND I.Id_Institucion = E.Id_Institucion
+    LEFT JOIN Institucion C ON C.Id_Pais = I.Id_Pais AND C.Id_Institucion = I.Id_Cooperativa AND I.Id_Tipo_Institucion = 3
+   WHERE E.Id_Pais = p_Id_Pais AND E.Id_Plantilla = p_Id_Plantilla
+     AND (v_Fecha IS NULL OR (YEAR(E.Fecha_Contable) = YEAR(v_Fecha) AND MONTH(E.Fecha_Contable) = MONTH(v_Fecha)))
+     AND (p_Id_Tipo_Cooperativa = 0 OR COALESCE(C.Id_Tipo_Cooperativa, I.Id_Tipo_Cooperativa) = p_Id_Tipo_Cooperativa)
+     AND (p_Id_Federacion = 0 OR I.Id_Federacion = p_Id_Federacion OR I.Id_Institucion = p_Id_Federacion)
+     AND FN_INF_VISIBLE(p_Id_Usuario, p_Id_Pais, E.Id_Institucion)
+   ORDER BY E.Fecha_Contable DESC, I.Descripcion, E.Id_Evaluacion;
+END $$
+
+-- ---------------------------------------------------------------- cube files
+-- The lines of one evaluation's cube file, in file order: the header of the template's cube
+-- (Cubo.Cabecera), then one line per cube line (Detalle_Cubo, in id order) with the fields the
+-- header names, joined by Cubo.Separador: IMF_ID the institution's auxiliary code (its id when it
+-- has none), TIME_ID the accounting month yyyymm, CTA_ID the line's output code (Acronimo), VALOR
+-- the value of its source code in the evaluation (0 when absent), TIME_CAPTURA the evaluation's
+-- date yyyymmdd, ANALISTA the login of its user; other names stay empty. Every row carries the
+-- file name (<IMF_ID>_<yyyymm>.txt) and the folder, the institution's federation. No rows when
+-- the template has no cube.
+DROP PROCEDURE IF EXISTS SP_GENERACION_ARCHIVO_CUBO $$
+CREATE PROCEDURE SP_GENERACION_ARCHIVO_CUBO(IN p_Id_Evaluacion BIGINT, IN p_Id_Plantilla INT, IN p_Id_Pais INT)
+BEGIN
+  DECLARE v_Id_Cubo INT DEFAULT (SELECT MIN(Id_Cubo) FROM Cubo WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla);
+  DECLARE v_Cabecera VARCHAR(2000) DEFAULT COALESCE((SELECT Cabecera FROM Cubo WHERE Id_Cubo = v_Id_Cubo), '');
+  DECLARE v_Separador VARCHAR(10) DEFAULT COALESCE((SELECT Separador FROM Cubo WHERE Id_Cubo = v_Id_Cubo), '');
+  DECLARE v_Imf, v_Tiempo, v_Captura, v_Analista, v_Federacion VARCHAR(255);
+  DECLARE v_N, v_I INT DEFAULT 1;
+  DECLARE v_Campo VARCHAR(100);
+  SELECT COALESCE(NULLIF(I.Codigo_Auxiliar, ''), CAST(E.Id_Institucion AS CHAR)), DATE_FORMAT(E.Fecha_Contable, '%Y%m'),
+         DATE_FORMAT(E.Fecha_Evaluacion, '%Y%m%d'), COALESCE(U.Login, ''), COALESCE(F.Descripcion, '')
+    INTO v_Imf, v_Tiempo, v_Captura, v_Analista, v_Federacion
+    FROM Evaluacion E
+    LEFT JOIN Institucion I ON I.Id_Pais = E.Id_Pais AND I.Id_Institucion = E.Id_Institucion
+    LEFT JOIN Institucion F ON F.Id_Pais = E.Id_Pais AND F.Id_Tipo_Institucion = 1
+         AND F.Id_Institucion = IF(I.Id_Tipo_Institucion = 1, I.Id_Institucion, I.Id_Federacion)
+    LEFT JOIN Usuario U ON U.Id_Usuario = E.Id_Usuario
+   WHERE E.Id_Evaluacion = p_Id_Evaluacion AND E.Id_Pais = p_Id_Pais;
+  DROP TEMPORARY TABLE IF EXISTS Tmp_Inf_Cubo;
+  CREATE TEMPORARY TABLE Tmp_Inf_Cubo (Orden INT NOT NULL, Texto TEXT NOT NULL, Acronimo VARCHAR(100) NOT NULL,
+    Valor VARCHAR(60) NOT NULL);
+  IF v_Id_Cubo IS NOT NULL AND v_Imf IS NOT NULL THEN
+    INSERT INTO Tmp_Inf_Cubo (Orden, Texto, Acronimo, Valor)
+      SELECT Id_Detalle_Cubo, '', Acronimo, FN_INF_NUMERO(FN_INF_VALOR(p_Id_Evaluacion, Id_Codigo_Origen))
+        FROM Detalle_Cubo WHERE Id_Cubo = v_Id_Cubo;
+    IF v_Separador <> '' THEN
+      SET v_N = 1 + (CHAR_LENGTH(v_Cabecera) - CHAR_LENGTH(REPLACE(v_Cabecera, v_Separador, ''))) / CHAR_LENGTH(v_Separador);
+    END IF;
+    WHILE v_I <= v_N DO
+      SET v_Campo = UPPER(TRIM(IF(v_Separador = '', v_Cabecera,
+        SUBSTRING_INDEX(SUBSTRING_INDEX(v_Cabecera, v_Separador, v_I), v_Separador, -1))));
+      UPDATE Tmp_Inf_Cubo SET Texto = CONCAT(Texto, IF(v_I > 1, v_Separador, ''),
+        CASE v_Campo WHEN 'IMF_ID' THEN v_Imf WHEN 'TIME_ID' THEN v_Tiempo WHEN 'CTA_ID' THEN Acronimo
+          WHEN 'VALOR' THEN Valor WHEN 'TIME_CAPTURA' THEN v_Captura WHEN 'ANALISTA' THEN v_Analista ELSE '' END);
+      SET v_I = v_I + 1;
+    END WHILE;
+    INSERT INTO Tmp_Inf_Cubo (Orden, Texto, Acronimo, Valor) VALUES (0, v_Cabecera, '', '');
+  END IF;
+  SELECT Texto, CONCAT(v_Imf, '_', v_Tiempo, '.txt') AS Nombre_Archivo, v_Federacion AS Nombre_Federacion
+    FROM Tmp_Inf_Cubo ORDER BY Orden;
+  DROP TEMPORARY TABLE Tmp_Inf_Cubo;
+END $$
+
+-- ---------------------------------------------------------------- Word bookmarks
+-- The value of each bookmark of the user on the template, from its code (Id_Codigo) in the two
+-- evaluations (Evaluacion2 0 when none is chosen), by its type (Tipo_Marcador):
+-- 1 the value in the first evaluation, 2 the value in the second: Texto 'NULL' and the number in
+--   Numerico, which the report formats;
+-- 3 Msg1 when the value rose from the second evaluation to the first, Msg2 when it stayed, Msg3
+--   when it fell;
+-- 4 by the code's traffic light in the first evaluation: Msg1 good (4-5), Msg2 alert (2-3), Msg3
+--   deficient (0-1).
+-- Texto is '' (and Numerico NULL) when the values it needs are missing. Id_Institucion is not
+-- used: the evaluations name their institution.
+DROP PROCEDURE IF EXISTS SP_GENERA_MARCADORES $$
+CREATE PROCEDURE SP_GENERA_MARCADORES(IN p_Id_Evaluacion1 BIGINT, IN p_Id_Evaluacion2 BIGINT, IN p_Id_Institucion INT,
+  IN p_Id_Usuario INT, IN p_Id_Plantilla INT, IN p_Id_Pais INT)
+BEGIN
+  SELECT M.Id_Marcador,
+         CASE M.Id_Tipo_Marcador
+           WHEN 1 THEN IF(M.V1 IS NULL, '', 'NULL')
+           WHEN 2 THEN IF(M.V2 IS NULL, '', 'NULL')
+           WHEN 3 THEN CASE WHEN M.V1 IS NULL OR M.V2 IS NULL THEN '' WHEN M.V1 > M.V2 THEN M.Msg1
+                            WHEN M.V1 = M.V2 THEN M.Msg2 ELSE M.Msg3 END
+           WHEN 4 THEN CASE WHEN S.EstadoSemaforo >= 4 THEN M.Msg1 WHEN S.EstadoSemaforo >= 2 THEN M.Msg2
+                            WHEN S.EstadoSemaforo >= 0 THEN M.Msg3 ELSE '' END
+           ELSE '' END AS Texto,
+         CASE M.Id_Tipo_Marcador WHEN 1 THEN M.V1 WHEN 2 THEN M.V2 END AS Numerico
+    FROM (SELECT Id_Marcador, Id_Codigo, Id_Tipo_Marcador, Msg1, Msg2, Msg3,
+                 FN_INF_VALOR(p_Id_Evaluacion1, Id_Codigo) AS V1, FN_INF_VALOR(p_Id_Evaluacion2, Id_Codigo) AS V2
+            FROM Marcador
+           WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_Usuario = p_Id_Usuario) M
+    LEFT JOIN Detalle_Evaluacion_Indicador S ON S.Id_Evaluacion = p_Id_Evaluacion1 AND S.Id_Indicador = M.Id_Codigo
+   ORDER BY M.Id_Marcador;
+END $$
+
+-- ---------------------------------------------------------------- goals
+-- The automatic goals (Id_Tipo_Metas 2) of a year: each code of the template's statement scheme
+-- (Esquema) gets, for every month, its value in the institution's December evaluation of the
+-- year before. Earlier goal lines of that header are replaced; without such an evaluation
+-- nothing changes.
+DROP PROCEDURE IF EXISTS SP_GENERA_METASMONITORE0 $$
+CREATE PROCEDURE SP_GENERA_METASMONITORE0(IN p_Id_MetasMonitoreo INT)
+BEGIN
+  DECLARE v_Pais, v_Plantilla, v_Institucion, v_Anio INT;
+  DECLARE v_Evaluacion BIGINT;
+  SELECT Id_Pais, Id_Plantilla, Id_Institucion, `Año` INTO v_Pais, v_Plantilla, v_Institucion, v_Anio
+    FROM MetasMonitoreo WHERE Id_MetasMonitoreo = p_Id_MetasMonitoreo AND Id_Tipo_Metas = 2;
+  SET v_Evaluacion = (SELECT MAX(Id_Evaluacion) FROM Evaluacion
+                       WHERE Id_Pais = v_Pais AND Id_Plantilla = v_Plantilla AND Id_Institucion = v_Institucion
+                         AND YEAR(Fecha_Contable) = v_Anio - 1 AND MONTH(Fecha_Contable) = 12);
+  IF v_Evaluacion IS NOT NULL THEN
+    DELETE FROM Detalle_MetasMonitoreo WHERE Id_MetasMonitoreo = p_Id_MetasMonitoreo;
+    INSERT INTO Detalle_MetasMonitoreo (Id_MetasMonitoreo, Id_Cuenta, Enero, Febrero, Marzo, Abril, Mayo, Junio, Julio,
+      Agosto, Septiembre, Octubre, Noviembre, Diciembre)
+      SELECT p_Id_MetasMonitoreo, C.Id_Codigo, C.V, C.V, C.V, C.V, C.V, C.V, C.V, C.V, C.V, C.V, C.V, C.V
+        FROM (SELECT DISTINCT Id_Codigo, COALESCE(FN_INF_VALOR(v_Evaluacion, Id_Codigo), 0) AS V FROM Esquema
+               WHERE Id_Pais = v_Pais AND Id_Plantilla = v_Plantilla AND Id_Codigo <> '') C;
+  END IF;
+END $$
+
+-- The months (yyyymm, "Marzo 2024") of the institution's evaluations that fall in a year with
+-- goals, the latest first: the dates on which goals and results can be compared.
+DROP PROCEDURE IF EXISTS SP_LISTA_FECHA_METAS_INSTITUCION $$
+CREATE PROCEDURE SP_LISTA_FECHA_METAS_INSTITUCION(IN p_Id_Institucion INT, IN p_Id_Plantilla INT, IN p_Id_Pais INT)
+BEGIN
+  SELECT DISTINCT DATE_FORMAT(E.Fecha_Contable, '%Y%m') AS Fecha,
+         CONCAT(FN_INF_MES(MONTH(E.Fecha_Contable)), ' ', YEAR(E.Fecha_Contable)) AS Descripcion
+    FROM Evaluacion E
+   WHERE E.Id_Institucion = p_Id_Institucion AND E.Id_Plantilla = p_Id_Plantilla AND E.Id_Pais = p_Id_Pais
+     AND EXISTS (SELECT 1 FROM MetasMonitoreo M WHERE M.Id_Pais = E.Id_Pais AND M.Id_Plantilla = E.Id_Plantilla
+                  AND M.Id_Institucion = E.Id_Institucion AND M.`Año` = YEAR(E.Fecha_Contable))
+   ORDER BY Fecha DESC;
+END $$
+
+DROP PROCEDURE IF EXISTS SP_LISTA_FECHA_METAS_INDICADOR $$
+CREATE PROCEDURE SP_LISTA_FECHA_METAS_INDICADOR(IN p_Id_Institucion INT, IN p_Id_Plantilla INT, IN p_Id_Pais INT)
+BEGIN
+  SELECT DISTINCT DATE_FORMAT(E.Fecha_Contable, '%Y%m') AS Fecha,
+         CONCAT(FN_INF_MES(MONTH(E.Fecha_Contable)), ' ', YEAR(E.Fecha_Contable)) AS Descripcion
+    FROM Evaluacion E
+   WHERE E.Id_Institucion = p_Id_Institucion AND E.Id_Plantilla = p_Id_Plantilla AND E.Id_Pais = p_Id_Pais
+     AND EXISTS (SELECT 1 FROM MetasIndicador M WHERE M.Id_Pais = E.Id_Pais AND M.Id_Plantilla = E.Id_Plantilla
+                  AND M.Id_Institucion = E.Id_Institucion AND M.`Año` = YEAR(E.Fecha_Contable))
+   ORDER BY Fecha DESC;
+END $$
+
+-- Goal headers of the country's institutions that the user sees, the latest year first.
+DROP PROCEDURE IF EXISTS SP_LISTADO_METASMONITOREO $$
+CREATE PROCEDURE SP_LISTADO_METASMONITOREO(IN p_Id_Usuario INT, IN p_Id_Pais INT)
+BEGIN
+  SELECT M.Id_MetasMonitoreo, DATE_FORMAT(M.Fecha_Creacion, '%d-%m-%Y') AS Fecha_Creacion, M.`Año`, M.Id_Tipo_Metas,
+         M.Estado, M.Id_Plantilla, COALESCE(I.Descripcion, '') AS Descripcion
+    FROM MetasMonitoreo M
+    LEFT JOIN Institucion I ON I.Id_Pais = M.Id_Pais AND I.Id_Institucion = M.Id_Institucion
+   WHERE M.Id_Pais = p_Id_Pais AND FN_INF_VISIBLE(p_Id_Usuario, p_Id_Pais, M.Id_Institucion)
+   ORDER BY M.`Año` DESC, Descripcion, M.Id_MetasMonitoreo;
+END $$
+
+DROP PROCEDURE IF EXISTS SP_LISTADO_METASINDICADOR $$
+CREATE PROCEDURE SP_LISTADO_METASINDICADOR(IN p_Id_Usuario INT, IN p_Id_Pais INT)
+BEGIN
+  SELECT M.Id_MetasIndicador, DATE_FORMAT(M.Fecha_Creacion, '%d-%m-%Y') AS Fecha_Creacion, M.`Año`, M.Estado,
+         M.Id_Plantilla, COALESCE(I.Descripcion, '') AS Descripcion
+    FROM MetasIndicador M
+    LEFT JOIN Institucion I ON I.Id_Pais = M.Id_Pais AND I.Id_Institucion = M.Id_Institucion
+   WHERE M.Id_Pais = p_Id_Pais AND FN_INF_VISIBLE(p_Id_Usuario, p_Id_Pais, M.Id_Institucion)
+   ORDER BY M.`Año` DESC, Descripcion, M.Id_MetasIndicador;
+END $$
+
+-- The goal of each account (scheme code) for the month of Fecha, from the institution's goals
+-- of that year.
+DROP PROCEDURE IF EXISTS SP_LISTADO_DETALLE_METASMONITOREO $$
+CREATE PROCEDURE SP_LISTADO_DETALLE_METASMONITOREO(IN p_Fecha VARCHAR(40), IN p_Id_Institucion INT,
+  IN p_Id_Plantilla INT, IN p_Id_Pais INT)
+BEGIN
+  DECLARE v_Fecha DATETIME DEFAULT FN_MANT_FECHA(p_Fecha);
+  SELECT D.Id_Cuenta,
+         CASE MONTH(v_Fecha) WHEN 1 THEN D.Enero WHEN 2 THEN D.Febrero WHEN 3 THEN D.Marzo WHEN 4 THEN D.Abril
+           WHEN 5 THEN D.Mayo WHEN 6 THEN D.Junio WHEN 7 THEN D.Julio WHEN 8 THEN D.Agosto WHEN 9 THEN D.Septiembre
+           WHEN 10 THEN D.Octubre WHEN 11 THEN D.Noviembre ELSE D.Diciembre END AS Valor
+    FROM MetasMonitoreo M
+    JOIN Detalle_MetasMonitoreo D ON D.Id_MetasMonitoreo = M.Id_MetasMonitoreo
+   WHERE M.Id_Institucion = p_Id_Institucion AND M.Id_Plantilla = p_Id_Plantilla AND M.Id_Pais = p_Id_Pais
+     AND M.`Año` = YEAR(v_Fecha)
+   ORDER BY D.Id_Cuenta;
+END $$
+
+-- The same for indicator goals; the indicator code comes back in Id_Cuenta, as the caller reads it.
+DROP PROCEDURE IF EXISTS SP_LISTADO_DETALLE_METASINDICADOR $$
+CREATE PROCEDURE SP_LISTADO_DETALLE_METASINDICADOR(IN p_Fecha VARCHAR(40), IN p_Id_Institucion INT,
+  IN p_Id_Plantilla INT, IN p_Id_Pais INT)
+BEGIN
+  DECLARE v_Fecha DATETIME DEFAULT FN_MANT_FECHA(p_Fecha);
+  SELECT D.Id_Indicador AS Id_Cuenta,
+         CASE MONTH(v_Fecha) WHEN 1 THEN D.Enero WHEN 2 THEN D.Febrero WHEN 3 THEN D.Marzo WHEN 4 THEN D.Abril
+           WHEN 5 THEN D.Mayo WHEN 6 THEN D.Junio WHEN 7 THEN D.Julio WHEN 8 THEN D.Agosto WHEN 9 THEN D.Septiembre
+           WHEN 10 THEN D.Octubre WHEN 11 THEN D.Noviembre ELSE D.Diciembre END AS Valor
+    FROM MetasIndicador M
+    JOIN Detalle_MetasIndicador D ON D.Id_MetasIndicador = M.Id_MetasIndicador
+   WHERE M.Id_Institucion = p_Id_Institucion AND M.Id_Plantilla = p_Id_Plantilla AND M.Id_Pais = p_Id_Pais
+     AND M.`Año` = YEAR(v_Fecha)
+   ORDER BY D.Id_Indicador;
+END $$
+
+-- ---------------------------------------------------------------- expectations
+-- The template's accounts (that of the first evaluation given) with their values in up to four
+-- evaluations; an evaluation 0, or an account it lacks, gives 0. Tipo is the account type's name.
+DROP PROCEDURE IF EXISTS SP_LISTAR_CUENTAS_EXPECTATIVAS $$
+CREATE PROCEDURE SP_LISTAR_CUENTAS_EXPECTATIVAS(IN p_Id_Evaluacion1 BIGINT, IN p_Id_Evaluacion2 BIGINT,
+  IN p_Id_Evaluacion3 BIGINT, IN p_Id_Evaluacion4 BIGINT)
+BEGIN
+  DECLARE v_Evaluacion BIGINT DEFAULT COALESCE(NULLIF(p_Id_Evaluacion1, 0), NULLIF(p_Id_Evaluacion2, 0),
+    NULLIF(p_Id_Evaluacion3, 0), p_Id_Evaluacion4);
+  SELECT C.Id_Cuenta, C.Descripcion, COALESCE(T.Descripcion, '') AS Tipo,
+         COALESCE((SELECT Valor FROM Detalle_Evaluacion_Cuenta WHERE Id_Evaluacion = p_Id_Evaluacion1 AND Id_Cuenta = C.Id_Cuenta), 0) AS Valor1,
+         COALESCE((SELECT Valor FROM Detalle_Evaluacion_Cuenta WHERE Id_Evaluacion = p_Id_Evaluacion2 AND Id_Cuenta = C.Id_Cuenta), 0) AS Valor2,
+         COALESCE((SELECT Valor FROM Detalle_Evaluacion_Cuenta WHERE Id_Evaluacion = p_Id_Evaluacion3 AND Id_Cuenta = C.Id_Cuenta), 0) AS Valor3,
+         COALESCE((SELECT Valor FROM Detalle_Evaluacion_Cuenta WHERE Id_Evaluacion = p_Id_Evaluacion4 AND Id_Cuenta = C.Id_Cuenta), 0) AS Valor4
+    FROM Evaluacion E
+    JOIN Cuenta C ON C.Id_Pais = E.Id_Pais AND C.Id_Plantilla = E.Id_Plantilla
+    LEFT JOIN Tipo_Cuenta T ON T.Id_TipoCuenta = C.Tipo
+   WHERE E.Id_Evaluacion = v_Evaluacion
+   ORDER BY C.Tipo, REPLACE(C.Id_Cuenta, 'R', '');
+END $$
+
+-- The indicators of Indicadores ("code,code,"), in that order, with their values and traffic
+-- lights in up to four evaluations; an evaluation 0, or an indicator it lacks, gives 0, '' and
+-- -1 (no light).
+DROP PROCEDURE IF EXISTS SP_LISTAR_INDICADORES_EXPECTATIVAS $$
+CREATE PROCEDURE SP_LISTAR_INDICADORES_EXPECTATIVAS(IN p_Id_Evaluacion1 BIGINT, IN p_Id_Evaluacion2 BIGINT,
+  IN p_Id_Evaluacion3 BIGINT, IN p_Id_Evaluacion4 BIGINT, IN p_Indicadores TEXT)
+BEGIN
+  DECLARE v_Evaluacion BIGINT DEFAULT COALESCE(NULLIF(p_Id_Evaluacion1, 0), NULLIF(p_Id_Evaluacion2, 0),
+    NULLIF(p_Id_Evaluacion3, 0), p_Id_Evaluacion4);
+  DECLARE v_Lista TEXT DEFAULT REPLACE(p_Indicadores, ' ', '');
+  SELECT N.Id_Indicador, N.Descripcion,
+         COALESCE(D1.Valor, 0) AS Valor1, COALESCE(D2.Valor, 0) AS Valor2, COALESCE(D3.Valor, 0) AS Valor3,
+         COALESCE(D4.Valor, 0) AS Valor4,
+         COALESCE(D1.TextoSemaforo, '') AS TextoSemaforo1, COALESCE(D2.TextoSemaforo, '') AS TextoSemaforo2,
+         COALESCE(D3.TextoSemaforo, '') AS TextoSemaforo3, COALESCE(D4.TextoSemaforo, '') AS TextoSemaforo4,
+         COALESCE(D1.EstadoSemaforo, -1) AS EstadoSemaforo1, COALESCE(D2.EstadoSemaforo, -1) AS EstadoSemaforo2,
+         COALESCE(D3.EstadoSemaforo, -1) AS EstadoSemaforo3, COALESCE(D4.EstadoSemaforo, -1) AS EstadoSemaforo4
+    FROM Evaluacion E
+    JOIN Indicador N ON N.Id_Pais = E.Id_Pais AND N.Id_Plantilla = E.Id_Plantilla
+    LEFT JOIN Detalle_Evaluacion_Indicador D1 ON D1.Id_Evaluacion = p_Id_Evaluacion1 AND D1.Id_Indicador = N.Id_Indicador
+    LEFT JOIN Detalle_Evaluacion_Indicador D2 ON D2.Id_Evaluacion = p_Id_Evaluacion2 AND D2.Id_Indicador = N.Id_Indicador
+    LEFT JOIN Detalle_Evaluacion_Indicador D3 ON D3.Id_Evaluacion = p_Id_Evaluacion3 AND D3.Id_Indicador = N.Id_Indicador
+    LEFT JOIN Detalle_Evaluacion_Indicador D4 ON D4.Id_Evaluacion = p_Id_Evaluacion4 AND D4.Id_Indicador = N.Id_Indicador
+   WHERE E.Id_Evaluacion = v_Evaluacion AND FIND_IN_SET(N.Id_Indicador, v_Lista) > 0
+   ORDER BY FIND_IN_SET(N.Id_Indicador, v_Lista);
+END $$
+
+-- ---------------------------------------------------------------- user sessions
+-- Binds a user to one machine (name and network address). Another machine's session of the user
+-- refuses this one: that session's row comes back (any row makes the caller refuse the login).
+-- Otherwise Tipo_Validacion 1 (the login) opens or renews the session of this machine; other
+-- values only check. The session lives until it is unlocked (AdmSesionUsuario deletes the row)
+-- or SP_VALIDA_USUARIOS_ENLINEA ends it.
+DROP PROCEDURE IF EXISTS SP_VALIDA_SESION_USUARIO $$
+CREATE PROCEDURE SP_VALIDA_SESION_USUARIO(IN p_Id_Usuario INT, IN p_Id_Pais INT, IN p_NombreComputador VARCHAR(255),
+  IN p_Tipo_Validacion INT, IN p_Mac VARCHAR(100))
+BEGIN
+  IF EXISTS (SELECT 1 FROM Sesion_Usuario WHERE Id_Pais = p_Id_Pais AND Id_Usuario = p_Id_Usuario
+              AND (NombreComputador <> p_NombreComputador OR Mac <> p_Mac)) THEN
+    SELECT NombreComputador, Mac, DATE_FORMAT(Fecha, '%d-%m-%Y %H:%i:%s') AS Fecha
+      FROM Sesion_Usuario WHERE Id_Pais = p_Id_Pais AND Id_Usuario = p_Id_Usuario;
+  ELSEIF p_Tipo_Validacion = 1 THEN
+    INSERT INTO Sesion_Usuario (Id_Pais, Id_Usuario, NombreComputador, Mac, Fecha)
+      VALUES (p_Id_Pais, p_Id_Usuario, p_NombreComputador, p_Mac, NOW())
+      ON DUPLICATE KEY UPDATE Fecha = NOW();
+  END IF;
+END $$
+
+-- Ends the sessions that no longer live before the online users are listed. Connections reach
+-- the database through the SQL Server stand-in, so the server can't tell which machines are
+-- still connected under the SQL login (LoginSql); a session lives for the day it was opened.
+DROP PROCEDURE IF EXISTS SP_VALIDA_USUARIOS_ENLINEA $$
+CREATE PROCEDURE SP_VALIDA_USUARIOS_ENLINEA(IN p_LoginSql VARCHAR(128))
+BEGIN
+  DELETE FROM Sesion_Usuario WHERE Fecha < CURDATE();
+END $$
+
+DELIMITER ;

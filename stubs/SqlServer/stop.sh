@@ -1,0 +1,8 @@
+#!/usr/bin/env bash
+# Stops what start.sh started: the SQL Server stand-in (stubs/SqlServer) and MariaDB.
+data=${ALERTA_DB_DIR:-/tmp/alerta-mariadb}
+if [ -f "$data/sqlserver.pid" ]; then
+  kill "$(cat "$data/sqlserver.pid")" 2>/dev/null || true
+  rm -f "$data/sqlserver.pid"
+fi
+mysqladmin --socket="$data/mysqld.sock" -uroot shutdown >/dev/null 2>&1 || true
