@@ -148,10 +148,10 @@ Partial Public Class AdmIndicadores
 
         End Select
     End Sub
-    Private Sub BtSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtSalir.Click
         Me.Close()
     End Sub
-    Private Sub BtEditar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtEditar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtEditar.Click
         CmbOrdenBase.Enabled = True
         CmbOrdenDerivado.Enabled = True
 
@@ -184,7 +184,7 @@ Partial Public Class AdmIndicadores
         End If
 
     End Sub
-    Private Sub BtEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtEliminar.Click
         Dim Leyenda As String
         Leyenda = ""
         ' The level and type text boxes are compared with numbers, so they must hold numeric text.
@@ -327,7 +327,7 @@ Partial Public Class AdmIndicadores
     End Sub
 
 
-    Private Sub BtAgregarBase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtAgregarBase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtAgregarBase.Click
         ' Base indicators cannot be added under level 1 when Nivel1 is 2 or less.
         If objMember.Nivel = 1 And objMember.Nivel1 <= 2 Then
             MsgBox(BuscaIdioma(461, "No puede ingresar indicador base en este nivel"), MsgBoxStyle.Information, "Alerta Temprana ")
@@ -488,7 +488,7 @@ Partial Public Class AdmIndicadores
     End Sub
 
 
-    Private Sub BtAgregarDerivado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtAgregarDerivado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtAgregarDerivado.Click
 
         'Debo validar que no esté agregando un indicador derivado al Base
         If objMember.Tipo = 0 Then  'Base

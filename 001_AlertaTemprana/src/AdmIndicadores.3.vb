@@ -85,7 +85,7 @@ Partial Public Class AdmIndicadores
         GrillaTotales.set_TextMatrix(0, 5, Suma_Rojo)
         GrillaTotales.set_TextMatrix(0, 6, Suma_Meta)
     End Sub
-    Private Sub BtGrabarDerivado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtGrabarDerivado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtGrabarDerivado.Click
         ' Nothing is written unless validation passes. Generator weightings are then saved before
         ' the indicator itself.
         If Not Valida_Indicador_Derivado() Then
@@ -304,7 +304,7 @@ Partial Public Class AdmIndicadores
         End If
     End Sub
 
-    Private Sub _txtRangoID_1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub _txtRangoID_1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles _txtRangoID_1.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
         ' A returned 0 means the key is rejected, so it is marked handled and does not reach the
@@ -315,7 +315,7 @@ Partial Public Class AdmIndicadores
             eventArgs.Handled = True
         End If
     End Sub
-    Private Sub _txtRangoID_2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub _txtRangoID_2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles _txtRangoID_2.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
         KeyAscii = Valida_Numeros_Separador_Miles(KeyAscii, _txtRangoID_2.Text)
@@ -325,7 +325,7 @@ Partial Public Class AdmIndicadores
         End If
     End Sub
 
-    Private Sub BtGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtGrabar.Click
         ' Base indicators go through their own validation and save, separate from derived ones.
         If Not Valida_Indicador_Base() Then
             Exit Sub

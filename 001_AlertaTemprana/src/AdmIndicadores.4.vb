@@ -347,7 +347,7 @@ Partial Public Class AdmIndicadores
     ''' editor leaves GFormula empty, the current formula stays, so the field cannot be cleared
     ''' through the editor.
     ''' </summary>
-    Private Sub BtFormula_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtFormula_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtFormula.Click
         Globales.GFormula = Me.txtFormula.Text
         Globales.GDescripcionFormula = Me._txtIBase_1.Text
         AdmEditorFormula.ShowDialog()
@@ -360,7 +360,7 @@ Partial Public Class AdmIndicadores
     ''' Only digits 0 to 9 (codes 48 to 57) and backspace (8) pass. Setting keyAscii to 0 discards
     ''' the key, so signs, decimal separators and letters cannot be typed into the grid.
     ''' </summary>
-    Private Sub GrillaGenerador_KeyPressEvent(ByVal sender As Object, ByVal e As AxFPSpread._DSpreadEvents_KeyPressEvent)
+    Private Sub GrillaGenerador_KeyPressEvent(ByVal sender As Object, ByVal e As AxFPSpread._DSpreadEvents_KeyPressEvent) Handles GrillaGenerador.KeyPressEvent
         Dim KeyAscii As Short = e.keyAscii
         If Not ((KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii = 8) Then
             e.keyAscii = 0
@@ -370,7 +370,7 @@ Partial Public Class AdmIndicadores
     ''' <summary>
     ''' Totals are recomputed every time any cell is left, whether or not its value changed.
     ''' </summary>
-    Private Sub GrillaGenerador_LeaveCell(ByVal sender As Object, ByVal e As AxFPSpread._DSpreadEvents_LeaveCellEvent)
+    Private Sub GrillaGenerador_LeaveCell(ByVal sender As Object, ByVal e As AxFPSpread._DSpreadEvents_LeaveCellEvent) Handles GrillaGenerador.LeaveCell
         Llena_GrillaTotales()
     End Sub
 

@@ -50,35 +50,31 @@ Public Class FrmAbrirEvaluacion
         Dim Col As Collection
         Dim i As Integer
 
+        ' Every filter lists all with 0. Estado and VistoBueno take the state plus one: 1 open or
+        ' without approval, 2 closed or approved.
         CmbTipoEvaluacion.Items.Clear()
+        CmbTipoEvaluacion.Items.Add(BuscaIdioma(261, "Todas"))
+        VB6.SetItemData(CmbTipoEvaluacion, 0, 0)
         Col = ListarCN.Tipo_Evaluacion()
         For i = 1 To Col.Count
             Dim Tipo As Tipo_EvaluacionOBD = Col.Item(i)
             CmbTipoEvaluacion.Items.Add(Tipo.Descripción)
-            VB6.SetItemData(CmbTipoEvaluacion, i - 1, Tipo.Id_Tipo_Evaluacion)
+            VB6.SetItemData(CmbTipoEvaluacion, i, Tipo.Id_Tipo_Evaluacion)
         Next
         CmbTipoEvaluacion.SelectedIndex = 0
 
-        ' Estado and VistoBueno are 0 or 1; -1 lists both.
         CmbEstado.Items.Clear()
         CmbEstado.Items.Add(BuscaIdioma(261, "Todas"))
         CmbEstado.Items.Add(BuscaIdioma(0, "Abierta"))
-        CmbEstado.Items.Add(BuscaIdioma(309, "Bloqueada"))
-        VB6.SetItemData(CmbEstado, 0, -1)
-        VB6.SetItemData(CmbEstado, 1, 0)
-        VB6.SetItemData(CmbEstado, 2, 1)
+        CmbEstado.Items.Add(BuscaIdioma(0, "Cerrada"))
         CmbEstado.SelectedIndex = 0
 
         CmbVistoBueno.Items.Clear()
         CmbVistoBueno.Items.Add(BuscaIdioma(261, "Todas"))
         CmbVistoBueno.Items.Add(BuscaIdioma(0, "Sin Visto Bueno"))
         CmbVistoBueno.Items.Add(BuscaIdioma(0, "Con Visto Bueno"))
-        VB6.SetItemData(CmbVistoBueno, 0, -1)
-        VB6.SetItemData(CmbVistoBueno, 1, 0)
-        VB6.SetItemData(CmbVistoBueno, 2, 1)
         CmbVistoBueno.SelectedIndex = 0
 
-        ' Year, month, cooperative type and federation: 0 lists all.
         CmbAño.Items.Clear()
         CmbAño.Items.Add(BuscaIdioma(261, "Todas"))
         VB6.SetItemData(CmbAño, 0, 0)
@@ -142,9 +138,9 @@ Public Class FrmAbrirEvaluacion
         Sp_Evaluacion.SetText(8, 0, BuscaIdioma(0, "Visto Bueno"))
 
         Col_Evaluaciones = ListarCN.Lista_Evaluaciones(VB6.GetItemData(CmbTipoEvaluacion, CmbTipoEvaluacion.SelectedIndex), GId_Usuario, GId_Pais, _
-                                                        VB6.GetItemData(CmbEstado, CmbEstado.SelectedIndex), VB6.GetItemData(CmbAño, CmbAño.SelectedIndex), _
+                                                        CmbEstado.SelectedIndex, VB6.GetItemData(CmbAño, CmbAño.SelectedIndex), _
                                                         VB6.GetItemData(CmbMes, CmbMes.SelectedIndex), VB6.GetItemData(CmbTipoCooperativa, CmbTipoCooperativa.SelectedIndex), _
-                                                        VB6.GetItemData(CmbFederacion, CmbFederacion.SelectedIndex), VB6.GetItemData(CmbVistoBueno, CmbVistoBueno.SelectedIndex), 0, 0)
+                                                        VB6.GetItemData(CmbFederacion, CmbFederacion.SelectedIndex), CmbVistoBueno.SelectedIndex, 0, 0)
 
         ' Rows are cleared first, so a reload after a delete or a change leaves no stale row.
         Sp_Evaluacion.MaxRows = 0
@@ -153,7 +149,7 @@ Public Class FrmAbrirEvaluacion
             Sp_Evaluacion.MaxRows = i
             ' Column 1 holds the evaluation id that every button reads back.
             Sp_Evaluacion.SetText(1, i, CStr(Evaluacion.Id_Evaluacion))
-            Sp_Evaluacion.SetText(2, i, Evaluacion.Fecha)
+            Sp_Evaluacion.SetText(2, i, CDate(Evaluacion.Fecha).ToShortDateString())
             Sp_Evaluacion.SetText(3, i, Evaluacion.NombreInstitucion)
             Sp_Evaluacion.SetText(4, i, Evaluacion.Descripcion)
             Sp_Evaluacion.SetText(5, i, CStr(Evaluacion.Id_Plantilla))
@@ -230,7 +226,7 @@ Public Class FrmAbrirEvaluacion
 
     Private Sub BtAgregar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtAgregar.Click
         FrmAntecedentes.MdiParent = Menu_Principal
-        FrmAntecedentes.Show()
+        FrmAntecedentes.Nueva_Evaluacion()
     End Sub
 
     Private Sub BtEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtEliminar.Click

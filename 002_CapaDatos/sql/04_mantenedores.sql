@@ -15,6 +15,11 @@ CREATE FUNCTION FN_MANT_FECHA(p_Texto VARCHAR(40)) RETURNS DATETIME DETERMINISTI
 BEGIN
   DECLARE v VARCHAR(40) DEFAULT REPLACE(TRIM(IFNULL(p_Texto, '')), '/', '-');
   IF v = '' THEN RETURN '1900-01-01'; END IF;
+  -- A period as the evaluation lists show it, month name and year ("Diciembre 2025"): its last day.
+  IF v REGEXP '^[a-z]+ [0-9]{4}$' THEN
+    RETURN LAST_DAY(STR_TO_DATE(CONCAT(SUBSTRING_INDEX(v, ' ', -1), '-', FIELD(SUBSTRING_INDEX(v, ' ', 1), 'Enero', 'Febrero',
+      'Marzo', 'Abril', 'Mayo', 'Junio', 'Julio', 'Agosto', 'Septiembre', 'Octubre', 'Noviembre', 'Diciembre'), '-01'), '%Y-%m-%d'));
+  END IF;
   IF v REGEXP '^[0-9]{8}$' THEN RETURN STR_TO_DATE(v, '%Y%m%d'); END IF;
   IF v REGEXP '^[0-9]{6}$' THEN RETURN STR_TO_DATE(CONCAT(v, '01'), '%Y%m%d'); END IF;
   IF v REGEXP '^[0-9]{4}-' THEN

@@ -3,35 +3,17 @@
 -- Each procedure takes its IN parameters in the order its CapaDatos caller writes the arguments
 -- and returns the columns that caller reads, none of them NULL unless the caller allows it.
 -- Lists of ids or codes arrive as one text, each item followed by a comma ("120,121,").
+-- Helpers of 04_mantenedores.sql (FN_MANT_FECHA) and 05_evaluacion.sql (FN_EVAL_VALOR, FN_EVAL_MES,
+-- FN_EVAL_VISIBLE) are used here.
 SET NAMES utf8mb4;
 
--- Bookmark types, as SP_GENERA_MARCADORES reads them (see there).
+-- The kinds of data a bookmark shows (FrmMarcadores), under which AdmMarcadores groups them.
 INSERT IGNORE INTO Tipo_Marcador (Id_Tipo_Marcador, Descripcion) VALUES
-  (1, 'Valor'), (2, 'Valor de comparación'), (3, 'Variación'), (4, 'Semáforo');
+  (1, 'Indicador'), (2, 'Cuentas'), (3, 'Variables'), (4, 'Variable Temporal');
 
 DELIMITER $$
 
 -- ---------------------------------------------------------------- helpers
--- The value of a code in an evaluation: an indicator, account, variable, temporary variable or
--- stored extra variable of the evaluation, else the template's global variable at its month.
--- NULL when the evaluation holds no such code.
-DROP FUNCTION IF EXISTS FN_INF_VALOR $$
-CREATE FUNCTION FN_INF_VALOR(p_Id_Evaluacion BIGINT, p_Codigo VARCHAR(50)) RETURNS DOUBLE READS SQL DATA
-BEGIN
-  RETURN COALESCE(
-    (SELECT Valor FROM Detalle_Evaluacion_Indicador WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_Indicador = p_Codigo),
-    (SELECT Valor FROM Detalle_Evaluacion_Cuenta WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_Cuenta = p_Codigo),
-    (SELECT Valor FROM Detalle_Evaluacion_Variable WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_Variable = p_Codigo),
-    (SELECT Valor FROM Detalle_Evaluacion_VarTemp WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_VarTemp = p_Codigo),
-    (SELECT Valor FROM Detalle_Evaluacion_Variable_Extra
-      WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_Variable_Extra = p_Codigo),
-    (SELECT D.Valor FROM Evaluacion E
-       JOIN Detalle_Variable_Global D ON D.Id_Pais = E.Id_Pais AND D.Id_Plantilla = E.Id_Plantilla
-        AND D.Id_Variable_Global = p_Codigo AND YEAR(D.Fecha_Contable) = YEAR(E.Fecha_Contable)
-        AND MONTH(D.Fecha_Contable) = MONTH(E.Fecha_Contable)
-      WHERE E.Id_Evaluacion = p_Id_Evaluacion LIMIT 1));
-END $$
-
 -- The name of a code of a template (indicator, account, variable of any kind), '' when unknown.
 DROP FUNCTION IF EXISTS FN_INF_DESCRIPCION $$
 CREATE FUNCTION FN_INF_DESCRIPCION(p_Id_Pais INT, p_Id_Plantilla INT, p_Codigo VARCHAR(50)) RETURNS VARCHAR(255)
@@ -61,23 +43,21 @@ BEGIN
     '');
 END $$
 
-DROP FUNCTION IF EXISTS FN_INF_MES $$
-CREATE FUNCTION FN_INF_MES(p_Mes INT) RETURNS VARCHAR(20) DETERMINISTIC
-  RETURN COALESCE(ELT(p_Mes, 'Enero', 'Febrero', 'Marzo', 'Abril', 'Mayo', 'Junio', 'Julio', 'Agosto', 'Septiembre',
-    'Octubre', 'Noviembre', 'Diciembre'), '') $$
+-- The value of a code of the given kind (1 indicator, 2 account, 3 variable, 4 temporary variable;
+-- any other: whichever holds it) in an evaluation, NULL when it holds none.
+DROP FUNCTION IF EXISTS FN_INF_DATO $$
+CREATE FUNCTION FN_INF_DATO(p_Id_Evaluacion BIGINT, p_Tipo INT, p_Codigo VARCHAR(50)) RETURNS DOUBLE READS SQL DATA
+  RETURN CASE p_Tipo
+    WHEN 1 THEN (SELECT Valor FROM Detalle_Evaluacion_Indicador WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_Indicador = p_Codigo)
+    WHEN 2 THEN (SELECT Valor FROM Detalle_Evaluacion_Cuenta WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_Cuenta = p_Codigo)
+    WHEN 3 THEN (SELECT Valor FROM Detalle_Evaluacion_Variable WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_Variable = p_Codigo)
+    WHEN 4 THEN (SELECT Valor FROM Detalle_Evaluacion_VarTemp WHERE Id_Evaluacion = p_Id_Evaluacion AND Id_VarTemp = p_Codigo)
+    ELSE FN_EVAL_VALOR(p_Id_Evaluacion, p_Codigo) END $$
 
 -- A number as a cube file holds it: a dot for decimals, at most six of them, no trailing zeros.
 DROP FUNCTION IF EXISTS FN_INF_NUMERO $$
 CREATE FUNCTION FN_INF_NUMERO(p_Valor DOUBLE) RETURNS VARCHAR(60) DETERMINISTIC
   RETURN TRIM(TRAILING '.' FROM TRIM(TRAILING '0' FROM CAST(CAST(COALESCE(p_Valor, 0) AS DECIMAL(38, 6)) AS CHAR))) $$
-
--- Whether a user sees an institution: every one of the country unless Usuario.Restriccion is
--- set, else those of Restriccion_Usuario.
-DROP FUNCTION IF EXISTS FN_INF_VISIBLE $$
-CREATE FUNCTION FN_INF_VISIBLE(p_Id_Usuario INT, p_Id_Pais INT, p_Id_Institucion INT) RETURNS INT READS SQL DATA
-  RETURN COALESCE((SELECT Restriccion FROM Usuario WHERE Id_Usuario = p_Id_Usuario AND Id_Pais = p_Id_Pais), 0) = 0
-      OR EXISTS (SELECT 1 FROM Restriccion_Usuario
-                  WHERE Id_Pais = p_Id_Pais AND Id_Usuario = p_Id_Usuario AND Id_Institucion = p_Id_Institucion) $$
 
 -- ---------------------------------------------------------------- formulas
 -- The rating formulas of AdmInformeCalificacion are evaluated here, without building SQL from
@@ -218,7 +198,7 @@ BEGIN
 END $$
 
 -- ---------------------------------------------------------------- templates
--- Copies a template under a new Id_Plantilla ("Copia de ..." , not current): its accounts,
+-- Copies a template under a new Id_Plantilla ("Copia de ...", not current): its accounts,
 -- variables of every kind with the global variables' values, answers, indicators with their
 -- weights, rating weights, fund indicators, parameters, volatility, Z-score, statement scheme,
 -- indicator-goal scheme, cube with its lines, dynamic reports with their lines and bookmarks.
@@ -236,7 +216,7 @@ BEGIN
   IF EXISTS (SELECT 1 FROM Plantilla WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla) THEN
     INSERT INTO Plantilla (Id_Pais, Descripcion, Id_Tipo_Plantilla, Fecha_Creacion, Fecha_Modificacion, Creado_Usuario,
       Modificado_Usuario, Plantilla_Vigente, Id_Tipo_Cuadratura)
-      SELECT Id_Pais, LEFT(CONCAT('Copia de ', Descripcion), 255), Id_Tipo_Plantilla, NOW(), NOW(), p_Id_Usuario,
+      SELECT Id_Pais, '', Id_Tipo_Plantilla, NOW(), NOW(), p_Id_Usuario,
         p_Id_Usuario, 0, Id_Tipo_Cuadratura
       FROM Plantilla WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
     SET v_Nueva = LAST_INSERT_ID();
@@ -373,8 +353,10 @@ BEGIN
         WHERE Id_Informe_Dinamico = v_Viejo ORDER BY Id_Detalle_Informe_Dinamico;
     END LOOP;
     CLOSE c_Informes;
-    -- Last, so that the count the caller receives is that of the new template row.
-    UPDATE Plantilla SET Fecha_Modificacion = NOW() WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = v_Nueva;
+    -- The name last, so that the count the caller receives is that of the new template row.
+    UPDATE Plantilla N JOIN Plantilla O ON O.Id_Pais = N.Id_Pais AND O.Id_Plantilla = p_Id_Plantilla
+      SET N.Descripcion = LEFT(CONCAT('Copia de ', O.Descripcion), 255)
+      WHERE N.Id_Pais = p_Id_Pais AND N.Id_Plantilla = v_Nueva;
   END IF;
 END $$
 
@@ -407,15 +389,15 @@ BEGIN
            R.Id_Institucion, DATE_FORMAT(R.Fecha_Contable, '%d-%m-%Y'), R.V1, R.V2, R.V3, R.V4, R.V5,
            p_Ind1, p_Ind2, p_Ind3, p_Ind4, p_Ind5, p_Ord1, p_Ord2, p_Ord3, p_Ord4, p_Ord5
       FROM (SELECT E.Id_Institucion, I.Descripcion, E.Fecha_Contable,
-                   COALESCE(FN_INF_VALOR(E.Id_Evaluacion, p_Ind1), 0) AS V1, COALESCE(FN_INF_VALOR(E.Id_Evaluacion, p_Ind2), 0) AS V2,
-                   COALESCE(FN_INF_VALOR(E.Id_Evaluacion, p_Ind3), 0) AS V3, COALESCE(FN_INF_VALOR(E.Id_Evaluacion, p_Ind4), 0) AS V4,
-                   COALESCE(FN_INF_VALOR(E.Id_Evaluacion, p_Ind5), 0) AS V5
+                   COALESCE(FN_EVAL_VALOR(E.Id_Evaluacion, p_Ind1), 0) AS V1, COALESCE(FN_EVAL_VALOR(E.Id_Evaluacion, p_Ind2), 0) AS V2,
+                   COALESCE(FN_EVAL_VALOR(E.Id_Evaluacion, p_Ind3), 0) AS V3, COALESCE(FN_EVAL_VALOR(E.Id_Evaluacion, p_Ind4), 0) AS V4,
+                   COALESCE(FN_EVAL_VALOR(E.Id_Evaluacion, p_Ind5), 0) AS V5
               FROM Evaluacion E
               JOIN Institucion I ON I.Id_Pais = E.Id_Pais AND I.Id_Institucion = E.Id_Institucion
              WHERE E.Id_Pais = p_Id_Pais AND E.Id_Plantilla = p_Id_Plantilla
                AND YEAR(E.Fecha_Contable) = YEAR(v_Fecha) AND MONTH(E.Fecha_Contable) = MONTH(v_Fecha)
                AND (v_Lista = '' OR FIND_IN_SET(E.Id_Institucion, v_Lista) > 0)
-               AND FN_INF_VISIBLE(p_Id_Usuario, p_Id_Pais, E.Id_Institucion)
+               AND FN_EVAL_VISIBLE(p_Id_Usuario, p_Id_Pais, E.Id_Institucion)
                AND E.Id_Evaluacion = (SELECT MAX(X.Id_Evaluacion) FROM Evaluacion X
                                        WHERE X.Id_Pais = E.Id_Pais AND X.Id_Plantilla = E.Id_Plantilla
                                          AND X.Id_Institucion = E.Id_Institucion
@@ -448,7 +430,7 @@ BEGIN
         Descripcion, Valor, Orden)
         SELECT p_Id_Pais, p_Id_Usuario, E.Id_Evaluacion, E.Fecha_Contable, COALESCE(I.Descripcion, E.Descripcion),
                v_Codigo, FN_INF_DESCRIPCION(E.Id_Pais, E.Id_Plantilla, v_Codigo),
-               COALESCE(FN_INF_VALOR(E.Id_Evaluacion, v_Codigo), 0), v_I
+               COALESCE(FN_EVAL_VALOR(E.Id_Evaluacion, v_Codigo), 0), v_I
           FROM Evaluacion E
           LEFT JOIN Institucion I ON I.Id_Pais = E.Id_Pais AND I.Id_Institucion = E.Id_Institucion
          WHERE E.Id_Pais = p_Id_Pais AND FIND_IN_SET(E.Id_Evaluacion, v_Evaluaciones) > 0;
@@ -524,25 +506,27 @@ BEGIN
 END $$
 
 -- The evaluations of the template that the user sees, one line each: Fecha "Marzo 2014" (the
--- month shown in the list), Fecha_Contable dd-mm-yyyy, the institution. Fecha is a day of the
--- wanted month ("20140325") or "0" for every month; Id_Tipo_Cooperativa and Id_Federacion 0 for
--- all (a branch counts with its cooperative's type; a federation belongs to itself).
+-- month shown in the list), Fecha_Contable dd-mm-yyyy, the institution (a consolidation, which
+-- has none, by its description). Fecha is a day of the wanted month ("20140325") or "0" for every
+-- month; Id_Tipo_Cooperativa and Id_Federacion 0 for all (a branch counts with its cooperative's
+-- type; a federation belongs to itself).
 DROP PROCEDURE IF EXISTS SP_LISTADO_INFORME_DISTINTAS_INSTITUCIONES $$
 CREATE PROCEDURE SP_LISTADO_INFORME_DISTINTAS_INSTITUCIONES(IN p_Id_Usuario INT, IN p_Id_Plantilla INT, IN p_Id_Pais INT,
   IN p_Fecha VARCHAR(40), IN p_Id_Tipo_Cooperativa INT, IN p_Id_Federacion INT)
 BEGIN
   DECLARE v_Fecha DATETIME DEFAULT IF(TRIM(p_Fecha) IN ('', '0'), NULL, FN_MANT_FECHA(p_Fecha));
-  SELECT CONCAT(FN_INF_MES(MONTH(E.Fecha_Contable)), ' ', YEAR(E.Fecha_Contable)) AS Fecha,
-         DATE_FORMAT(E.Fecha_Contable, '%d-%m-%Y') AS Fecha_Contable, E.Id_Institucion, I.Descripcion, E.Id_Evaluacion
+  SELECT CONCAT(FN_EVAL_MES(MONTH(E.Fecha_Contable)), ' ', YEAR(E.Fecha_Contable)) AS Fecha,
+         DATE_FORMAT(E.Fecha_Contable, '%d-%m-%Y') AS Fecha_Contable, E.Id_Institucion,
+         COALESCE(I.Descripcion, E.Descripcion) AS Descripcion, E.Id_Evaluacion
     FROM Evaluacion E
-    JOIN Institucion I ON I.Id_Pais = E.Id_Pais AND I.Id_Institucion = E.Id_Institucion
+    LEFT JOIN Institucion I ON I.Id_Pais = E.Id_Pais AND I.Id_Institucion = E.Id_Institucion
     LEFT JOIN Institucion C ON C.Id_Pais = I.Id_Pais AND C.Id_Institucion = I.Id_Cooperativa AND I.Id_Tipo_Institucion = 3
    WHERE E.Id_Pais = p_Id_Pais AND E.Id_Plantilla = p_Id_Plantilla
      AND (v_Fecha IS NULL OR (YEAR(E.Fecha_Contable) = YEAR(v_Fecha) AND MONTH(E.Fecha_Contable) = MONTH(v_Fecha)))
      AND (p_Id_Tipo_Cooperativa = 0 OR COALESCE(C.Id_Tipo_Cooperativa, I.Id_Tipo_Cooperativa) = p_Id_Tipo_Cooperativa)
      AND (p_Id_Federacion = 0 OR I.Id_Federacion = p_Id_Federacion OR I.Id_Institucion = p_Id_Federacion)
-     AND FN_INF_VISIBLE(p_Id_Usuario, p_Id_Pais, E.Id_Institucion)
-   ORDER BY E.Fecha_Contable DESC, I.Descripcion, E.Id_Evaluacion;
+     AND FN_EVAL_VISIBLE(p_Id_Usuario, p_Id_Pais, E.Id_Institucion)
+   ORDER BY E.Fecha_Contable DESC, Descripcion, E.Id_Evaluacion;
 END $$
 
 -- ---------------------------------------------------------------- cube files
@@ -577,7 +561,7 @@ BEGIN
     Valor VARCHAR(60) NOT NULL);
   IF v_Id_Cubo IS NOT NULL AND v_Imf IS NOT NULL THEN
     INSERT INTO Tmp_Inf_Cubo (Orden, Texto, Acronimo, Valor)
-      SELECT Id_Detalle_Cubo, '', Acronimo, FN_INF_NUMERO(FN_INF_VALOR(p_Id_Evaluacion, Id_Codigo_Origen))
+      SELECT Id_Detalle_Cubo, '', Acronimo, FN_INF_NUMERO(FN_EVAL_VALOR(p_Id_Evaluacion, Id_Codigo_Origen))
         FROM Detalle_Cubo WHERE Id_Cubo = v_Id_Cubo;
     IF v_Separador <> '' THEN
       SET v_N = 1 + (CHAR_LENGTH(v_Cabecera) - CHAR_LENGTH(REPLACE(v_Cabecera, v_Separador, ''))) / CHAR_LENGTH(v_Separador);
@@ -598,61 +582,61 @@ BEGIN
 END $$
 
 -- ---------------------------------------------------------------- Word bookmarks
--- The value of each bookmark of the user on the template, from its code (Id_Codigo) in the two
--- evaluations (Evaluacion2 0 when none is chosen), by its type (Tipo_Marcador):
--- 1 the value in the first evaluation, 2 the value in the second: Texto 'NULL' and the number in
---   Numerico, which the report formats;
--- 3 Msg1 when the value rose from the second evaluation to the first, Msg2 when it stayed, Msg3
---   when it fell;
--- 4 by the code's traffic light in the first evaluation: Msg1 good (4-5), Msg2 alert (2-3), Msg3
---   deficient (0-1).
--- Texto is '' (and Numerico NULL) when the values it needs are missing. Id_Institucion is not
--- used: the evaluations name their institution.
+-- The text of each bookmark of the user on the template, from its code (Id_Codigo) in the two
+-- evaluations (Evaluacion2 0 when only one is chosen). The code is read as the data its kind
+-- names (Id_Tipo_Marcador: 1 indicator, 2 account, 3 variable, 4 temporary variable). A bookmark
+-- without messages shows the number: Texto 'NULL' and the value in the first evaluation in
+-- Numerico, which the report formats. With messages, Msg1 when the value rose from the second
+-- evaluation to the first, Msg2 when it stayed, Msg3 when it fell; with one evaluation, an
+-- indicator's traffic light picks them: Msg1 good (4-5), Msg2 alert (2-3), Msg3 deficient (0-1).
+-- Texto is '' when the values it needs are missing. Id_Institucion is not used: the
+-- evaluations name their institution.
 DROP PROCEDURE IF EXISTS SP_GENERA_MARCADORES $$
 CREATE PROCEDURE SP_GENERA_MARCADORES(IN p_Id_Evaluacion1 BIGINT, IN p_Id_Evaluacion2 BIGINT, IN p_Id_Institucion INT,
   IN p_Id_Usuario INT, IN p_Id_Plantilla INT, IN p_Id_Pais INT)
 BEGIN
   SELECT M.Id_Marcador,
-         CASE M.Id_Tipo_Marcador
-           WHEN 1 THEN IF(M.V1 IS NULL, '', 'NULL')
-           WHEN 2 THEN IF(M.V2 IS NULL, '', 'NULL')
-           WHEN 3 THEN CASE WHEN M.V1 IS NULL OR M.V2 IS NULL THEN '' WHEN M.V1 > M.V2 THEN M.Msg1
-                            WHEN M.V1 = M.V2 THEN M.Msg2 ELSE M.Msg3 END
-           WHEN 4 THEN CASE WHEN S.EstadoSemaforo >= 4 THEN M.Msg1 WHEN S.EstadoSemaforo >= 2 THEN M.Msg2
-                            WHEN S.EstadoSemaforo >= 0 THEN M.Msg3 ELSE '' END
-           ELSE '' END AS Texto,
-         CASE M.Id_Tipo_Marcador WHEN 1 THEN M.V1 WHEN 2 THEN M.V2 END AS Numerico
-    FROM (SELECT Id_Marcador, Id_Codigo, Id_Tipo_Marcador, Msg1, Msg2, Msg3,
-                 FN_INF_VALOR(p_Id_Evaluacion1, Id_Codigo) AS V1, FN_INF_VALOR(p_Id_Evaluacion2, Id_Codigo) AS V2
+         CASE WHEN CONCAT(M.Msg1, M.Msg2, M.Msg3) = '' THEN IF(M.V1 IS NULL, '', 'NULL')
+              WHEN M.V1 IS NOT NULL AND M.V2 IS NOT NULL THEN
+                CASE WHEN M.V1 > M.V2 THEN M.Msg1 WHEN M.V1 = M.V2 THEN M.Msg2 ELSE M.Msg3 END
+              WHEN M.Id_Tipo_Marcador = 1 AND M.Luz >= 0 AND p_Id_Evaluacion2 = 0 THEN
+                CASE WHEN M.Luz >= 4 THEN M.Msg1 WHEN M.Luz >= 2 THEN M.Msg2 ELSE M.Msg3 END
+              ELSE '' END AS Texto,
+         M.V1 AS Numerico
+    FROM (SELECT Id_Marcador, Id_Tipo_Marcador, Msg1, Msg2, Msg3,
+                 FN_INF_DATO(p_Id_Evaluacion1, Id_Tipo_Marcador, Id_Codigo) AS V1,
+                 FN_INF_DATO(p_Id_Evaluacion2, Id_Tipo_Marcador, Id_Codigo) AS V2,
+                 (SELECT EstadoSemaforo FROM Detalle_Evaluacion_Indicador
+                   WHERE Id_Evaluacion = p_Id_Evaluacion1 AND Id_Indicador = Id_Codigo) AS Luz
             FROM Marcador
            WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla AND Id_Usuario = p_Id_Usuario) M
-    LEFT JOIN Detalle_Evaluacion_Indicador S ON S.Id_Evaluacion = p_Id_Evaluacion1 AND S.Id_Indicador = M.Id_Codigo
    ORDER BY M.Id_Marcador;
 END $$
 
 -- ---------------------------------------------------------------- goals
--- The automatic goals (Id_Tipo_Metas 2) of a year: each code of the template's statement scheme
--- (Esquema) gets, for every month, its value in the institution's December evaluation of the
--- year before. Earlier goal lines of that header are replaced; without such an evaluation
--- nothing changes.
+-- The automatic goals (Id_Tipo_Metas 2) of a year, whose December the user typed: each goal line
+-- goes from its value in the institution's December evaluation of the year before to the
+-- December goal in twelve equal steps, January to November being the first eleven. Without that
+-- evaluation nothing changes. Only the update counts rows: the caller's count is that of the
+-- lines written.
 DROP PROCEDURE IF EXISTS SP_GENERA_METASMONITORE0 $$
 CREATE PROCEDURE SP_GENERA_METASMONITORE0(IN p_Id_MetasMonitoreo INT)
 BEGIN
-  DECLARE v_Pais, v_Plantilla, v_Institucion, v_Anio INT;
-  DECLARE v_Evaluacion BIGINT;
-  SELECT Id_Pais, Id_Plantilla, Id_Institucion, `Año` INTO v_Pais, v_Plantilla, v_Institucion, v_Anio
-    FROM MetasMonitoreo WHERE Id_MetasMonitoreo = p_Id_MetasMonitoreo AND Id_Tipo_Metas = 2;
-  SET v_Evaluacion = (SELECT MAX(Id_Evaluacion) FROM Evaluacion
-                       WHERE Id_Pais = v_Pais AND Id_Plantilla = v_Plantilla AND Id_Institucion = v_Institucion
-                         AND YEAR(Fecha_Contable) = v_Anio - 1 AND MONTH(Fecha_Contable) = 12);
-  IF v_Evaluacion IS NOT NULL THEN
-    DELETE FROM Detalle_MetasMonitoreo WHERE Id_MetasMonitoreo = p_Id_MetasMonitoreo;
-    INSERT INTO Detalle_MetasMonitoreo (Id_MetasMonitoreo, Id_Cuenta, Enero, Febrero, Marzo, Abril, Mayo, Junio, Julio,
-      Agosto, Septiembre, Octubre, Noviembre, Diciembre)
-      SELECT p_Id_MetasMonitoreo, C.Id_Codigo, C.V, C.V, C.V, C.V, C.V, C.V, C.V, C.V, C.V, C.V, C.V, C.V
-        FROM (SELECT DISTINCT Id_Codigo, COALESCE(FN_INF_VALOR(v_Evaluacion, Id_Codigo), 0) AS V FROM Esquema
-               WHERE Id_Pais = v_Pais AND Id_Plantilla = v_Plantilla AND Id_Codigo <> '') C;
-  END IF;
+  DECLARE v_Evaluacion BIGINT DEFAULT (
+    SELECT MAX(E.Id_Evaluacion) FROM MetasMonitoreo M
+      JOIN Evaluacion E ON E.Id_Pais = M.Id_Pais AND E.Id_Plantilla = M.Id_Plantilla AND E.Id_Institucion = M.Id_Institucion
+       AND YEAR(E.Fecha_Contable) = M.`Año` - 1 AND MONTH(E.Fecha_Contable) = 12
+     WHERE M.Id_MetasMonitoreo = p_Id_MetasMonitoreo AND M.Id_Tipo_Metas = 2);
+  UPDATE Detalle_MetasMonitoreo D
+    JOIN (SELECT Id_Cuenta, COALESCE(FN_EVAL_VALOR(v_Evaluacion, Id_Cuenta), 0) AS Base FROM Detalle_MetasMonitoreo
+           WHERE Id_MetasMonitoreo = p_Id_MetasMonitoreo) B ON B.Id_Cuenta = D.Id_Cuenta
+     SET D.Enero = B.Base + (D.Diciembre - B.Base) * 1 / 12, D.Febrero = B.Base + (D.Diciembre - B.Base) * 2 / 12,
+         D.Marzo = B.Base + (D.Diciembre - B.Base) * 3 / 12, D.Abril = B.Base + (D.Diciembre - B.Base) * 4 / 12,
+         D.Mayo = B.Base + (D.Diciembre - B.Base) * 5 / 12, D.Junio = B.Base + (D.Diciembre - B.Base) * 6 / 12,
+         D.Julio = B.Base + (D.Diciembre - B.Base) * 7 / 12, D.Agosto = B.Base + (D.Diciembre - B.Base) * 8 / 12,
+         D.Septiembre = B.Base + (D.Diciembre - B.Base) * 9 / 12, D.Octubre = B.Base + (D.Diciembre - B.Base) * 10 / 12,
+         D.Noviembre = B.Base + (D.Diciembre - B.Base) * 11 / 12
+   WHERE D.Id_MetasMonitoreo = p_Id_MetasMonitoreo AND v_Evaluacion IS NOT NULL;
 END $$
 
 -- The months (yyyymm, "Marzo 2024") of the institution's evaluations that fall in a year with
@@ -661,7 +645,7 @@ DROP PROCEDURE IF EXISTS SP_LISTA_FECHA_METAS_INSTITUCION $$
 CREATE PROCEDURE SP_LISTA_FECHA_METAS_INSTITUCION(IN p_Id_Institucion INT, IN p_Id_Plantilla INT, IN p_Id_Pais INT)
 BEGIN
   SELECT DISTINCT DATE_FORMAT(E.Fecha_Contable, '%Y%m') AS Fecha,
-         CONCAT(FN_INF_MES(MONTH(E.Fecha_Contable)), ' ', YEAR(E.Fecha_Contable)) AS Descripcion
+         CONCAT(FN_EVAL_MES(MONTH(E.Fecha_Contable)), ' ', YEAR(E.Fecha_Contable)) AS Descripcion
     FROM Evaluacion E
    WHERE E.Id_Institucion = p_Id_Institucion AND E.Id_Plantilla = p_Id_Plantilla AND E.Id_Pais = p_Id_Pais
      AND EXISTS (SELECT 1 FROM MetasMonitoreo M WHERE M.Id_Pais = E.Id_Pais AND M.Id_Plantilla = E.Id_Plantilla
@@ -673,7 +657,7 @@ DROP PROCEDURE IF EXISTS SP_LISTA_FECHA_METAS_INDICADOR $$
 CREATE PROCEDURE SP_LISTA_FECHA_METAS_INDICADOR(IN p_Id_Institucion INT, IN p_Id_Plantilla INT, IN p_Id_Pais INT)
 BEGIN
   SELECT DISTINCT DATE_FORMAT(E.Fecha_Contable, '%Y%m') AS Fecha,
-         CONCAT(FN_INF_MES(MONTH(E.Fecha_Contable)), ' ', YEAR(E.Fecha_Contable)) AS Descripcion
+         CONCAT(FN_EVAL_MES(MONTH(E.Fecha_Contable)), ' ', YEAR(E.Fecha_Contable)) AS Descripcion
     FROM Evaluacion E
    WHERE E.Id_Institucion = p_Id_Institucion AND E.Id_Plantilla = p_Id_Plantilla AND E.Id_Pais = p_Id_Pais
      AND EXISTS (SELECT 1 FROM MetasIndicador M WHERE M.Id_Pais = E.Id_Pais AND M.Id_Plantilla = E.Id_Plantilla
@@ -689,7 +673,7 @@ BEGIN
          M.Estado, M.Id_Plantilla, COALESCE(I.Descripcion, '') AS Descripcion
     FROM MetasMonitoreo M
     LEFT JOIN Institucion I ON I.Id_Pais = M.Id_Pais AND I.Id_Institucion = M.Id_Institucion
-   WHERE M.Id_Pais = p_Id_Pais AND FN_INF_VISIBLE(p_Id_Usuario, p_Id_Pais, M.Id_Institucion)
+   WHERE M.Id_Pais = p_Id_Pais AND FN_EVAL_VISIBLE(p_Id_Usuario, p_Id_Pais, M.Id_Institucion)
    ORDER BY M.`Año` DESC, Descripcion, M.Id_MetasMonitoreo;
 END $$
 
@@ -700,7 +684,7 @@ BEGIN
          M.Id_Plantilla, COALESCE(I.Descripcion, '') AS Descripcion
     FROM MetasIndicador M
     LEFT JOIN Institucion I ON I.Id_Pais = M.Id_Pais AND I.Id_Institucion = M.Id_Institucion
-   WHERE M.Id_Pais = p_Id_Pais AND FN_INF_VISIBLE(p_Id_Usuario, p_Id_Pais, M.Id_Institucion)
+   WHERE M.Id_Pais = p_Id_Pais AND FN_EVAL_VISIBLE(p_Id_Usuario, p_Id_Pais, M.Id_Institucion)
    ORDER BY M.`Año` DESC, Descripcion, M.Id_MetasIndicador;
 END $$
 

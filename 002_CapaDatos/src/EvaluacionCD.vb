@@ -404,6 +404,47 @@ Public Class EvaluacionCD
         Return Lista
     End Function
     ''' <summary>
+    ''' Stages the account values (Paso_Detalle_Evaluacion_CuentaOBD) and variables
+    ''' (Paso_Detalle_Evaluacion_VariableOBD) of the evaluation the user saves next, in place of
+    ''' the user's earlier staged rows; SP_GRABA_EVALUACION takes them.
+    ''' </summary>
+    Public Shared Function Graba_Paso_Detalle_Evaluacion(ByVal Id_Usuario As Integer, ByVal Cuentas As Collection, ByVal Variables As Collection) As Boolean
+        Dim conexion As New SqlConnection(StringConexion)
+        Dim comando As New SqlCommand
+        Try
+            conexion.Open()
+            comando.Connection = conexion
+            comando.Parameters.AddWithValue("@Id_Usuario", Id_Usuario)
+            comando.CommandText = "DELETE FROM Paso_Detalle_Evaluacion_Cuenta WHERE Id_Usuario=@Id_Usuario"
+            comando.ExecuteNonQuery()
+            comando.CommandText = "DELETE FROM Paso_Detalle_Evaluacion_Variable WHERE Id_Usuario=@Id_Usuario"
+            comando.ExecuteNonQuery()
+            comando.Parameters.AddWithValue("@Id_Evaluacion", 0L)
+            comando.Parameters.AddWithValue("@Codigo", "")
+            comando.Parameters.AddWithValue("@Valor", 0.0)
+            comando.CommandText = "INSERT INTO Paso_Detalle_Evaluacion_Cuenta (Id_Usuario,Id_Evaluacion,Id_Cuenta,Valor) VALUES (@Id_Usuario,@Id_Evaluacion,@Codigo,@Valor)"
+            For Each Cuenta As ObjetosBD.Paso_Detalle_Evaluacion_CuentaOBD In Cuentas
+                comando.Parameters("@Id_Evaluacion").Value = Cuenta.Id_Evaluacion
+                comando.Parameters("@Codigo").Value = Cuenta.Id_Cuenta
+                comando.Parameters("@Valor").Value = Cuenta.Valor
+                comando.ExecuteNonQuery()
+            Next
+            comando.CommandText = "INSERT INTO Paso_Detalle_Evaluacion_Variable (Id_Usuario,Id_Evaluacion,Id_Variable,Valor) VALUES (@Id_Usuario,@Id_Evaluacion,@Codigo,@Valor)"
+            For Each Variable As ObjetosBD.Paso_Detalle_Evaluacion_VariableOBD In Variables
+                comando.Parameters("@Id_Evaluacion").Value = Variable.Id_Evaluacion
+                comando.Parameters("@Codigo").Value = Variable.Id_Variable
+                comando.Parameters("@Valor").Value = Variable.Valor
+                comando.ExecuteNonQuery()
+            Next
+            Return True
+        Catch ex As Exception
+            MensajeError(conexion.State, comando.CommandText)
+            Throw ex
+        Finally
+            conexion.Close()
+        End Try
+    End Function
+    ''' <summary>
     ''' Loads the indices of an evaluation for one subtype. Columns Descrip1 to Descrip4 map to
     ''' Texto1 to Texto4, in that order.
     ''' </summary>

@@ -36,6 +36,14 @@ Public Class IndicadorCD
                 Indicador.Nivel2 = dr.Item("Nivel2")
                 Indicador.Nivel3 = dr.Item("Nivel3")
                 Indicador.Nivel4 = dr.Item("Nivel4")
+                Indicador.Comentario = dr.Item("Comentario")
+                Indicador.Pregunta = dr.Item("Pregunta")
+                Indicador.Rango1 = dr.Item("Rango1")
+                Indicador.Rango2 = dr.Item("Rango2")
+                ' The ranges: each column R0_ to R5_ goes to the property of its name.
+                For i As Integer = 0 To dr.FieldCount - 1
+                    If dr.GetName(i) Like "R#_*" Then CallByName(Indicador, dr.GetName(i), CallType.Let, dr.Item(i))
+                Next
                 lista_Indicadores.Add(Indicador)
             Loop
         Catch ex As Exception

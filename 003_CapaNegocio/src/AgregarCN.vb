@@ -37,6 +37,25 @@ Public Class AgregarCN
         Return CapaDatos.Esquema_MetasIndicadorCD.Mantenedor_Esquema_MetasIndicador(Id_Indicador, Id_Plantilla, Id_Pais, 1)
     End Function
 
+    ''' <summary>
+    ''' Saves an evaluation with the values staged by Paso_Detalle_Evaluacion. Returns the data
+    ''' layer's Collection, whose item 1 holds the evaluation's Id_Evaluacion.
+    ''' </summary>
+    Public Shared Function Evaluacion(ByVal Id_Usuario As Integer, ByVal Id_Institucion As Integer, ByVal Fecha_Evaluacion As String, ByVal Fecha_Contable As String, ByVal Descripcion As String, ByVal Observacion As String, ByVal TipoEval As Integer, ByVal Id_Plantilla As Integer, ByVal Id_Pais As Integer) As Collection
+        Return CapaDatos.EvaluacionCD.Graba_Evaluacion(Id_Usuario, Id_Institucion, Fecha_Evaluacion, Fecha_Contable, Descripcion, Observacion, TipoEval, Id_Plantilla, Id_Pais)
+    End Function
+
+    Public Shared Function Paso_Detalle_Evaluacion(ByVal Id_Usuario As Integer, ByVal Cuentas As Collection, ByVal Variables As Collection) As Boolean
+        Return CapaDatos.EvaluacionCD.Graba_Paso_Detalle_Evaluacion(Id_Usuario, Cuentas, Variables)
+    End Function
+
+    ''' <summary>
+    ''' Returns the data layer's Collection, which holds the new Id_Expectativa.
+    ''' </summary>
+    Public Shared Function Expectativas(ByVal Id_Expectativa As Integer, ByVal Descripcion As String, ByVal Comentario As String, ByVal Fecha_Creacion As String, ByVal Fecha_Espectativa As String, ByVal Fecha_Contable1 As String, ByVal Fecha_Contable2 As String, ByVal Fecha_Contable3 As String, ByVal Fecha_Contable4 As String, ByVal Id_Institucion As Integer, ByVal Id_Usuario As Integer, ByVal Id_Plantilla As Integer, ByVal Id_Pais As Integer) As Collection
+        Return CapaDatos.ExpectativasCD.Mantenedor_Expectativas(Id_Expectativa, Descripcion, Comentario, Fecha_Creacion, Fecha_Espectativa, Fecha_Contable1, Fecha_Contable2, Fecha_Contable3, Fecha_Contable4, Id_Institucion, Id_Usuario, Id_Plantilla, Id_Pais, 1)
+    End Function
+
     Public Shared Function Federacion(ByVal Codigo As Integer, ByVal Descripcion As String, ByVal Id_Pais As Integer, ByVal Bloqueo As Integer) As Boolean
         Return CapaDatos.FederacionCD.Mantenedor_Federacion(Codigo, Descripcion, Id_Pais, Bloqueo, 1)
     End Function
@@ -45,8 +64,24 @@ Public Class AgregarCN
         Return CapaDatos.Informe_DinamicoCD.Mantenedor_Informe_Dinamico(Id_Informe_Dinamico, Descripcion, Id_Plantilla, Id_Pais, Estado, 1)
     End Function
 
+    Public Shared Function Marcador(ByVal Id_Marcador As String, ByVal Descripcion As String, ByVal Msg1 As String, ByVal Msg2 As String, ByVal Msg3 As String, ByVal Id_Codigo As String, ByVal Id_Tipo_Marcador As Integer, ByVal Id_Usuario As Integer, ByVal Id_Plantilla As Integer, ByVal Id_Pais As Integer) As Boolean
+        Return CapaDatos.MarcadorCD.Mantenedor_Marcador(Id_Marcador, Descripcion, Msg1, Msg2, Msg3, Id_Codigo, Id_Tipo_Marcador, Id_Usuario, Id_Plantilla, Id_Pais, 1)
+    End Function
+
     Public Shared Function Mensaje(ByVal Id_Mensaje As Integer, ByVal Descripcion As String, ByVal Texto As String, ByVal Id_Tipo_Mensaje As Integer, ByVal Estado As Integer, ByVal Id_Pais As Integer, ByVal Seleccionador As String) As Boolean
         Return CapaDatos.MensajeCD.Mantenedor_Mensaje(Id_Mensaje, Descripcion, Texto, Id_Tipo_Mensaje, Estado, Id_Pais, Seleccionador, 1)
+    End Function
+
+    ''' <summary>
+    ''' MetasIndicador and MetasMonitoreo return the data layer's Collection, which holds the new
+    ''' goal's id.
+    ''' </summary>
+    Public Shared Function MetasIndicador(ByVal Id_MetasIndicador As Integer, ByVal Fecha_Creacion As String, ByVal Año As Integer, ByVal Id_Usuario As Integer, ByVal Id_Institucion As Integer, ByVal Estado As Integer, ByVal Id_Plantilla As Integer, ByVal Id_Pais As Integer) As Collection
+        Return CapaDatos.MetasIndicadorCD.Mantenedor_MetasIndicador(Id_MetasIndicador, Fecha_Creacion, Año, Id_Usuario, Id_Institucion, Estado, Id_Plantilla, Id_Pais, 1)
+    End Function
+
+    Public Shared Function MetasMonitoreo(ByVal Id_MetasMonitoreo As Integer, ByVal Fecha_Creacion As String, ByVal Año As Integer, ByVal Id_Usuario As Integer, ByVal Id_Institucion As Integer, ByVal Id_Tipo_Metas As Integer, ByVal Estado As Integer, ByVal Id_Plantilla As Integer, ByVal Id_Pais As Integer) As Collection
+        Return CapaDatos.MetasMonitoreoCD.Mantenedor_MetasMonitoreo(Id_MetasMonitoreo, Fecha_Creacion, Año, Id_Usuario, Id_Institucion, Id_Tipo_Metas, Estado, Id_Plantilla, Id_Pais, 1)
     End Function
 
     Public Shared Function Parametro(ByVal Id_Parametro As Integer, ByVal Descripcion As String, ByVal Valor As String, ByVal Id_Plantilla As Integer, ByVal Id_Pais As Integer) As Boolean

@@ -461,6 +461,10 @@ ByVal R5_Usar As Integer, _
         Return CapaDatos.Detalle_MetasMonitoreoCD.Mantenedor_Detalle_MetasMonitoreo(Id_MetasMonitoreo, Id_Cuenta, Enero, Febrero, Marzo, Abril, Mayo, Junio, Julio, Agosto, Septiembre, Octubre, Noviembre, Diciembre, 2)
     End Function
 
+    Public Shared Function Detalle_MetasIndicador(ByVal Id_MetasIndicador As Integer, ByVal Id_Indicador As String, ByVal Enero As Double, ByVal Febrero As Double, ByVal Marzo As Double, ByVal Abril As Double, ByVal Mayo As Double, ByVal Junio As Double, ByVal Julio As Double, ByVal Agosto As Double, ByVal Septiembre As Double, ByVal Octubre As Double, ByVal Noviembre As Double, ByVal Diciembre As Double) As Boolean
+        Return CapaDatos.Detalle_MetasIndicadorCD.Mantenedor_Detalle_MetasIndicador(Id_MetasIndicador, Id_Indicador, Enero, Febrero, Marzo, Abril, Mayo, Junio, Julio, Agosto, Septiembre, Octubre, Noviembre, Diciembre, 2)
+    End Function
+
     Public Shared Function Esquema(ByVal Id_Esquema As Integer, ByVal Descripcion As String, ByVal Id_Codigo As String, ByVal Id_Tipo_Esquema As Integer, ByVal Suma As Integer, ByVal Orden As Integer, ByVal Id_Plantilla As Integer, ByVal Id_Pais As Integer) As Boolean
         Return CapaDatos.EsquemaCD.Mantenedor_Esquema(Id_Esquema, Descripcion, Id_Codigo, Id_Tipo_Esquema, Suma, Orden, Id_Plantilla, Id_Pais, 2)
     End Function

@@ -159,7 +159,7 @@ Public Class SqlRewriter
         Dim Current As New List(Of Node)
         For Each N In Root
             Dim Starts As Boolean = False
-            Dim First = FirstWord(Current)
+            Dim First = FirstNode(Current)
             If First IsNot Nothing AndAlso N.Type = Kind.Word Then
                 Dim Before = Current(PreviousSignificant(Current, Current.Count))
                 If N.Is_("INSERT", "EXEC", "EXECUTE") Then
@@ -172,13 +172,13 @@ Public Class SqlRewriter
                 End If
             End If
             If N.Is_(";") OrElse Starts Then
-                If FirstWord(Current) IsNot Nothing OrElse Current.Exists(Function(x) x.Type <> Kind.Space) Then Result.Add(Current)
+                If FirstNode(Current) IsNot Nothing Then Result.Add(Current)
                 Current = New List(Of Node)
                 If N.Is_(";") Then Continue For
             End If
             Current.Add(N)
         Next
-        If Current.Exists(Function(x) x.Type <> Kind.Space) Then Result.Add(Current)
+        If FirstNode(Current) IsNot Nothing Then Result.Add(Current)
         Return Result
     End Function
 
@@ -373,7 +373,7 @@ Public Class SqlRewriter
         Return -1
     End Function
 
-    Private Shared Function FirstWord(ByVal L As List(Of Node)) As Node
+    Private Shared Function FirstNode(ByVal L As List(Of Node)) As Node
         Dim F = NextSignificant(L, -1)
         Return If(F >= 0, L(F), Nothing)
     End Function

@@ -34,7 +34,7 @@ Public Class TdsSession
                         If Not Login(Message) Then Exit Do
                         Continue Do
                     Case &H1, &H3                       ' SQL batch, RPC
-                        If (Status And &H8) <> 0 Then ResetSession(W)
+                        If (Status And &H18) <> 0 Then ResetSession(W)
                         Try
                             Dim Params As New List(Of KeyValuePair(Of String, Object))
                             Dim Text = If(Type = &H1, BatchText(Message), RpcText(Message, Params))
