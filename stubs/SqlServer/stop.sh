@@ -1,5 +1,6 @@
 #!/usr/bin/env bash
-# Stops what start.sh started: the SQL Server stand-in (stubs/SqlServer) and MariaDB.
+# Part of the stand-in for Microsoft SQL Server: stops what start.sh started, the stand-in
+# (stubs/SqlServer) and MariaDB.
 data=${ALERTA_DB_DIR:-/tmp/alerta-mariadb}
 if [ -f "$data/sqlserver.pid" ]; then
   kill "$(cat "$data/sqlserver.pid")" 2>/dev/null || true
