@@ -27,7 +27,7 @@ Public Class SqlRewriter
             Me.Text = Text
         End Sub
 
-        Public Function Is_(ByVal ParamArray Words() As String) As Boolean
+        Public Function Matches(ByVal ParamArray Words() As String) As Boolean
             If Type = Kind.Sign Then Return Array.IndexOf(Words, Text) >= 0
             Return Type = Kind.Word AndAlso Array.IndexOf(Words, Text.ToUpperInvariant()) >= 0
         End Function
@@ -142,10 +142,10 @@ Public Class SqlRewriter
         While i < Tokens.Count
             Dim T = Tokens(i)
             i += 1
-            If Closer IsNot Nothing AndAlso T.Is_(Closer) Then Return Result
-            If T.Is_("(") Then
+            If Closer IsNot Nothing AndAlso T.Matches(Closer) Then Return Result
+            If T.Matches("(") Then
                 T = New Node(Kind.Group, "") With {.Children = Nest(Tokens, i, ")")}
-            ElseIf T.Is_("CASE") Then
+            ElseIf T.Matches("CASE") Then
                 T = New Node(Kind.CaseBlock, "") With {.Children = Nest(Tokens, i, "END")}
             End If
             Result.Add(T)
@@ -162,19 +162,19 @@ Public Class SqlRewriter
             Dim First = FirstNode(Current)
             If First IsNot Nothing AndAlso N.Type = Kind.Word Then
                 Dim Before = Current(PreviousSignificant(Current, Current.Count))
-                If N.Is_("INSERT", "EXEC", "EXECUTE") Then
+                If N.Matches("INSERT", "EXEC", "EXECUTE") Then
                     Starts = True
-                ElseIf N.Is_("DELETE", "UPDATE") Then
-                    Starts = Not Before.Is_("ON", "FOR", "KEY")
-                ElseIf N.Is_("SELECT") Then
-                    Starts = Not Before.Is_("UNION", "ALL", "EXCEPT", "INTERSECT", "MINUS") AndAlso
-                             (First.Is_("SELECT", "UPDATE", "DELETE") OrElse (First.Is_("INSERT") AndAlso Current.Exists(Function(x) x.Is_("VALUES"))))
+                ElseIf N.Matches("DELETE", "UPDATE") Then
+                    Starts = Not Before.Matches("ON", "FOR", "KEY")
+                ElseIf N.Matches("SELECT") Then
+                    Starts = Not Before.Matches("UNION", "ALL", "EXCEPT", "INTERSECT", "MINUS") AndAlso
+                             (First.Matches("SELECT", "UPDATE", "DELETE") OrElse (First.Matches("INSERT") AndAlso Current.Exists(Function(x) x.Matches("VALUES"))))
                 End If
             End If
-            If N.Is_(";") OrElse Starts Then
+            If N.Matches(";") OrElse Starts Then
                 If FirstNode(Current) IsNot Nothing Then Result.Add(Current)
                 Current = New List(Of Node)
-                If N.Is_(";") Then Continue For
+                If N.Matches(";") Then Continue For
             End If
             Current.Add(N)
         Next
@@ -186,22 +186,22 @@ Public Class SqlRewriter
         RewriteExpressions(St)
         Dim F = NextSignificant(St, -1)
         Dim Head = St(F)
-        If Head.Is_("EXEC", "EXECUTE") Then Return ProcedureCall(St, NextSignificant(St, F))
-        If FirstInBatch AndAlso (Head.Type = Kind.Word OrElse Head.Type = Kind.Quoted) AndAlso Not Head.Is_(StatementWords) Then
+        If Head.Matches("EXEC", "EXECUTE") Then Return ProcedureCall(St, NextSignificant(St, F))
+        If FirstInBatch AndAlso (Head.Type = Kind.Word OrElse Head.Type = Kind.Quoted) AndAlso Not Head.Matches(StatementWords) Then
             Return ProcedureCall(St, F)
         End If
-        If Head.Is_("SET") Then
+        If Head.Matches("SET") Then
             Dim Name = NextSignificant(St, F)
             Dim After = If(Name < 0, -1, NextSignificant(St, Name))
-            If After >= 0 AndAlso St(Name).Type = Kind.Word AndAlso Not St(Name).Is_(MariaDbSetWords) AndAlso Not St(After).Is_("=", ":=") Then Return Nothing
+            If After >= 0 AndAlso St(Name).Type = Kind.Word AndAlso Not St(Name).Matches(MariaDbSetWords) AndAlso Not St(After).Matches("=", ":=") Then Return Nothing
         End If
-        If Head.Is_("DELETE") Then
+        If Head.Matches("DELETE") Then
             Dim Target = NextSignificant(St, F)
-            If Target >= 0 AndAlso Not St(Target).Is_("FROM") AndAlso Not St.Exists(Function(x) x.Is_("FROM")) Then
+            If Target >= 0 AndAlso Not St(Target).Matches("FROM") AndAlso Not St.Exists(Function(x) x.Matches("FROM")) Then
                 St.Insert(F + 1, New Node(Kind.Word, " FROM"))
             End If
         End If
-        If Head.Is_("UPDATE") Then Return UpdateFrom(St, F)
+        If Head.Matches("UPDATE") Then Return UpdateFrom(St, F)
         Return JoinNodes(St)
     End Function
 
@@ -210,7 +210,7 @@ Public Class SqlRewriter
         If NameAt < 0 Then Return JoinNodes(St)
         Dim Name = St(NameAt).Text
         Dim i = NameAt + 1
-        While i + 1 < St.Count AndAlso St(i).Is_(".") AndAlso (St(i + 1).Type = Kind.Word OrElse St(i + 1).Type = Kind.Quoted)
+        While i + 1 < St.Count AndAlso St(i).Matches(".") AndAlso (St(i + 1).Type = Kind.Word OrElse St(i + 1).Type = Kind.Quoted)
             Name &= "." & St(i + 1).Text
             i += 2
         End While
@@ -220,10 +220,10 @@ Public Class SqlRewriter
     ' UPDATE T SET c=P.c FROM P WHERE ...  becomes  UPDATE T, P SET T.c=P.c WHERE ...; when the
     ' FROM list names T itself (or T is an alias there), the FROM list is the table list.
     Private Shared Function UpdateFrom(ByVal St As List(Of Node), ByVal F As Integer) As String
-        Dim SetAt = St.FindIndex(F, Function(x) x.Is_("SET"))
-        Dim FromAt = If(SetAt < 0, -1, St.FindIndex(SetAt, Function(x) x.Is_("FROM")))
+        Dim SetAt = St.FindIndex(F, Function(x) x.Matches("SET"))
+        Dim FromAt = If(SetAt < 0, -1, St.FindIndex(SetAt, Function(x) x.Matches("FROM")))
         If FromAt < 0 Then Return JoinNodes(St)
-        Dim WhereAt = St.FindIndex(FromAt, Function(x) x.Is_("WHERE"))
+        Dim WhereAt = St.FindIndex(FromAt, Function(x) x.Matches("WHERE"))
         If WhereAt < 0 Then WhereAt = St.Count
         Dim Target = JoinNodes(St.GetRange(F + 1, SetAt - F - 1)).Trim()
         Dim Sets As New List(Of String)
@@ -231,7 +231,7 @@ Public Class SqlRewriter
             Dim A = NextSignificant(Item, -1)
             Dim B = If(A < 0, -1, NextSignificant(Item, A))
             Dim Text = JoinNodes(Item).Trim()
-            If B >= 0 AndAlso Item(B).Is_("=") AndAlso (Item(A).Type = Kind.Word OrElse Item(A).Type = Kind.Quoted) Then Text = Target & "." & Text
+            If B >= 0 AndAlso Item(B).Matches("=") AndAlso (Item(A).Type = Kind.Word OrElse Item(A).Type = Kind.Quoted) Then Text = Target & "." & Text
             Sets.Add(Text)
         Next
         Dim FromList = St.GetRange(FromAt + 1, WhereAt - FromAt - 1)
@@ -239,7 +239,7 @@ Public Class SqlRewriter
         For k = 0 To FromList.Count - 1
             Dim Nx = NextSignificant(FromList, k)
             If (FromList(k).Type = Kind.Word OrElse FromList(k).Type = Kind.Quoted) AndAlso String.Equals(FromList(k).Text, Target, StringComparison.OrdinalIgnoreCase) AndAlso
-               (Nx < 0 OrElse Not FromList(Nx).Is_(".")) Then NamesTarget = True
+               (Nx < 0 OrElse Not FromList(Nx).Matches(".")) Then NamesTarget = True
         Next
         Dim Tables = JoinNodes(FromList).Trim()
         If Not NamesTarget Then Tables = Target & ", " & Tables
@@ -264,11 +264,11 @@ Public Class SqlRewriter
             Dim G = NextSignificant(L, i)
             If G < 0 OrElse L(G).Type <> Kind.Group Then Continue For
             Dim Args = SplitOn(L(G).Children, ",")
-            If L(i).Is_("ISNULL") AndAlso Args.Count = 2 Then
+            If L(i).Matches("ISNULL") AndAlso Args.Count = 2 Then
                 L(i).Text = "IFNULL"
-            ElseIf L(i).Is_("GETDATE") AndAlso NextSignificant(L(G).Children, -1) < 0 Then
+            ElseIf L(i).Matches("GETDATE") AndAlso NextSignificant(L(G).Children, -1) < 0 Then
                 L(i).Text = "NOW"
-            ElseIf L(i).Is_("CONVERT") AndAlso Args.Count >= 2 Then
+            ElseIf L(i).Matches("CONVERT") AndAlso Args.Count >= 2 Then
                 Dim Cast = ConvertToCast(Args)
                 If Cast Is Nothing Then Continue For
                 L.RemoveRange(i, G - i + 1)
@@ -282,7 +282,7 @@ Public Class SqlRewriter
         If T.Count = 0 OrElse T(0).Type <> Kind.Word Then Return Nothing
         Dim Size = If(T.Count > 1 AndAlso T(1).Type = Kind.Group, JoinNodes(T(1).Children).Trim(), Nothing)
         Dim Value = JoinNodes(Args(1)).Trim()
-        If T(0).Is_("VARCHAR", "NVARCHAR", "CHAR", "NCHAR") Then
+        If T(0).Matches("VARCHAR", "NVARCHAR", "CHAR", "NCHAR") Then
             If Args.Count = 3 Then
                 Dim Pattern As String = Nothing
                 If Not DateStyles.TryGetValue(JoinNodes(Args(2)).Trim(), Pattern) Then Return Nothing
@@ -290,7 +290,7 @@ Public Class SqlRewriter
             End If
             If Size Is Nothing Then Size = "30"
             Return New Node(Kind.Done, "CAST(" & Value & " AS CHAR" & If(Size.ToUpperInvariant() = "MAX", "", "(" & Size & ")") & ")") With {.IsString = True}
-        ElseIf T(0).Is_("NUMERIC", "DECIMAL") AndAlso Args.Count = 2 Then
+        ElseIf T(0).Matches("NUMERIC", "DECIMAL") AndAlso Args.Count = 2 Then
             Return New Node(Kind.Done, "CAST(" & Value & " AS DECIMAL(" & If(Size, "18,0") & "))")
         End If
         Return Nothing
@@ -300,7 +300,7 @@ Public Class SqlRewriter
     Private Shared Sub Concatenations(ByVal L As List(Of Node))
         Dim SegmentEnd = L.Count
         For i = L.Count To 0 Step -1
-            If i > 0 AndAlso Not L(i - 1).Is_(Boundaries) Then Continue For
+            If i > 0 AndAlso Not L(i - 1).Matches(Boundaries) Then Continue For
             ' L(i .. SegmentEnd-1) holds no boundary.
             Dim Parts = SplitOn(L.GetRange(i, SegmentEnd - i), "+")
             If Parts.Count > 1 AndAlso Parts.TrueForAll(Function(p) NextSignificant(p, -1) >= 0) AndAlso Parts.Exists(AddressOf IsKnownString) Then
@@ -324,16 +324,16 @@ Public Class SqlRewriter
     ' SELECT alias=expr, ...  ->  SELECT expr AS alias, ...
     Private Shared Sub SelectAliases(ByVal L As List(Of Node))
         For s = L.Count - 1 To 0 Step -1
-            If Not L(s).Is_("SELECT") Then Continue For
+            If Not L(s).Matches("SELECT") Then Continue For
             Dim Items As New List(Of Integer())
             Dim Start = NextSignificant(L, s)
-            If Start >= 0 AndAlso L(Start).Is_("DISTINCT", "ALL") Then Start += 1
+            If Start >= 0 AndAlso L(Start).Matches("DISTINCT", "ALL") Then Start += 1
             If Start < 0 Then Continue For
             Dim k = Start
             While k <= L.Count
-                If k = L.Count OrElse L(k).Is_(",") OrElse L(k).Is_(SelectListEnd) Then
+                If k = L.Count OrElse L(k).Matches(",") OrElse L(k).Matches(SelectListEnd) Then
                     Items.Add({Start, k})
-                    If k = L.Count OrElse Not L(k).Is_(",") Then Exit While
+                    If k = L.Count OrElse Not L(k).Matches(",") Then Exit While
                     Start = k + 1
                 End If
                 k += 1
@@ -342,10 +342,10 @@ Public Class SqlRewriter
                 Dim A = NextSignificant(L, Items(n)(0) - 1)
                 If A < 0 OrElse A >= Items(n)(1) OrElse (L(A).Type <> Kind.Word AndAlso L(A).Type <> Kind.Quoted) Then Continue For
                 Dim B = NextSignificant(L, A)
-                If B < 0 OrElse B >= Items(n)(1) OrElse Not L(B).Is_("=") Then Continue For
-                Dim Alias_ = L(A)
+                If B < 0 OrElse B >= Items(n)(1) OrElse Not L(B).Matches("=") Then Continue For
+                Dim AliasName = L(A)
                 Dim Last = PreviousSignificant(L, Items(n)(1))
-                L.Insert(Last + 1, New Node(Kind.Word, " AS " & Alias_.Text))
+                L.Insert(Last + 1, New Node(Kind.Word, " AS " & AliasName.Text))
                 L.RemoveRange(A, B - A + 1)
             Next
         Next
@@ -354,7 +354,7 @@ Public Class SqlRewriter
     Private Shared Function SplitOn(ByVal L As List(Of Node), ByVal Separator As String) As List(Of List(Of Node))
         Dim Result As New List(Of List(Of Node)) From {New List(Of Node)}
         For Each N In L
-            If N.Is_(Separator) Then Result.Add(New List(Of Node)) Else Result(Result.Count - 1).Add(N)
+            If N.Matches(Separator) Then Result.Add(New List(Of Node)) Else Result(Result.Count - 1).Add(N)
         Next
         Return Result
     End Function
