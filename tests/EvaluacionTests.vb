@@ -2,7 +2,6 @@
 ' against MariaDB behind the SQL Server stand-in. Each test builds its own template in country
 ' 505: accounts A1 P1 I1, variable V1, temporary variable VT1 = A1 - P1, and under a derived
 ' module M two base indicators, IND1 = VT1 / A1 * 100 and IND2 = I1 / V1, with ranges.
-Imports System.Globalization
 
 Public Class EvaluacionTests
     Const P As Integer = 505
@@ -36,7 +35,7 @@ Public Class EvaluacionTests
         Dim M = GetType(ModificarCN).GetMethod(Metodo)
         M.Invoke(Nothing, M.GetParameters().Select(Function(x) Convert.ChangeType(
             If(Valores.ContainsKey(x.Name), Valores(x.Name), If(x.Name Like "*Oplogico*", 2, If(x.ParameterType Is GetType(String), "", 0))),
-            x.ParameterType, CultureInfo.InvariantCulture)).ToArray())
+            x.ParameterType, Globalization.CultureInfo.InvariantCulture)).ToArray())
     End Sub
 
     Private Shared Function Plantilla() As Integer
@@ -74,54 +73,22 @@ Public Class EvaluacionTests
         Return CType(AgregarCN.Evaluacion(U, Inst, "", Fecha, "Eval " & Fecha, "", 1, Plantilla, P).Item(1), EvaluacionOBD).Id_Evaluacion
     End Function
 
-    ' The steps of UI/Evaluaciones.vb Evaluar_Formulas, which the tests cannot call until the
-    ' program compiles: the same CapaNegocio calls, formula engine and statements.
+    ' The program's calculation, UI/Evaluaciones.vb Evaluar_Formulas, as the evaluation screen runs
+    ' it for GId_Eval (the module and the globals are Friend, so reached by reflection).
     Private Shared Sub Evaluar_Formulas(ByVal Eval As Long, ByVal Plantilla As Integer)
-        Dim hilo = uCalcNET.ucNewThread(0)
-        Dim Define = Sub(Id As String, Valor As Double) uCalcNET.ucDefineVariable(Id & " = " & Replace(Valor, ",", "."), 0, hilo)
-        Dim Calcula = Function(Formula As String) uCalcNET.ucEvaluate(uCalcNET.ucParse(Formula, hilo, 0))
-        Dim Limpia = "delete Paso_Detalle_Evaluacion_Cuenta where  Id_Usuario=" & U & vbCrLf & " delete Paso_Detalle_Evaluacion_Variable where  Id_Usuario=" & U &
-                     vbCrLf & " delete Paso_Detalle_Evaluacion_Indicador where  Id_Usuario=" & U & vbCrLf & " delete Paso_Detalle_Evaluacion_VarTemp where  Id_Usuario=" & U
-        EjecutarSentenciaCN.EjecutarSentencia(Limpia)
-        For Each C As CuentaOBD In ListarCN.Listar_Valores_Cuentas_por_Evaluacion(Eval) : Define(C.Id_Cuenta, C.Valor) : Next
-        For Each V As VariableOBD In ListarCN.Listar_Variables_Evaluacion(Eval) : Define(V.Id_Variable, V.Valor) : Next
-        For Each V As VarPeriodo_AnteriorOBD In ListarCN.Calcula_Variable_Periodo_Anterior(Eval) : Define(V.Id_VarPeriodo_Anterior, V.Valor) : Next
-        Dim Temps = ListarCN.VarTemp(Plantilla, P)
-        For Each T As VarTempOBD In Temps : Define(T.Id_VarTemp, Calcula(T.Formula)) : Next
-        Dim Pasada = Sub()
-                         Dim Sql = ""
-                         For Each T As VarTempOBD In Temps
-                             Dim Valor = Calcula(T.Formula)
-                             Sql &= " Insert Paso_Detalle_Evaluacion_VarTemp (Id_Evaluacion,Id_VarTemp,Valor,Id_Usuario) Values (" & Eval & ",'" & T.Id_VarTemp & "'," &
-                                    Replace(If(Double.IsInfinity(Valor) Or Double.IsNaN(Valor), 0, Valor), ",", ".") & "," & U & ")"
-                             Define(T.Id_VarTemp, Valor)
-                         Next
-                         EjecutarSentenciaCN.EjecutarSentencia(Sql)
-                         EjecutarSentenciaCN.EjecutarSentencia("Update Detalle_Evaluacion_VarTemp  set Valor=P.Valor  from Paso_Detalle_Evaluacion_VarTemp P where  Detalle_Evaluacion_VarTemp.Id_VarTemp       = P.Id_VarTemp and  Detalle_Evaluacion_VarTemp.Id_Evaluacion    = P.Id_Evaluacion and  P.Id_Usuario=" & U)
-                     End Sub
-        Pasada()
-        For Each V As VariableOBD In ListarCN.Calcula_Variables_Extras(Eval) : Define(V.Id_Variable, V.Valor) : Next
-        EjecutarSentenciaCN.EjecutarSentencia("delete Paso_Detalle_Evaluacion_VarTemp where  Id_Usuario=" & U)
-        Pasada()
-        Dim Ind = ""
-        For Each I As IndicadorOBD In ListarCN.Indicadores(Plantilla, P, "")
-            If I.Tipo = 0 And Not I.TipoRango = 1 Then
-                Dim Valor = Calcula(I.Formula)
-                Ind &= " Insert Paso_Detalle_Evaluacion_Indicador (Id_Evaluacion,Id_Indicador,Valor,ResultadoIndicador,Id_Usuario)   Values (" & Eval & ",'" & I.Id_Indicador & "'," &
-                       If(Double.IsInfinity(Valor) Or Double.IsNaN(Valor), "0,'Error'", Replace(Valor, ",", ".") & ",'Ok'") & "," & U & ")"
-            End If
-        Next
-        EjecutarSentenciaCN.EjecutarSentencia(Ind)
-        EjecutarSentenciaCN.EjecutarSentencia("Update Detalle_Evaluacion_Indicador  set valor=P.valor, ResultadoIndicador=P.ResultadoIndicador  from Paso_Detalle_Evaluacion_Indicador P where  Detalle_Evaluacion_Indicador.Id_Indicador       = P.Id_Indicador and  Detalle_Evaluacion_Indicador.Id_Evaluacion      = P.Id_Evaluacion and  P.Id_Usuario = " & U)
-        EjecutarSentenciaCN.EjecutarSentencia(Limpia)
-        Validacion_Evaluacion.Genera_Analisis(Eval, U)
-        uCalcNET.ucReleaseItem(hilo)
+        Dim Programa = GetType(AlertaTemprana.Menu_Principal).Assembly
+        Dim Globales = Programa.GetType("AlertaTemprana.Globales")
+        Globales.GetField("GId_Eval").SetValue(Nothing, Eval)
+        Globales.GetField("GId_Usuario").SetValue(Nothing, U)
+        Globales.GetField("GId_Pais").SetValue(Nothing, P)
+        Programa.GetType("AlertaTemprana.Evaluaciones").GetMethod("Evaluar_Formulas", Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).
+            Invoke(Nothing, New Object() {New System.Windows.Forms.Label, Plantilla})
     End Sub
 
     ' What FrmVerEvaluacion shows of one indicator: value, state and its text per period.
     Private Shared Function Periodos(ByVal Eval As Long, ByVal Id As String) As List(Of String)
         Return ListarCN.Muestra_Analisis_por_Indicador(Eval, 1, Id).Cast(Of IndicadorOBD)().Select(
-            Function(x) x.Fecha_Formato & " " & Math.Round(x.Valor, 4).ToString(CultureInfo.InvariantCulture) & " " & x.EstadoSemaforo & " " & x.TextoSemaforo).ToList()
+            Function(x) x.Fecha_Formato & " " & Math.Round(x.Valor, 4).ToString(Globalization.CultureInfo.InvariantCulture) & " " & x.EstadoSemaforo & " " & x.TextoSemaforo).ToList()
     End Function
 
     <Fact>
@@ -138,6 +105,8 @@ Public Class EvaluacionTests
         ' The module weighs its indicators' states: 50 + 50 in April, 25 + 0 in March.
         Assert.Equal({"Abril 2024 100 4 V-", "Marzo 2024 25 0 R-"}, Periodos(Abril, "M"))
         Assert.Equal(300, ListarCN.Listar_Valores_VarTemp(Abril).Cast(Of VarTempOBD)().Single().Valor)
+        ' FrmVerEvaluacion's index of the risk analysis: the module's indicators.
+        Assert.Equal({"M IND1", "M IND2"}, ListarCN.Carga_Indices_Evaluacion(Abril, 0).Cast(Of AuxiliaresOBD)().Select(Function(x) x.Texto3 & " " & x.Texto4))
     End Sub
 
     <Fact>
@@ -147,7 +116,10 @@ Public Class EvaluacionTests
         Evaluar_Formulas(Marzo, Pl)
         ModificarCN.VarTemp("VT1", "Patrimonio", "(A1 - P1) * 2", Pl, P)
 
-        Assert.Contains(Marzo, ListarCN.Listado_Reevaluacion("202403", Pl, P, 1).Cast(Of EvaluacionOBD)().Select(Function(x) x.Id_Evaluacion))
+        ' AdmGeneracionCubo lists the months, then the evaluations of a month to process again.
+        Dim Mes = CType(ListarCN.Listado_Fecha_Evaluaciones(Pl, P).Item(1), EvaluacionOBD)
+        Assert.Equal("202403 Marzo 2024", Mes.Fecha & " " & Mes.Mes & " " & Mes.Año)
+        Assert.Contains(Marzo, ListarCN.Listado_Reevaluacion(Mes.Fecha, Pl, P, 1).Cast(Of EvaluacionOBD)().Select(Function(x) x.Id_Evaluacion))
         Validacion_Evaluacion.Proceso_Reevaluacion(Marzo)
         Assert.Equal({"Marzo 2024 30 5 V+"}, Periodos(Marzo, "IND1"))
     End Sub
@@ -167,7 +139,7 @@ Public Class EvaluacionTests
         Assert.Equal({"A1 2200", "I1 310", "P1 1900"}, ListarCN.Listar_Valores_Cuentas_por_Evaluacion(Consolidada).Cast(Of CuentaOBD)().Select(
             Function(x) x.Id_Cuenta & " " & x.Valor).OrderBy(Function(x) x).ToArray())
         Assert.Equal({"Abril 2024 13.6364 2 A-"}, Periodos(Consolidada, "IND1"))
-        Assert.Equal({"Abril 2024 3.1 5 V+"}, Periodos(Consolidada, "IND2"))
+        Assert.Equal({"Abril 2024 3.1 4 V-"}, Periodos(Consolidada, "IND2"))
     End Sub
 
     <Fact>

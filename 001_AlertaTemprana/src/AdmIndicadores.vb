@@ -293,14 +293,41 @@ Partial Public Class AdmIndicadores
     ''' <summary>
     ''' A range is in use while its box is ticked: only then its comparisons show.
     ''' </summary>
-    Private Sub _chkEstadoUsar_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
-        _chkEstadoUsar_0.CheckedChanged, _chkEstadoUsar_1.CheckedChanged, _
-        _chkEstadoUsar_2.CheckedChanged, _chkEstadoUsar_3.CheckedChanged, _
-        _chkEstadoUsar_4.CheckedChanged, _chkEstadoUsar_5.CheckedChanged, _
-        _chkEstadoUsarID_0.CheckedChanged, _chkEstadoUsarID_1.CheckedChanged, _
-        _chkEstadoUsarID_2.CheckedChanged, _chkEstadoUsarID_3.CheckedChanged, _
-        _chkEstadoUsarID_4.CheckedChanged, _chkEstadoUsarID_5.CheckedChanged
-        Controles(Replace(sender.Name, "_chkEstadoUsar", "_fraUsar")).Visible = sender.Checked
+    Private Sub _chkEstadoUsar_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chkEstadoUsar_0.CheckedChanged
+        _fraUsar_0.Visible = _chkEstadoUsar_0.Checked
+    End Sub
+    Private Sub _chkEstadoUsar_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chkEstadoUsar_1.CheckedChanged
+        _fraUsar_1.Visible = _chkEstadoUsar_1.Checked
+    End Sub
+    Private Sub _chkEstadoUsar_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chkEstadoUsar_2.CheckedChanged
+        _fraUsar_2.Visible = _chkEstadoUsar_2.Checked
+    End Sub
+    Private Sub _chkEstadoUsar_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chkEstadoUsar_3.CheckedChanged
+        _fraUsar_3.Visible = _chkEstadoUsar_3.Checked
+    End Sub
+    Private Sub _chkEstadoUsar_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chkEstadoUsar_4.CheckedChanged
+        _fraUsar_4.Visible = _chkEstadoUsar_4.Checked
+    End Sub
+    Private Sub _chkEstadoUsar_5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chkEstadoUsar_5.CheckedChanged
+        _fraUsar_5.Visible = _chkEstadoUsar_5.Checked
+    End Sub
+    Private Sub _chkEstadoUsarID_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chkEstadoUsarID_0.CheckedChanged
+        _fraUsarID_0.Visible = _chkEstadoUsarID_0.Checked
+    End Sub
+    Private Sub _chkEstadoUsarID_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chkEstadoUsarID_1.CheckedChanged
+        _fraUsarID_1.Visible = _chkEstadoUsarID_1.Checked
+    End Sub
+    Private Sub _chkEstadoUsarID_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chkEstadoUsarID_2.CheckedChanged
+        _fraUsarID_2.Visible = _chkEstadoUsarID_2.Checked
+    End Sub
+    Private Sub _chkEstadoUsarID_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chkEstadoUsarID_3.CheckedChanged
+        _fraUsarID_3.Visible = _chkEstadoUsarID_3.Checked
+    End Sub
+    Private Sub _chkEstadoUsarID_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chkEstadoUsarID_4.CheckedChanged
+        _fraUsarID_4.Visible = _chkEstadoUsarID_4.Checked
+    End Sub
+    Private Sub _chkEstadoUsarID_5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _chkEstadoUsarID_5.CheckedChanged
+        _fraUsarID_5.Visible = _chkEstadoUsarID_5.Checked
     End Sub
 
     ''' <summary>

@@ -60,6 +60,7 @@ Partial Class AdmResultadoEjercicio
         Me.Grilla.Location = New System.Drawing.Point(6, 62)
         Me.Grilla.Name = "Grilla"
         Me.Grilla.OcxState = CType(resources.GetObject("Grilla.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grilla.FixedCols = 0
         Me.Grilla.Size = New System.Drawing.Size(143, 100)
         Me.Grilla.TabIndex = 3
         '

@@ -13,10 +13,15 @@ Module Arranque
 
         ' A build other than the one the database names must be updated first.
         GUrl = CapaNegocio.VersionCN.Validacion_Version(My.Application.Info.Version.ToString)
+        ' A closed dialog is not disposed, and under Mono its finalizer fails at exit: each is
+        ' disposed here.
         If GUrl <> "" Then
             FrmActualizador.ShowDialog()
-        ElseIf FrmLogin.ShowDialog() = DialogResult.OK Then
-            Application.Run(Menu_Principal)
+            FrmActualizador.Dispose()
+        Else
+            Dim Respuesta As DialogResult = FrmLogin.ShowDialog()
+            FrmLogin.Dispose()
+            If Respuesta = DialogResult.OK Then Application.Run(Menu_Principal)
         End If
     End Sub
 

@@ -156,6 +156,7 @@ Public Class Menu_Principal
 
     Private Sub MnuAcercaDe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuAcercaDe.Click
         Inicio.ShowDialog()
+        Inicio.Dispose()
     End Sub
 
     Private Sub MnuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuSalir.Click

@@ -17,6 +17,7 @@
 --   1 OR, anything else ends the range), hold. Opcomparacion 0 =, 1 >, 2 >=, 3 <, 4 <=. The value
 --   compared is Valor; for a question (TipoRango 1) the answer id, compared with Respuesta1..4;
 --   TipoRango 2 compares Valor with the values of Variable1..4 in the same evaluation.
+--   TextoSemaforo is the state's label, or 'Error', 'Fuera de rango', 'Sin respuesta'.
 -- * A derived indicator (Tipo other than 0) is worth the sum, over its children in
 --   Ponderacion_Indicador, of the weight of each child's state (-1 = locked, counts 0); it is
 --   graded with the comparisons 1 and 2 of its ranges. Rojos/Amarillos/Verdes count its children
@@ -233,8 +234,8 @@ END $$
 -- Evaluates a formula over the codes of tmp_eval_valores (Codigo, Valor), as the formula engine
 -- does in UI/Evaluaciones.vb: + - * / ( ), numbers, comparisons, AND OR NOT and the functions
 -- ABS SQRT ROUND EXP LOG LOG10 INT FLOOR CEILING SGN MIN MAX IIF. p_Valor is NULL (the program's
--- NaN or infinity) for an unknown code, a division by zero or any other fault. The expression
--- run holds nothing but numbers, operators and those function names.
+-- NaN or infinity) for an unknown code, a division by zero or any other fault. The statement run
+-- holds the formula's operators and numbers; the codes' values go in @eval_valores.
 DROP PROCEDURE IF EXISTS SP_EVAL_FORMULA $$
 CREATE PROCEDURE SP_EVAL_FORMULA(IN p_Formula TEXT, OUT p_Valor DOUBLE)
 BEGIN
@@ -245,10 +246,11 @@ BEGIN
   DECLARE v_Tramo TEXT;
   DECLARE v_Token VARCHAR(100);
   DECLARE v_Pos INT;
+  DECLARE v_N INT DEFAULT 0;
   DECLARE v_Valor DOUBLE;
   DECLARE v_Valido INT DEFAULT 1;
   DECLARE CONTINUE HANDLER FOR SQLEXCEPTION SET v_Valido = 0;
-  SET p_Valor = NULL;
+  SET p_Valor = NULL, @eval_valores = JSON_ARRAY();
   WHILE v_Valido = 1 AND v_Resto <> '' DO
     SET v_Pos = REGEXP_INSTR(v_Resto, '[A-Za-z_][A-Za-z0-9_]*');
     IF v_Pos = 0 THEN
@@ -257,11 +259,10 @@ BEGIN
       SET v_Tramo = LEFT(v_Resto, v_Pos - 1), v_Token = REGEXP_SUBSTR(v_Resto, '[A-Za-z_][A-Za-z0-9_]*');
       SET v_Resto = SUBSTRING(v_Resto, v_Pos + CHAR_LENGTH(v_Token));
     END IF;
+    IF v_Tramo REGEXP '[^-+*/()., 0-9<>=!]' THEN SET v_Valido = 0; END IF;
     -- spaced operators: "--" or "/*" never start an SQL comment
     SET v_Sql = CONCAT(v_Sql, REPLACE(REPLACE(REPLACE(v_Tramo, '-', ' - '), '*', ' * '), '/', ' / '));
-    IF v_Token IS NULL THEN
-      SET v_Token = NULL;
-    ELSEIF v_Tramo REGEXP '[0-9.]$' AND v_Token REGEXP '^[eE][0-9]*$' THEN
+    IF v_Token IS NOT NULL AND v_Tramo REGEXP '[0-9.]$' AND v_Token REGEXP '^[eE][0-9]*$' THEN
       -- exponent of a number such as 1e5 or 1E-3
       SET v_Sql = CONCAT(v_Sql, v_Token);
       IF v_Token IN ('e', 'E') AND LEFT(v_Resto, 1) IN ('-', '+') THEN
@@ -276,12 +277,13 @@ BEGIN
     ELSEIF EXISTS (SELECT 1 FROM tmp_eval_valores WHERE Codigo = v_Token) THEN
       SET v_Valor = (SELECT Valor FROM tmp_eval_valores WHERE Codigo = v_Token);
       IF v_Valor IS NULL THEN SET v_Valido = 0; END IF;
-      SET v_Sql = CONCAT(v_Sql, '(', v_Valor, ' + 0e0)');
-    ELSE
+      SET @eval_valores = JSON_ARRAY_APPEND(@eval_valores, '$', v_Valor);
+      SET v_Sql = CONCAT(v_Sql, '(JSON_VALUE(@eval_valores, ''$[', v_N, ']'') + 0e0)'), v_N = v_N + 1;
+    ELSEIF v_Token IS NOT NULL THEN
       SET v_Valido = 0;
     END IF;
   END WHILE;
-  IF v_Valido = 1 AND TRIM(v_Sql) <> '' AND v_Sql NOT REGEXP '[^-+*/()., 0-9A-Za-z_<>=!]' THEN
+  IF v_Valido = 1 AND TRIM(v_Sql) <> '' THEN
     SET @eval_resultado = NULL, @eval_sql = CONCAT('SELECT ', v_Sql, ' INTO @eval_resultado');
     PREPARE st_eval FROM @eval_sql;
     IF v_Valido = 1 THEN

@@ -1,15 +1,15 @@
 ' Stand-in for AxMSFlexGridLib.AxMSFlexGrid, the wrapper of the MSFlexGrid ActiveX control
 ' (MSFLXGRD.OCX), which cannot be had here. A plain UserControl, not an AxHost (under Mono a form
 ' holding an AxHost cannot be shown), that keeps its cells in a read-only DataGridView and shows
-' them, with only the members that AlertaTemprana calls. Row 0 and column 0 are the fixed
-' (header) cells. The design-time layout held in OcxState is not read: writing past the last
+' them, with only the members that AlertaTemprana calls. Row 0 and column 0 (FixedCols) are the
+' fixed (header) cells. The design-time layout held in OcxState is not read: writing past the last
 ' column widens the grid.
 Public Class AxMSFlexGrid
     Inherits UserControl
     Implements ISupportInitialize
 
     Private Const FixedRows As Integer = 1
-    Private Const FixedCols As Integer = 1
+    Private mFixedCols As Integer = 1
     Private Const TwipsPerPixel As Integer = 15
     Private Const DefaultColWidth As Integer = 64
 
@@ -77,6 +77,22 @@ Public Class AxMSFlexGrid
                 FixedStyle(Sheet.Columns(c).DefaultCellStyle)
             Next
             If mCol >= value Then mCol = Math.Max(value - 1, 0)
+        End Set
+    End Property
+
+    ' The header columns at the left, 1 unless the form sets another number; clicks on them leave
+    ' Row and Col where they are.
+    Public Property FixedCols As Integer
+        Get
+            Return mFixedCols
+        End Get
+        Set(ByVal value As Integer)
+            mFixedCols = value
+            For c As Integer = 0 To Cols - 1
+                Sheet.Columns(c).Frozen = c < value
+                Sheet.Columns(c).DefaultCellStyle = New DataGridViewCellStyle
+                If c < value Then FixedStyle(Sheet.Columns(c).DefaultCellStyle)
+            Next
         End Set
     End Property
 
