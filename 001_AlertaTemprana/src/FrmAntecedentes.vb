@@ -247,13 +247,13 @@ Public Class FrmAntecedentes
         Id_Plantilla = VB6.GetItemData(cmbPlantilla, cmbPlantilla.SelectedIndex)
         If Not Lee_Valores(SpCuentas, Codigos, Valores) Then Return False
         For i = 0 To Codigos.Count - 1
-            Cuentas.Add(New Paso_Detalle_Evaluacion_CuentaOBD With {.Id_Evaluacion = AuxId_Evaluacion, .Id_Cuenta = Codigos(i), .Valor = Valores(i)})
+            Cuentas.Add(New Paso_Detalle_Evaluacion_CuentaOBD With {.Id_Cuenta = Codigos(i), .Valor = Valores(i)})
         Next
         Codigos.Clear()
         Valores.Clear()
         If Not Lee_Valores(SpVariables, Codigos, Valores) Then Return False
         For i = 0 To Codigos.Count - 1
-            Variables.Add(New Paso_Detalle_Evaluacion_VariableOBD With {.Id_Evaluacion = AuxId_Evaluacion, .Id_Variable = Codigos(i), .Valor = Valores(i)})
+            Variables.Add(New Paso_Detalle_Evaluacion_VariableOBD With {.Id_Variable = Codigos(i), .Valor = Valores(i)})
         Next
 
         For Each Existente As EvaluacionOBD In Validacion_Evaluacion.Valida_Evaluacion(CLng(TxtInstitucion.Tag), Fecha_Contable, Id_Plantilla, GId_Pais)
@@ -263,6 +263,7 @@ Public Class FrmAntecedentes
             End If
         Next
 
+        ' Staged under evaluation 0, which SP_GRABA_EVALUACION takes for the evaluation it saves.
         AgregarCN.Paso_Detalle_Evaluacion(GId_Usuario, Cuentas, Variables)
         Dim Resultado As Collection = AgregarCN.Evaluacion(GId_Usuario, CInt(TxtInstitucion.Tag), Format(Now, "yyyyMMdd"), Fecha_Contable, _
                                                            TxtDescripcion.Text, TxtObservacion.Text, _
