@@ -48,8 +48,6 @@ Public Class FrmAntecedentes
             Hoja.SetText(2, 0, BuscaIdioma(0, "Descripción"))
             Hoja.SetText(3, 0, BuscaIdioma(0, "Valor"))
         Next
-        AuxId_Evaluacion = 0
-        AuxControl = 0
         Muestra_Paso()
     End Sub
 
@@ -64,7 +62,7 @@ Public Class FrmAntecedentes
             cmbPlantilla.Items.Add(D_Plantilla.Id_Plantilla & ".- " & D_Plantilla.Descripcion)
             VB6.SetItemData(cmbPlantilla, i - 1, D_Plantilla.Id_Plantilla)
         Next
-        If cmbPlantilla.Items.Count > 0 Then cmbPlantilla.SelectedIndex = 0
+        cmbPlantilla.SelectedIndex = 0
     End Sub
 
     Private Sub Llena_Combo_Tipo()
@@ -108,14 +106,10 @@ Public Class FrmAntecedentes
         End If
     End Sub
 
-    ' The header needs an institution and a template before its values can be entered or saved.
+    ' The header needs an institution before its values can be entered or saved.
     Private Function Valida_Antecedentes() As Boolean
         If TxtInstitucion.Text = "" Then
             MsgBox(BuscaIdioma(368, "Debe Seleccionar una Institución"), MsgBoxStyle.Information, "Alerta Temprana ")
-            Return False
-        End If
-        If cmbPlantilla.SelectedIndex < 0 Then
-            MsgBox(BuscaIdioma(0, "Debe Seleccionar una Plantilla"), MsgBoxStyle.Information, "Alerta Temprana ")
             Return False
         End If
         Return True
