@@ -1,8 +1,7 @@
 ' The evaluation screens of the program (FrmAntecedentes, FrmAbrirEvaluacion, and FrmVerEvaluacion
 ' with its print dialogs) opened from Menu_Principal as a user works them: the form's own handlers
 ' are invoked, every MsgBox is answered Yes with its text kept, and the dialogs that open are worked
-' as a user works them (forms, globals and handlers are Friend or Private, so reached by
-' reflection). Against MariaDB behind the SQL Server stand-in; all rows go to country 916: a
+' as a user works them (the handlers are Private, so reached by reflection). Against MariaDB behind the SQL Server stand-in; all rows go to country 916: a
 ' template with accounts A1 and P1, variable V1, temporary variable T1 and, under module M1,
 ' indicator L1 = A1 / P1 * 100 (red below 40, yellow from 40 to 60, green from 60).
 Imports System.Reflection
@@ -31,11 +30,11 @@ Public Class EvaluacionFormsTests
             "R0_Usar, R0_Opcomparacion1, R0_Valor1, R0_Oplogico1, R2_Usar, R2_Opcomparacion1, R2_Valor1, R2_Oplogico1, R2_Opcomparacion2, R2_Valor2, R2_Oplogico2, " &
             "R4_Usar, R4_Opcomparacion1, R4_Valor1, R4_Oplogico1) VALUES (916, 9161, 'L1', 'Liquidez corriente', 3, 1, 1, 1, 'A1/P1*100', " &
             "1, 3, '40', 2, 1, 2, '40', 0, 3, '60', 2, 1, 2, '60', 2)")
-        Pon("GId_Pais", P)
-        Pon("GId_Usuario", 9161)
-        Pon("GId_Tipo_Usuario", 1)
-        Pon("GVisualizarAdministracion", 0)
-        Menu = Forma(Of Menu_Principal)()
+        Globales.GId_Pais = P
+        Globales.GId_Usuario = 9161
+        Globales.GId_Tipo_Usuario = 1
+        Globales.GVisualizarAdministracion = 0
+        Menu = Formas.Menu_Principal
         Menu.Show()
     End Sub
 
@@ -57,24 +56,12 @@ Public Class EvaluacionFormsTests
         Next
     End Sub
 
-    ' The default instance (My.Forms) that the program's own code reaches by the form's name.
-    Private Shared Function Forma(Of F As Form)() As F
-        Dim Formas = Programa.GetType("AlertaTemprana.My.MyProject").GetProperty("Forms", Todo).GetValue(Nothing)
-        Return CType(Formas.GetType().GetProperty(GetType(F).Name, Todo).GetValue(Formas), F)
-    End Function
-
-    ' A control of the form, by the name the designer gives it.
-    Private Shared Function C(ByVal Formulario As Form, ByVal Nombre As String) As Object
-        Return Formulario.GetType().GetProperty(Nombre, Todo).GetValue(Formulario)
-    End Function
-
-    Private Shared Sub Pon(ByVal Nombre As String, ByVal Valor As Object)
-        Programa.GetType("AlertaTemprana.Globales").GetField(Nombre).SetValue(Nothing, Valor)
-    End Sub
-
-    Private Shared Function Lee(ByVal Nombre As String) As Object
-        Return Programa.GetType("AlertaTemprana.Globales").GetField(Nombre).GetValue(Nothing)
-    End Function
+    ' The default instances (My.Forms) that the program's own code reaches by the form's name.
+    Private Shared ReadOnly Property Formas As AlertaTemprana.My.MyProject.MyForms
+        Get
+            Return AlertaTemprana.My.MyProject.Forms
+        End Get
+    End Property
 
     ' Runs a handler of the form (with Argumento as its event data) and returns the texts of the
     ' message boxes shown meanwhile, each answered Yes; the other dialogs that open meanwhile go,
@@ -115,10 +102,10 @@ Public Class EvaluacionFormsTests
     ' What FrmVerEvaluacion shows after a click on the first indicator of its index: value, state
     ' and, per period, the period, its date, the state's text and the value.
     Private Shared Function Analisis() As String
-        Dim V = Forma(Of FrmVerEvaluacion)()
+        Dim V = Formas.FrmVerEvaluacion
         Pulsa(V, "SpIndicadores_ClickEvent", New AxFPSpread._DSpreadEvents_ClickEvent(1, 1))
-        Dim Grilla As AxFPSpread.AxvaSpread = C(V, "grdRiesgo")
-        Dim Texto = C(V, "txtValorRta").Text & " " & C(V, "txtEstado").Text
+        Dim Grilla As AxFPSpread.AxvaSpread = V.grdRiesgo
+        Dim Texto = V.txtValorRta.Text & " " & V.txtEstado.Text
         For Fila = 1 To Grilla.MaxRows
             Grilla.Row = Fila
             For Each Col In {1, 2, 4, 5}
@@ -135,25 +122,25 @@ Public Class EvaluacionFormsTests
     <Fact>
     Public Sub Evaluacion_nueva_se_graba_calcula_y_muestra_dos_periodos()
         Pulsa(Menu, "MnuNuevaEvaluacion_Click")
-        Dim F = Forma(Of FrmAntecedentes)()
+        Dim F = Formas.FrmAntecedentes
         Assert.Equal({"Debe Seleccionar una Institución"}, Pulsa(F, "BtSiguiente_Click"))
-        C(F, "TxtInstitucion").Text = "Coop 916"
-        C(F, "TxtInstitucion").Tag = "9162"
-        C(F, "DtFechaContable").Value = #1/31/2024#
+        F.TxtInstitucion.Text = "Coop 916"
+        F.TxtInstitucion.Tag = "9162"
+        F.DtFechaContable.Value = #1/31/2024#
         Pulsa(F, "BtSiguiente_Click")
-        Valor(C(F, "SpCuentas"), "A1", "30")
-        Valor(C(F, "SpCuentas"), "P1", "60")
-        Valor(C(F, "SpVariables"), "V1", "3")
+        Valor(F.SpCuentas, "A1", "30")
+        Valor(F.SpCuentas, "P1", "60")
+        Valor(F.SpVariables, "V1", "3")
         Assert.Empty(Pulsa(F, "BtGrabar_Click"))
         Assert.False(F.Visible)
         Assert.Equal("50.00 Alerta | P1 Enero 2024 A- 50.00", Analisis())
 
-        Pulsa(Forma(Of FrmVerEvaluacion)(), "BtVolver_Click")
+        Pulsa(Formas.FrmVerEvaluacion, "BtVolver_Click")
         Assert.True(F.Visible)
         Pulsa(F, "BtVolver_Click")
-        C(F, "DtFechaContable").Value = #2/29/2024#
+        F.DtFechaContable.Value = #2/29/2024#
         Pulsa(F, "BtSiguiente_Click")
-        Valor(C(F, "SpCuentas"), "A1", "70,5")
+        Valor(F.SpCuentas, "A1", "70,5")
         Pulsa(F, "BtGrabar_Click")
         Assert.Equal("117.50 Bueno | P1 Febrero 2024 V- 117.50 | P2 Enero 2024 A- 50.00", Analisis())
         Assert.Equal({"2024-01-31 A1=30 P1=60 V1=3 T1=-30", "2024-02-29 A1=70.5 P1=60 V1=3 T1=10.5"}, Guardado())
@@ -193,22 +180,22 @@ Public Class EvaluacionFormsTests
     Public Sub Lista_filtra_abre_cierra_y_borra()
         Dim Enero = Graba("20240131", 30), Febrero = Graba("20240229", 90)
         Pulsa(Menu, "MnuAbrirEvaluacion_Click")
-        Dim L = Forma(Of FrmAbrirEvaluacion)()
-        Dim Hoja As AxFPSpread.AxvaSpread = C(L, "Sp_Evaluacion")
+        Dim L = Formas.FrmAbrirEvaluacion
+        Dim Hoja As AxFPSpread.AxvaSpread = L.Sp_Evaluacion
         Assert.Equal({Febrero, Enero}, Ids(Hoja))
-        C(L, "CmbMes").SelectedIndex = 2
+        L.CmbMes.SelectedIndex = 2
         Assert.Equal({Febrero}, Ids(Hoja))
-        C(L, "CmbMes").SelectedIndex = 0
+        L.CmbMes.SelectedIndex = 0
         Assert.Equal({"Seleccione una Evaluación"}, Pulsa(L, "BtAbrir_Click"))
 
         Pulsa(L, "Sp_Evaluacion_ClickEvent", New AxFPSpread._DSpreadEvents_ClickEvent(1, 2))
         Pulsa(L, "BtAbrir_Click")
-        Assert.Equal(Enero, Lee("GId_Eval"))
-        Dim Cuentas As AxFPSpread.AxvaSpread = C(Forma(Of FrmAntecedentes)(), "SpCuentas")
+        Assert.Equal(Enero, Globales.GId_Eval)
+        Dim Cuentas = Formas.FrmAntecedentes.SpCuentas
         Cuentas.Row = 2
         Cuentas.Col = 3
         Assert.Equal("30", Cuentas.Text)
-        Assert.True(Forma(Of FrmVerEvaluacion)().Visible)
+        Assert.True(Formas.FrmVerEvaluacion.Visible)
 
         Assert.Equal({"Evaluacion cerrada"}, Pulsa(L, "BtEstado_Click"))
         Hoja.Row = 2
@@ -223,9 +210,9 @@ Public Class EvaluacionFormsTests
     ' type and that choice as its parameters.
     <Fact>
     Public Sub Imprimir_pregunta_y_abre_el_informe_con_sus_parametros()
-        Pon("GId_Eval", Graba("20240131", 30))
-        Pon("GId_TipoEval", 1)
-        Dim V = Forma(Of FrmVerEvaluacion)()
+        Globales.GId_Eval = Graba("20240131", 30)
+        Globales.GId_TipoEval = 1
+        Dim V = Formas.FrmVerEvaluacion
         V.Ver_Evaluacion = 1
         V.MdiParent = Menu
         V.Show()
@@ -233,18 +220,18 @@ Public Class EvaluacionFormsTests
         Dim Informes = Function() Application.OpenForms.OfType(Of FrmInformes)().ToList()
 
         Pulsa(V, "BtImprimir1_Click", Dialogos:={Sub(D) Pulsa(D, "BtSalir_Click")})
-        Assert.Equal(-1, Lee("GSeleccionReporte"))
+        Assert.Equal(-1, Globales.GSeleccionReporte)
         Assert.Empty(Informes())
 
         Pulsa(V, "BtImprimir1_Click", Dialogos:={Sub(D)
-                                                    Assert.Equal("Imprimir todos los indicadores de Riesgo", C(D, "_OptInforme_1").Text)
-                                                    C(D, "_OptInforme_1").Checked = True
+                                                    Assert.Equal("Imprimir todos los indicadores de Riesgo", D._OptInforme_1.Text)
+                                                    D._OptInforme_1.Checked = True
                                                     Pulsa(D, "BtAceptar_Click")
                                                 End Sub})
         Dim Informe = Informes().Single()
         Assert.Equal("Evaluación Graficos", Informe.Text)
-        Assert.Equal({"Graficos_Evaluacion_2", "  0: L1", "  1: " & Lee("GId_Eval"), "  2: 3", "  3: 1"},
-                     C(Informe, "CrystalReportViewer1").Text.Split({Environment.NewLine}, StringSplitOptions.None))
+        Assert.Equal({"Graficos_Evaluacion_2", "  0: L1", "  1: " & Globales.GId_Eval, "  2: 3", "  3: 1"},
+                     Informe.CrystalReportViewer1.Text.Split({Environment.NewLine}, StringSplitOptions.None))
         Informe.Close()
     End Sub
 End Class

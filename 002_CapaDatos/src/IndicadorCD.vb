@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-Imports ObjetosBD
 
 ''' <summary>
 ''' Data access for the indicators of a template and country. Each call opens its own connection,

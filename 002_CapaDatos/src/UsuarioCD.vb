@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-Imports ObjetosBD
 
 ''' <summary>
 ''' Data access for the program's users. Each call opens its own connection, reports a failure

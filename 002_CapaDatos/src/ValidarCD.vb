@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-Imports ObjetosBD
 
 ''' <summary>
 ''' Checks on the data of an evaluation before it is saved.

@@ -1,6 +1,4 @@
 Option Explicit On
-Imports ObjetosBD
-Imports System.Data.SqlClient
 ''' <summary>
 ''' Data access for accumulated account variables of one template and country, in the pattern of
 ''' the accumulated-variable layer. Each call opens its own connection and closes it before
