@@ -1,9 +1,10 @@
 ' The evaluation screens of the program (FrmAntecedentes, FrmAbrirEvaluacion, and FrmVerEvaluacion
 ' with its print dialogs) opened from Menu_Principal as a user works them: the form's own handlers
 ' are invoked, every MsgBox is answered Yes with its text kept, and the dialogs that open are worked
-' as a user works them (the handlers are Private, so reached by reflection). Against MariaDB behind the SQL Server stand-in; all rows go to country 916: a
-' template with accounts A1 and P1, variable V1, temporary variable T1 and, under module M1,
-' indicator L1 = A1 / P1 * 100 (red below 40, yellow from 40 to 60, green from 60).
+' as a user works them (the handlers are Private, so reached by reflection). Against MariaDB
+' behind the SQL Server stand-in; all rows go to country 916: a template with accounts A1 and P1,
+' variable V1, temporary variable T1 and, under module M1, indicator L1 = A1 / P1 * 100 (red
+' below 40, yellow from 40 to 60, green from 60).
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports AlertaTemprana
@@ -13,7 +14,6 @@ Public Class EvaluacionFormsTests
 
     Const P As Integer = 916
     Const Todo As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
-    Private Shared ReadOnly Programa As Assembly = GetType(Menu_Principal).Assembly
     Private ReadOnly Menu As Menu_Principal
 
     Public Sub New()
@@ -71,6 +71,7 @@ Public Class EvaluacionFormsTests
         Dim Mensajes As New List(Of String)
         Dim Vistos As New HashSet(Of Form)
         Dim Cola As New Queue(Of Action(Of Form))(If(Dialogos, {}))
+        Dim Fallo As Exception = Nothing
         Using Reloj As New Timer With {.Interval = 50}
             AddHandler Reloj.Tick,
                 Sub()
@@ -80,13 +81,19 @@ Public Class EvaluacionFormsTests
                             Mensajes.Add(CStr(Abierta.GetType().GetField("msgbox_text", Todo).GetValue(Abierta)))
                             Abierta.DialogResult = DialogResult.Yes
                         ElseIf Cola.Count > 0 Then
-                            Cola.Dequeue()(Abierta)
+                            Try
+                                Cola.Dequeue()(Abierta)
+                            Catch ex As Exception
+                                Fallo = ex
+                                Abierta.Close()
+                            End Try
                         End If
                     Next
                 End Sub
             Reloj.Start()
             Formulario.GetType().GetMethod(Handler, Todo).Invoke(Formulario, {Formulario, If(Argumento, EventArgs.Empty)})
         End Using
+        If Fallo IsNot Nothing Then Throw Fallo
         Return Mensajes
     End Function
 
@@ -223,9 +230,10 @@ Public Class EvaluacionFormsTests
         Assert.Equal(-1, Globales.GSeleccionReporte)
         Assert.Empty(Informes())
 
+        Dim Pregunta = Formas.FrmSeleccionReporte
         Pulsa(V, "BtImprimir1_Click", Dialogos:={Sub(D)
-                                                    Assert.Equal("Imprimir todos los indicadores de Riesgo", D._OptInforme_1.Text)
-                                                    D._OptInforme_1.Checked = True
+                                                    Assert.Equal("Imprimir todos los indicadores de Riesgo", Pregunta._OptInforme_1.Text)
+                                                    Pregunta._OptInforme_1.Checked = True
                                                     Pulsa(D, "BtAceptar_Click")
                                                 End Sub})
         Dim Informe = Informes().Single()
