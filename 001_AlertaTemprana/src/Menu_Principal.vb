@@ -34,6 +34,7 @@ Public Class Menu_Principal
 
     Private Sub MnuNuevaEvaluacion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuNuevaEvaluacion.Click
         Abrir(FrmAntecedentes)
+        FrmAntecedentes.Nueva_Evaluacion()
     End Sub
 
     Private Sub MnuAbrirEvaluacion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuAbrirEvaluacion.Click
