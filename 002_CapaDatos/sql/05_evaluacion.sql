@@ -232,10 +232,12 @@ BEGIN
 END $$
 
 -- Evaluates a formula over the codes of tmp_eval_valores (Codigo, Valor), as the formula engine
--- does in UI/Evaluaciones.vb: + - * / ( ), numbers, comparisons, AND OR NOT and the functions
--- ABS SQRT ROUND EXP LOG LOG10 INT FLOOR CEILING SGN MIN MAX IIF. p_Valor is NULL (the program's
--- NaN or infinity) for an unknown code, a division by zero or any other fault. The statement run
--- holds the formula's operators and numbers; the codes' values go in @eval_valores.
+-- does in UI/Evaluaciones.vb and AdmInformeCalificacion: numbers, + - * / % and ^ or ** (power,
+-- grouping to the right), ( ), comparisons = == <> != < > <= >= giving 1 or 0, AND OR NOT (also
+-- && ||; ! is a NOT that binds tighter) and the functions ABS SQRT SQR ROUND EXP LN LOG (base 10)
+-- LOG10 INT FLOOR CEILING SGN MIN MAX IIF SUM INLIST RND. p_Valor is NULL (the program's NaN or
+-- infinity) for an unknown code, a division by zero or any other fault. The statement run holds
+-- the formula's operators and numbers; the codes' values go in @eval_valores.
 DROP PROCEDURE IF EXISTS SP_EVAL_FORMULA $$
 CREATE PROCEDURE SP_EVAL_FORMULA(IN p_Formula TEXT, OUT p_Valor DOUBLE)
 BEGIN
@@ -251,6 +253,20 @@ BEGIN
   DECLARE v_Valido INT DEFAULT 1;
   DECLARE CONTINUE HANDLER FOR SQLEXCEPTION SET v_Valido = 0;
   SET p_Valor = NULL, @eval_valores = JSON_ARRAY();
+  -- in SQL's words, innermost first: x ^ y is POW(x, y), SUM(a, b) ((a) + (b)), SUM(a), MAX(a) and
+  -- MIN(a) (a), INLIST(x, a, b) (0 < FIELD(x, a, b, 0 / 0)) (the NULL of 0 / 0 equals nothing),
+  -- RND(x) (RAND() * (x))
+  REPEAT
+    SET v_Sql = v_Resto, v_Resto = REGEXP_REPLACE(v_Resto, CONCAT('(?<![A-Za-z0-9_.])((?&a))\\s*(?:\\^|\\*\\*)\\s*',
+      '([-+]?\\s*(?&a))(?!\\s*(?:\\^|\\*\\*))(?(DEFINE)(?<a>(?>(?!(?:AND|OR|NOT)\\b)[A-Za-z_][A-Za-z0-9_]*+\\s*+(?&p)?|',
+      '(?&p)))(?<p>\\((?:[^()]++|(?&p))*+\\)))'), 'POW(\\1, \\2)'),
+      v_Resto = REGEXP_REPLACE(v_Resto, '\\bSUM\\s*\\(((?:[^(),]++|(\\((?:[^()]++|(?2))*+\\)))*+),((?:[^()]++|(?2))*+)\\)',
+        '((\\1) + SUM(\\3))'),
+      v_Resto = REGEXP_REPLACE(v_Resto, '\\b(?:SUM|MAX|MIN)\\s*(\\((?:[^(),]++|(\\((?:[^()]++|(?2))*+\\)))*+\\))', '\\1'),
+      v_Resto = REGEXP_REPLACE(REGEXP_REPLACE(v_Resto, '\\bINLIST\\s*\\(((?:[^()]++|(\\((?:[^()]++|(?2))*+\\)))*+)\\)',
+        '(0 < FIELD(\\1, 0 / 0))'), '\\bRND\\s*(\\((?:[^()]++|(?1))*+\\))', '(RAND() * \\1)');
+  UNTIL v_Resto = v_Sql END REPEAT;
+  SET v_Sql = '';
   WHILE v_Valido = 1 AND v_Resto <> '' DO
     SET v_Pos = REGEXP_INSTR(v_Resto, '[A-Za-z_][A-Za-z0-9_]*');
     IF v_Pos = 0 THEN
@@ -259,19 +275,20 @@ BEGIN
       SET v_Tramo = LEFT(v_Resto, v_Pos - 1), v_Token = REGEXP_SUBSTR(v_Resto, '[A-Za-z_][A-Za-z0-9_]*');
       SET v_Resto = SUBSTRING(v_Resto, v_Pos + CHAR_LENGTH(v_Token));
     END IF;
-    IF v_Tramo REGEXP '[^-+*/()., 0-9<>=!]' THEN SET v_Valido = 0; END IF;
+    IF REPLACE(REPLACE(v_Tramo, '&&', ''), '||', '') REGEXP '[^-+*/%()., 0-9<>=!]' THEN SET v_Valido = 0; END IF;
     -- spaced operators: "--" or "/*" never start an SQL comment
-    SET v_Sql = CONCAT(v_Sql, REPLACE(REPLACE(REPLACE(v_Tramo, '-', ' - '), '*', ' * '), '/', ' / '));
+    SET v_Sql = CONCAT(v_Sql, REPLACE(REPLACE(REPLACE(REPLACE(REPLACE(REPLACE(v_Tramo, '==', '='), '&&', ' AND '), '||', ' OR '),
+      '-', ' - '), '*', ' * '), '/', ' / '));
     IF v_Token IS NOT NULL AND v_Tramo REGEXP '[0-9.]$' AND v_Token REGEXP '^[eE][0-9]*$' THEN
       -- exponent of a number such as 1e5 or 1E-3
       SET v_Sql = CONCAT(v_Sql, v_Token);
       IF v_Token IN ('e', 'E') AND LEFT(v_Resto, 1) IN ('-', '+') THEN
         SET v_Sql = CONCAT(v_Sql, LEFT(v_Resto, 1)), v_Resto = SUBSTRING(v_Resto, 2);
       END IF;
-    ELSEIF LEFT(TRIM(v_Resto), 1) = '(' AND UPPER(v_Token) IN ('ABS', 'SQRT', 'ROUND', 'EXP', 'LOG', 'LOG10',
-        'INT', 'FLOOR', 'CEILING', 'SGN', 'MIN', 'MAX', 'IIF') THEN
-      SET v_Sql = CONCAT(v_Sql, CASE UPPER(v_Token) WHEN 'MIN' THEN 'LEAST' WHEN 'MAX' THEN 'GREATEST'
-        WHEN 'IIF' THEN 'IF' WHEN 'INT' THEN 'FLOOR' WHEN 'SGN' THEN 'SIGN' ELSE UPPER(v_Token) END);
+    ELSEIF LEFT(TRIM(v_Resto), 1) = '(' AND UPPER(v_Token) IN ('ABS', 'SQRT', 'SQR', 'ROUND', 'EXP', 'LN', 'LOG', 'LOG10',
+        'INT', 'FLOOR', 'CEILING', 'SGN', 'MIN', 'MAX', 'IIF', 'POW', 'FIELD', 'RAND') THEN
+      SET v_Sql = CONCAT(v_Sql, CASE UPPER(v_Token) WHEN 'MIN' THEN 'LEAST' WHEN 'MAX' THEN 'GREATEST' WHEN 'SQR' THEN 'SQRT'
+        WHEN 'IIF' THEN 'IF' WHEN 'INT' THEN 'FLOOR' WHEN 'SGN' THEN 'SIGN' WHEN 'LOG' THEN 'LOG10' ELSE UPPER(v_Token) END);
     ELSEIF UPPER(v_Token) IN ('AND', 'OR', 'NOT') THEN
       SET v_Sql = CONCAT(v_Sql, ' ', UPPER(v_Token), ' ');
     ELSEIF EXISTS (SELECT 1 FROM tmp_eval_valores WHERE Codigo = v_Token) THEN

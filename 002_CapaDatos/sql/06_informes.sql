@@ -4,7 +4,7 @@
 -- and returns the columns that caller reads, none of them NULL unless the caller allows it.
 -- Lists of ids or codes arrive as one text, each item followed by a comma ("120,121,").
 -- Helpers of 04_mantenedores.sql (FN_MANT_FECHA) and 05_evaluacion.sql (FN_EVAL_VALOR, FN_EVAL_MES,
--- FN_EVAL_VISIBLE) are used here.
+-- FN_EVAL_VISIBLE, SP_EVAL_FORMULA) are used here.
 SET NAMES utf8mb4;
 
 -- The kinds of data a bookmark shows (FrmMarcadores), under which AdmMarcadores groups them.
@@ -58,144 +58,6 @@ CREATE FUNCTION FN_INF_DATO(p_Id_Evaluacion BIGINT, p_Tipo INT, p_Codigo VARCHAR
 DROP FUNCTION IF EXISTS FN_INF_NUMERO $$
 CREATE FUNCTION FN_INF_NUMERO(p_Valor DOUBLE) RETURNS VARCHAR(60) DETERMINISTIC
   RETURN TRIM(TRAILING '.' FROM TRIM(TRAILING '0' FROM CAST(CAST(COALESCE(p_Valor, 0) AS DECIMAL(38, 6)) AS CHAR))) $$
-
--- ---------------------------------------------------------------- formulas
--- The rating formulas of AdmInformeCalificacion are evaluated here, without building SQL from
--- them: numbers, the variables of table Tmp_Inf_Variable (a name is an indicator code without
--- its hyphens, in any letter case), + - * / % ^ (also **), comparisons = == <> != < > <= >=
--- giving 1 or 0, AND OR NOT (also && || !), parentheses and the editor's functions IIF, SUM, MAX,
--- MIN, INLIST, LN, LOG (base 10), INT (rounds down), SQR, EXP, ABS, SGN and RND.
-
--- The token at p_Pos: p_Tipo 'N' number, 'I' name (upper-cased), 'O' operator (AND, OR, NOT
--- upper-cased), 'E' end of the formula, 'X' a character no formula holds. p_Sig is where the
--- token ends.
-DROP PROCEDURE IF EXISTS SP_INF_TOKEN $$
-CREATE PROCEDURE SP_INF_TOKEN(IN p_Formula TEXT, IN p_Pos INT, OUT p_Tipo CHAR(1), OUT p_Texto VARCHAR(200),
-  OUT p_Sig INT)
-BEGIN
-  DECLARE v_Resto VARCHAR(200);
-  WHILE p_Pos <= CHAR_LENGTH(p_Formula) AND SUBSTRING(p_Formula, p_Pos, 1) IN (' ', CHAR(9), CHAR(10), CHAR(13)) DO
-    SET p_Pos = p_Pos + 1;
-  END WHILE;
-  SET v_Resto = SUBSTRING(p_Formula, p_Pos, 200), p_Tipo = 'O', p_Texto = '';
-  IF p_Pos > CHAR_LENGTH(p_Formula) THEN
-    SET p_Tipo = 'E';
-  ELSEIF v_Resto REGEXP '^([0-9]|[.][0-9])' THEN
-    SET p_Tipo = 'N', p_Texto = REGEXP_SUBSTR(v_Resto, '^([0-9]+[.]?[0-9]*|[.][0-9]+)([eE][-+]?[0-9]+)?');
-  ELSEIF v_Resto REGEXP '^[A-Za-z_]' THEN
-    SET p_Texto = UPPER(REGEXP_SUBSTR(v_Resto, '^[A-Za-z_][A-Za-z0-9_]*'));
-    IF p_Texto NOT IN ('AND', 'OR', 'NOT') THEN SET p_Tipo = 'I'; END IF;
-  ELSEIF LEFT(v_Resto, 2) IN ('<=', '>=', '<>', '!=', '==', '&&', '||', '**') THEN
-    SET p_Texto = LEFT(v_Resto, 2);
-  ELSEIF LOCATE(LEFT(v_Resto, 1), '+-*/%^(),<>=!') > 0 THEN
-    SET p_Texto = LEFT(v_Resto, 1);
-  ELSE
-    SET p_Tipo = 'X';
-  END IF;
-  SET p_Sig = p_Pos + CHAR_LENGTH(p_Texto);
-END $$
-
--- Reads the expression at p_Pos whose operators bind at least as tightly as p_Nivel (1 OR, 2
--- AND, 3 comparisons, 4 + -, 5 * / %, 6 ^) and leaves p_Pos after it. A formula that can't be
--- read sets @inf_error to 1 and p_Pos past its end; an undefined result (a division by zero, the
--- logarithm of 0) is NULL.
-DROP PROCEDURE IF EXISTS SP_INF_EXPRESION $$
-CREATE PROCEDURE SP_INF_EXPRESION(IN p_Formula TEXT, INOUT p_Pos INT, IN p_Nivel INT, OUT p_Valor DOUBLE)
-BEGIN
-  DECLARE v_Tipo CHAR(1);
-  DECLARE v_Texto, v_Nombre VARCHAR(200);
-  DECLARE v_Sig, v_Nivel, v_N INT DEFAULT 0;
-  DECLARE v_Arg, v_A1, v_A2, v_A3, v_Suma, v_Max, v_Min DOUBLE;
-  DECLARE v_En INT DEFAULT 0;
-  SET p_Valor = NULL;
-  CALL SP_INF_TOKEN(p_Formula, p_Pos, v_Tipo, v_Texto, v_Sig);
-  IF v_Tipo = 'N' THEN
-    SET p_Valor = CAST(v_Texto AS DOUBLE), p_Pos = v_Sig;
-  ELSEIF v_Tipo = 'O' AND v_Texto IN ('-', '+', '!', 'NOT') THEN
-    SET p_Pos = v_Sig;
-    CALL SP_INF_EXPRESION(p_Formula, p_Pos, IF(v_Texto IN ('-', '+'), 6, 3), v_Arg);
-    SET p_Valor = CASE v_Texto WHEN '-' THEN -v_Arg WHEN '+' THEN v_Arg ELSE v_Arg = 0 END;
-  ELSEIF v_Tipo = 'O' AND v_Texto = '(' THEN
-    SET p_Pos = v_Sig;
-    CALL SP_INF_EXPRESION(p_Formula, p_Pos, 0, p_Valor);
-    CALL SP_INF_TOKEN(p_Formula, p_Pos, v_Tipo, v_Texto, v_Sig);
-    IF v_Texto = ')' THEN SET p_Pos = v_Sig; ELSE SET @inf_error = 1; END IF;
-  ELSEIF v_Tipo = 'I' THEN
-    SET v_Nombre = v_Texto, p_Pos = v_Sig;
-    CALL SP_INF_TOKEN(p_Formula, p_Pos, v_Tipo, v_Texto, v_Sig);
-    IF v_Tipo = 'O' AND v_Texto = '(' THEN
-      -- A function: its arguments, separated by commas.
-      SET p_Pos = v_Sig, v_Suma = 0;
-      argumentos: LOOP
-        CALL SP_INF_EXPRESION(p_Formula, p_Pos, 0, v_Arg);
-        SET v_N = v_N + 1;
-        IF v_N = 1 THEN SET v_A1 = v_Arg, v_Max = v_Arg, v_Min = v_Arg;
-        ELSE SET v_Max = GREATEST(v_Max, v_Arg), v_Min = LEAST(v_Min, v_Arg), v_En = v_En OR v_Arg = v_A1;
-        END IF;
-        IF v_N = 2 THEN SET v_A2 = v_Arg; ELSEIF v_N = 3 THEN SET v_A3 = v_Arg; END IF;
-        SET v_Suma = v_Suma + v_Arg;
-        CALL SP_INF_TOKEN(p_Formula, p_Pos, v_Tipo, v_Texto, v_Sig);
-        SET p_Pos = v_Sig;
-        IF v_Texto = ')' OR v_Texto <> ',' OR @inf_error = 1 THEN LEAVE argumentos; END IF;
-      END LOOP;
-      IF v_Texto <> ')' OR (v_Nombre = 'IIF' AND v_N <> 3) OR (v_N > 1 AND v_Nombre NOT IN ('IIF', 'SUM', 'MAX', 'MIN', 'INLIST'))
-         OR v_Nombre NOT IN ('IIF', 'SUM', 'MAX', 'MIN', 'INLIST', 'LN', 'LOG', 'INT', 'SQR', 'EXP', 'ABS', 'SGN', 'RND') THEN
-        SET @inf_error = 1;
-      ELSE
-        SET p_Valor = CASE v_Nombre WHEN 'IIF' THEN IF(v_A1 <> 0, v_A2, v_A3) WHEN 'SUM' THEN v_Suma
-          WHEN 'MAX' THEN v_Max WHEN 'MIN' THEN v_Min WHEN 'INLIST' THEN v_En WHEN 'LN' THEN LN(v_A1)
-          WHEN 'LOG' THEN LOG10(v_A1) WHEN 'INT' THEN FLOOR(v_A1) WHEN 'SQR' THEN SQRT(v_A1) WHEN 'EXP' THEN EXP(v_A1)
-          WHEN 'ABS' THEN ABS(v_A1) WHEN 'SGN' THEN SIGN(v_A1) ELSE RAND() * v_A1 END;
-      END IF;
-    ELSEIF EXISTS (SELECT 1 FROM Tmp_Inf_Variable WHERE Nombre = v_Nombre) THEN
-      SET p_Valor = (SELECT Valor FROM Tmp_Inf_Variable WHERE Nombre = v_Nombre);
-    ELSE
-      SET @inf_error = 1;
-    END IF;
-  ELSE
-    SET @inf_error = 1;
-  END IF;
-  -- The operators that follow, each with the operand that binds more tightly than it; ^ groups
-  -- to the right.
-  operadores: LOOP
-    IF @inf_error = 1 THEN
-      SET p_Pos = CHAR_LENGTH(p_Formula) + 1, p_Valor = NULL;
-      LEAVE operadores;
-    END IF;
-    CALL SP_INF_TOKEN(p_Formula, p_Pos, v_Tipo, v_Texto, v_Sig);
-    SET v_Nivel = CASE WHEN v_Tipo <> 'O' THEN 0 WHEN v_Texto IN ('OR', '||') THEN 1 WHEN v_Texto IN ('AND', '&&') THEN 2
-      WHEN v_Texto IN ('=', '==', '<>', '!=', '<', '>', '<=', '>=') THEN 3 WHEN v_Texto IN ('+', '-') THEN 4
-      WHEN v_Texto IN ('*', '/', '%') THEN 5 WHEN v_Texto IN ('^', '**') THEN 6 ELSE 0 END;
-    IF v_Nivel = 0 OR v_Nivel < p_Nivel THEN LEAVE operadores; END IF;
-    SET p_Pos = v_Sig;
-    CALL SP_INF_EXPRESION(p_Formula, p_Pos, IF(v_Nivel = 6, 6, v_Nivel + 1), v_Arg);
-    SET p_Valor = CASE v_Texto WHEN '+' THEN p_Valor + v_Arg WHEN '-' THEN p_Valor - v_Arg WHEN '*' THEN p_Valor * v_Arg
-      WHEN '/' THEN IF(v_Arg = 0, NULL, p_Valor / v_Arg) WHEN '%' THEN MOD(p_Valor, v_Arg)
-      WHEN '^' THEN POW(p_Valor, v_Arg) WHEN '**' THEN POW(p_Valor, v_Arg)
-      WHEN '<' THEN p_Valor < v_Arg WHEN '>' THEN p_Valor > v_Arg WHEN '<=' THEN p_Valor <= v_Arg
-      WHEN '>=' THEN p_Valor >= v_Arg WHEN '<>' THEN p_Valor <> v_Arg WHEN '!=' THEN p_Valor <> v_Arg
-      WHEN 'AND' THEN p_Valor <> 0 AND v_Arg <> 0 WHEN '&&' THEN p_Valor <> 0 AND v_Arg <> 0
-      WHEN 'OR' THEN p_Valor <> 0 OR v_Arg <> 0 WHEN '||' THEN p_Valor <> 0 OR v_Arg <> 0
-      ELSE p_Valor = v_Arg END;
-  END LOOP;
-END $$
-
--- The value of a whole formula over the variables of Tmp_Inf_Variable; NULL when it can't be
--- read or has no defined value.
-DROP PROCEDURE IF EXISTS SP_INF_EVALUA_FORMULA $$
-CREATE PROCEDURE SP_INF_EVALUA_FORMULA(IN p_Formula TEXT, OUT p_Valor DOUBLE)
-BEGIN
-  DECLARE v_Pos INT DEFAULT 1;
-  DECLARE v_Tipo CHAR(1);
-  DECLARE v_Texto VARCHAR(200);
-  DECLARE v_Sig INT;
-  DECLARE v_Profundidad INT DEFAULT @@SESSION.max_sp_recursion_depth;
-  SET @@SESSION.max_sp_recursion_depth = 100, @inf_error = 0;
-  CALL SP_INF_EXPRESION(p_Formula, v_Pos, 0, p_Valor);
-  CALL SP_INF_TOKEN(p_Formula, v_Pos, v_Tipo, v_Texto, v_Sig);
-  IF @inf_error = 1 OR v_Tipo <> 'E' THEN SET p_Valor = NULL; END IF;
-  SET @@SESSION.max_sp_recursion_depth = v_Profundidad;
-END $$
 
 -- ---------------------------------------------------------------- templates
 -- Copies a template under a new Id_Plantilla ("Copia de ...", not current): its accounts,
@@ -440,10 +302,11 @@ BEGIN
 END $$
 
 -- The rating of the evaluations listed in Parametros ("120,121,"): for each weight of
--- Ponderacion_Calificacion on the evaluation's template, its formula is evaluated over the
--- evaluation's indicator values, and Puntaje = result * Porcentaje / 100 (0 when the formula has
--- no value), so the rating of an evaluation is the sum of its Puntaje. Valor is the weighted
--- indicator's own value. The user's earlier rows are replaced.
+-- Ponderacion_Calificacion on the evaluation's template, its formula is evaluated (SP_EVAL_FORMULA)
+-- over the evaluation's indicator values, each named by its code without hyphens, and Puntaje =
+-- result * Porcentaje / 100 (0 when the formula has no value), so the rating of an evaluation is
+-- the sum of its Puntaje. Valor is the weighted indicator's own value. The user's earlier rows
+-- are replaced.
 DROP PROCEDURE IF EXISTS SP_CARGA_TABLE_INFORME_CALIFICACION $$
 CREATE PROCEDURE SP_CARGA_TABLE_INFORME_CALIFICACION(IN p_Parametros TEXT, IN p_Id_Usuario INT, IN p_Id_Pais INT)
 BEGIN
@@ -460,18 +323,19 @@ BEGIN
      ORDER BY E.Id_Evaluacion, P.Id_Indicador;
   DECLARE CONTINUE HANDLER FOR NOT FOUND SET v_Fin = 1;
   DELETE FROM Informe_Calificacion WHERE Id_Pais = p_Id_Pais AND Id_Usuario = p_Id_Usuario;
-  CREATE TEMPORARY TABLE IF NOT EXISTS Tmp_Inf_Variable (Nombre VARCHAR(100) NOT NULL PRIMARY KEY, Valor DOUBLE);
+  DROP TEMPORARY TABLE IF EXISTS tmp_eval_valores;
+  CREATE TEMPORARY TABLE tmp_eval_valores (Codigo VARCHAR(50) NOT NULL PRIMARY KEY, Valor DOUBLE NULL);
   OPEN c_Pesos;
   pesos: LOOP
     FETCH c_Pesos INTO v_Id, v_Indicador, v_Formula;
     IF v_Fin = 1 THEN LEAVE pesos; END IF;
     IF v_Id <> v_Anterior THEN
-      DELETE FROM Tmp_Inf_Variable;
-      INSERT IGNORE INTO Tmp_Inf_Variable (Nombre, Valor)
+      DELETE FROM tmp_eval_valores;
+      INSERT IGNORE INTO tmp_eval_valores (Codigo, Valor)
         SELECT REPLACE(Id_Indicador, '-', ''), Valor FROM Detalle_Evaluacion_Indicador WHERE Id_Evaluacion = v_Id;
       SET v_Anterior = v_Id;
     END IF;
-    CALL SP_INF_EVALUA_FORMULA(v_Formula, v_Nota);
+    CALL SP_EVAL_FORMULA(v_Formula, v_Nota);
     INSERT INTO Informe_Calificacion (Id_Pais, Id_Usuario, Id_Evaluacion, Institucion, Fecha_Contable, Id_Indicador,
       Descripcion, Valor, Formula, Porcentaje, Puntaje)
       SELECT p_Id_Pais, p_Id_Usuario, E.Id_Evaluacion, COALESCE(I.Descripcion, E.Descripcion), E.Fecha_Contable,
