@@ -1,8 +1,9 @@
-' The administration screens of the program (001_AlertaTemprana), each opened from Menu_Principal
-' as a user opens it, with the same default instances and globals (Friend, so reached by
-' reflection): what the user types is set on the form's controls, each button's handler is
-' invoked, every MsgBox is answered Yes with its text kept, and the dialogs that open are worked
-' as a user works them. Against MariaDB behind the SQL Server stand-in; all rows go to country 78.
+' The administration screens of the program (001_AlertaTemprana), the Word report, the institution
+' picker and the about and update notices, each opened from Menu_Principal as a user opens it, with
+' the same default instances and globals (Friend, so reached by reflection): what the user types is
+' set on the form's controls, each button's handler is invoked, every MsgBox is answered Yes with
+' its text kept, and the dialogs that open are worked as a user works them. Against MariaDB behind
+' the SQL Server stand-in; all rows go to country 78.
 Imports System.IO
 Imports System.IO.Compression
 Imports System.Reflection
@@ -73,7 +74,7 @@ Public Class PantallasTests
 
     ' Runs a handler of the form (with Argumento as its event data) and returns the texts of the
     ' message boxes shown meanwhile, each answered Yes. The dialogs that open meanwhile are handed,
-    ' in order, to Dialogos, which work them and close them.
+    ' in order once they are loaded and shown, to Dialogos, which work them and close them.
     Private Shared Function Pulsa(ByVal Formulario As Form, ByVal Handler As String, Optional ByVal Argumento As Object = Nothing,
                                   Optional ByVal Dialogos As Action(Of Form)() = Nothing) As List(Of String)
         Return Haz(Sub() Formulario.GetType().GetMethod(Handler, Todo).Invoke(Formulario, {Formulario, If(Argumento, EventArgs.Empty)}), Dialogos)
@@ -88,12 +89,13 @@ Public Class PantallasTests
         Using Reloj As New Timer With {.Interval = 50}
             AddHandler Reloj.Tick,
                 Sub()
+                    Vistos.RemoveWhere(Function(x) Not x.Visible)
                     For Each Abierta In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Modal AndAlso Not Vistos.Contains(x)).ToList()
                         If Abierta.GetType().Name = "MessageBoxForm" Then
                             Vistos.Add(Abierta)
                             Mensajes.Add(CStr(Abierta.GetType().GetField("msgbox_text", Todo).GetValue(Abierta)))
                             Abierta.DialogResult = DialogResult.Yes
-                        ElseIf Cola.Count > 0 Then
+                        ElseIf Cola.Count > 0 AndAlso CBool(GetType(Form).GetField("shown_raised", Todo).GetValue(Abierta)) Then
                             Vistos.Add(Abierta)
                             Try
                                 Cola.Dequeue()(Abierta)
@@ -173,7 +175,7 @@ Public Class PantallasTests
 
         Clic(Grilla, 1, 1)
         Dim Negativa = Pulsa(F, "BtEliminar_Click")
-        Assert.StartsWith("El Tipo de Institución esta Relacionado con  2 Institucion(es)", Negativa(1))
+        Assert.Equal("El Tipo de Institución esta Relacionado con  1 Institucion(es). Debe cambiar el 'Tipo de Institución' a la(s) Institucion(es) correspondientes", Negativa(1))
         Assert.Equal("Tipo 78", Grilla.get_TextMatrix(1, 1))
         Sql("DELETE FROM Institucion WHERE Id_Pais = 78")
         Assert.Equal({"¿Esta Seguro de Borrar este registro?", "Registro Eliminado"}, Pulsa(F, "BtEliminar_Click"))

@@ -76,7 +76,6 @@ Partial Public Class AdmIndicadores
         ' Range types: 0 a value, 1 an answer, 2 a variable; operators: 2 is "Ninguno".
         Sw = 0
         Llena_Lista(cboTipoRango, BuscaIdioma(473, "Numérico"), BuscaIdioma(0, "Pregunta"), BuscaIdioma(0, "Variable"))
-        cboTipoRango.SelectedIndex = -1
         For r = 0 To 5
             For k = 1 To 4
                 Llena_Lista(Controles("_cboOpComparacion" & k & "_" & r), "=", ">", ">=", "<", "<=")
@@ -164,7 +163,7 @@ Partial Public Class AdmIndicadores
         CmbOrdenDerivado.SelectedIndex = Nodo.Index
 
         ' The frames are locked first, so the range type set here does not reach
-        ' Cambia_Combo_TipoRango through its handler; it is called below with the stored values.
+        ' Cambia_Combo_TipoRango through its handler; it is called at the end with the stored values.
         fraIndBase.Enabled = False
         fraIndDerivado.Enabled = False
         BtGrabar.Visible = False
@@ -191,7 +190,6 @@ Partial Public Class AdmIndicadores
             _txtRango_1.Text = IIf(objMember.Rango1 = -999, "", objMember.Rango1)
             _chkRango_2.Checked = (objMember.Rango2 <> -999)
             _txtRango_2.Text = IIf(objMember.Rango2 = -999, "", objMember.Rango2)
-            Cambia_Combo_TipoRango(objMember.TipoRango, objMember)
             fraIndDerivado.Visible = False
             fraIndBase.Visible = True
         Else  'Derivado
@@ -218,6 +216,8 @@ Partial Public Class AdmIndicadores
             fraIndBase.Visible = False
             fraIndDerivado.Visible = True
         End If
+        ' The base frame always matches the range type shown, also for a base added from here.
+        Cambia_Combo_TipoRango(objMember.TipoRango, objMember)
     End Sub
 
     ''' <summary>

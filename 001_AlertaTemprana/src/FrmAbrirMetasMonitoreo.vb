@@ -24,7 +24,7 @@ Public Class FrmAbrirMetasMonitoreo
         BtEliminar.Image = My.Resources.Resource1.Borrar
         BtSalir.Image = My.Resources.Resource1.Salir
         BtImprimir.Image = My.Resources.Resource1.Printer
-        Me.Size = New System.Drawing.Size(780, 425)
+        Me.Size = New System.Drawing.Size(780 * CurrentAutoScaleDimensions.Width / 6, 425 * CurrentAutoScaleDimensions.Height / 13)
 
         Me.Text = BuscaIdioma(797, Me.Text)
         ToolTip1.SetToolTip(BtAgregar, BuscaIdioma(52, "Nueva"))

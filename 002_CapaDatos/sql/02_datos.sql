@@ -57,7 +57,7 @@ INSERT IGNORE INTO Version (Id_Version, Descripcion, Url) VALUES (1, '1.0.0.0', 
 -- The first level of the template's indicator trees, under which the indicator editors add the
 -- rest: the risk and management analyses (derived, Subtipo 0 and 1; SP_LISTADO_INDICADOR_MODULO
 -- reads their modules), and the root of the fund indicators (AdmIndicadores_Fondo).
-INSERT IGNORE INTO Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion, Tipo, Subtipo, Nivel, Nivel1, Orden)
-  VALUES (1, 1, 'RIESGO', 'Análisis de Riesgo', 1, 0, 1, 1, 1), (1, 1, 'GESTION', 'Análisis de Gestión', 1, 1, 1, 2, 2);
+INSERT IGNORE INTO Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion, Tipo, Subtipo, Nivel, Nivel1, Orden, Rango1, Rango2)
+  VALUES (1, 1, 'RIESGO', 'Análisis de Riesgo', 1, 0, 1, 1, 1, -999, -999), (1, 1, 'GESTION', 'Análisis de Gestión', 1, 1, 1, 2, 2, -999, -999);
 INSERT IGNORE INTO Indicador_Fondo (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion, Tipo, Nivel, Nivel1, Orden)
   VALUES (1, 1, 'FONDO', 'Indicadores del Fondo', 1, 1, 1, 1);
