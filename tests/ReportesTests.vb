@@ -18,6 +18,8 @@ Public Class ReportesTests
     Private Ev1, Ev2 As Long
     Private ReadOnly Año As Integer = Today.Year
     Private ReadOnly Menu As Menu_Principal
+    ' The default instances through which the menu and the forms reach each other.
+    Private ReadOnly Formas As AlertaTemprana.My.MyProject.MyForms = AlertaTemprana.My.MyProject.Forms
 
     Public Sub New()
         CapaDatos.Conexion.Datos_Conexion("alerta", "alerta", "127.0.0.1,1433", "AlertaTemprana", 1)
@@ -47,7 +49,7 @@ Public Class ReportesTests
         Globales.GId_Tipo_Usuario = 1
         Globales.GIngresoMetasEstadosFinancieros = 1
         Globales.GVisualizarAdministracion = 0
-        Menu = AlertaTemprana.My.MyProject.Forms.Menu_Principal
+        Menu = Formas.Menu_Principal
         Menu.Show()
     End Sub
 
@@ -56,6 +58,7 @@ Public Class ReportesTests
             Abierta.Close()
         Next
         Menu.Close()
+        Globales.GId_Tipo_Usuario = 0 : Globales.GId_Institucion = 0 : Globales.GIngresoMetasEstadosFinancieros = 0
         Limpia()
     End Sub
 
@@ -125,7 +128,7 @@ Public Class ReportesTests
     <Fact>
     Public Sub Informe_dinamico_de_una_institucion()
         Pulsa(Menu, "MnuInformeDinamico_Click")
-        Dim Datos = AlertaTemprana.My.MyProject.Forms.Datos_Reporte_Dinamico
+        Dim Datos = Formas.Datos_Reporte_Dinamico
         Datos.TxtInstitucion.Tag = CStr(Coop)
         Datos.TxtInstitucion.Text = "Coop Rep"
         Pulsa(Datos, "Llena_Lista")
@@ -141,7 +144,7 @@ Public Class ReportesTests
     <Fact>
     Public Sub Informe_dinamico_por_instituciones()
         Pulsa(Menu, "MnuInformeDinamicoInstituciones_Click")
-        Dim Datos = AlertaTemprana.My.MyProject.Forms.Datos_Reporte_Dinamico_Instituciones
+        Dim Datos = Formas.Datos_Reporte_Dinamico_Instituciones
         Assert.Equal({"Todas", "Fed Rep"}, Datos.cmbFederacion.Items.Cast(Of String)())
         Assert.Equal(2, Datos.ListFecha.Items.Count)
         ' A month and a federation filter the evaluations.
@@ -157,7 +160,7 @@ Public Class ReportesTests
         Globales.GId_Tipo_Usuario = 2
         Globales.GId_Institucion = Coop
         Pulsa(Menu, "MnuInformeDinamicoInstituciones_Click")
-        Datos = AlertaTemprana.My.MyProject.Forms.Datos_Reporte_Dinamico_Instituciones
+        Datos = Formas.Datos_Reporte_Dinamico_Instituciones
         Assert.Equal({"Fed Rep"}, Datos.cmbFederacion.Items.Cast(Of String)())
         Datos.Close()
     End Sub
@@ -165,7 +168,7 @@ Public Class ReportesTests
     ' The chart or volatility window as the menu opens it, with the institution chosen.
     Private Function Graficos(ByVal Opcion As ToolStripMenuItem) As Datos_Reporte_Graficos
         Pulsa(Menu, "MnuInformeGraficos_Click", Opcion)
-        Dim Datos = AlertaTemprana.My.MyProject.Forms.Datos_Reporte_Graficos
+        Dim Datos = Formas.Datos_Reporte_Graficos
         Datos.TxtInstitucion.Tag = CStr(Coop)
         Datos.TxtInstitucion.Text = "Coop Rep"
         Pulsa(Datos, "Llena_Lista")
@@ -207,7 +210,7 @@ Public Class ReportesTests
     <Fact>
     Public Sub Informes_de_la_plantilla()
         Pulsa(Menu, "MnuInformePlantilla_Click")
-        Dim Datos = AlertaTemprana.My.MyProject.Forms.Reporte_Plantilla
+        Dim Datos = Formas.Reporte_Plantilla
         Pulsa(Datos, "BtIndicadores_Click")
         Assert.Equal("Informe_Indicadores|0: " & T & "|1: 79", Reporte())
         ' The weights report takes the country first.
@@ -219,7 +222,7 @@ Public Class ReportesTests
     <Fact>
     Public Sub Analisis_de_bitacora()
         Pulsa(Menu, "MnuAnalisisBitacora_Click")
-        Dim Datos = AlertaTemprana.My.MyProject.Forms.AdmAnalisisLog_Eventos
+        Dim Datos = Formas.AdmAnalisisLog_Eventos
         Assert.Equal({"Debe ingresar un número"}, Pulsa(Datos, "BtImprimir_Click_1"))
         Datos.MkNumero.Text = "5"
         Datos.CmbComparacion.SelectedIndex = 1
@@ -232,7 +235,7 @@ Public Class ReportesTests
     <Fact>
     Public Sub Mapa_del_cubo()
         Pulsa(Menu, "MnuCubo_Click")
-        Dim Cubo = AlertaTemprana.My.MyProject.Forms.AdmCubo
+        Dim Cubo = Formas.AdmCubo
         Pulsa(Cubo, "BtAgregar_Click")
         Cubo.txtCabecera.Text = "IMF_ID;CTA_ID;VALOR"
         Cubo.txtSeparador.Text = ";"
@@ -246,7 +249,17 @@ Public Class ReportesTests
         Cubo.CmbVariables.SelectedItem = "I1.- Liquidez"
         Cubo.txtAcronimo.Text = "LIQ"
         Assert.Empty(Pulsa(Cubo, "BtGrabarInsert_Click"))
-        Assert.Equal({"I1 LIQ", "A100 CAJA"}, Enumerable.Range(1, Cubo.Grilla.Rows - 1).Select(Function(F) Cubo.Grilla.get_TextMatrix(F, 1) & " " & Cubo.Grilla.get_TextMatrix(F, 2)))
+        Dim Lineas = Function() Enumerable.Range(1, Cubo.Grilla.Rows - 1).Select(Function(F) Cubo.Grilla.get_TextMatrix(F, 1) & " " & Cubo.Grilla.get_TextMatrix(F, 2))
+        Assert.Equal({"I1 LIQ", "A100 CAJA"}, Lineas())
+        ' The selected line edited, then the other deleted.
+        Pulsa(Cubo, "Grilla_ClickEvent")
+        Pulsa(Cubo, "BtEditar_Click")
+        Cubo.txtAcronimo.Text = "LIQUIDEZ"
+        Assert.Empty(Pulsa(Cubo, "BtGrabar_Click"))
+        Cubo.Grilla.Row = 2
+        Pulsa(Cubo, "Grilla_ClickEvent")
+        Assert.Equal({"¿Esta seguro de eliminar este item?"}, Pulsa(Cubo, "BtEliminar_Click"))
+        Assert.Equal({"I1 LIQUIDEZ"}, Lineas())
         Assert.Equal({"IMF_ID;CTA_ID;VALOR/;"}, Filas("SELECT Cabecera, Separador FROM Cubo WHERE Id_Pais = 79"))
         Cubo.Close()
     End Sub
@@ -259,7 +272,7 @@ Public Class ReportesTests
         If Directory.Exists(Carpeta) Then Directory.Delete(Carpeta, True)
         Directory.CreateDirectory(Carpeta)
         Pulsa(Menu, "MnuGeneracionCubo_Click")
-        Dim Datos = AlertaTemprana.My.MyProject.Forms.AdmGeneracionCubo
+        Dim Datos = Formas.AdmGeneracionCubo
         Datos.txtDirectorio.Text = Carpeta
         Marca(Datos.ListFecha, "Marzo " & Año, "Diciembre " & (Año - 1))
         Assert.Equal("Seleccione Tipo de Reevaluación", Pulsa(Datos, "BtAceptar_Click").Last())
@@ -279,7 +292,7 @@ Public Class ReportesTests
     <Fact>
     Public Sub Esquema_de_estados_financieros()
         Pulsa(Menu, "MnuEsquemaEstadosFinancieros_Click")
-        Dim Esquema = AlertaTemprana.My.MyProject.Forms.AdmEsquema_Monitoreo_EstadosFinancieros
+        Dim Esquema = Formas.AdmEsquema_Monitoreo_EstadosFinancieros
         Dim Graba = Sub(Texto As String, Suma As Integer)
                         Esquema.txtTitulo.Text = Texto
                         Esquema.txtItem.Text = "A100"
@@ -308,7 +321,7 @@ Public Class ReportesTests
     Public Sub Esquema_de_indicadores_borrado()
         AgregarCN.Esquema_MetasIndicador("I1", T, P)
         Pulsa(Menu, "MnuEsquemaIndicadores_Click")
-        Dim Esquema = AlertaTemprana.My.MyProject.Forms.AdmEsquema_MonitoreoIndicador
+        Dim Esquema = Formas.AdmEsquema_MonitoreoIndicador
         Assert.Equal({"Debe seleccionar un registro"}, Pulsa(Esquema, "BtEliminar_Click"))
         Esquema.Grilla.Row = 1
         Pulsa(Esquema, "Grilla_ClickEvent")
@@ -323,7 +336,7 @@ Public Class ReportesTests
     Public Sub Metas_de_monitoreo_lista_impresion_y_borrado()
         AgregarCN.MetasMonitoreo(0, "", Año, U, Coop, 2, 0, T, P)
         Pulsa(Menu, "MnuMetasMonitoreo_Click")
-        Dim Metas = AlertaTemprana.My.MyProject.Forms.FrmAbrirMetasMonitoreo
+        Dim Metas = Formas.FrmAbrirMetasMonitoreo
         Dim Celda = Function(Col As Integer)
                         Metas.Sp_Periodo.Row = 1
                         Metas.Sp_Periodo.Col = Col
@@ -336,8 +349,8 @@ Public Class ReportesTests
         Assert.Equal("Informe_MetasMonitoreo|0: " & Id, Reporte())
         ' Nueva opens the goal launcher inside the main window.
         Pulsa(Metas, "BtAgregar_Click")
-        Assert.Same(Menu, AlertaTemprana.My.MyProject.Forms.Datos_IngresoMetasMonitoreo.MdiParent)
-        AlertaTemprana.My.MyProject.Forms.Datos_IngresoMetasMonitoreo.Close()
+        Assert.Same(Menu, Formas.Datos_IngresoMetasMonitoreo.MdiParent)
+        Formas.Datos_IngresoMetasMonitoreo.Close()
         Pulsa(Metas, "Sp_Periodo_ClickEvent", Metas.Sp_Periodo, New AxFPSpread._DSpreadEvents_ClickEvent(1, 1))
         Assert.Equal({"¿Esta Seguro de Borrar este registro?", "Registro Eliminado"}, Pulsa(Metas, "BtEliminar_Click"))
         Assert.Equal(0, Metas.Sp_Periodo.MaxRows)
@@ -347,7 +360,7 @@ Public Class ReportesTests
         Globales.GIngresoMetasEstadosFinancieros = 0
         Globales.GId_Tipo_Usuario = 2
         Pulsa(Menu, "MnuMetasMonitoreo_Click")
-        Metas = AlertaTemprana.My.MyProject.Forms.FrmAbrirMetasMonitoreo
+        Metas = Formas.FrmAbrirMetasMonitoreo
         Assert.Equal("False/False/True", Metas.BtAgregar.Visible & "/" & Metas.BtEliminar.Visible & "/" & Metas.BtImprimir.Visible)
         Metas.Close()
     End Sub
@@ -357,7 +370,7 @@ Public Class ReportesTests
         AgregarCN.MetasMonitoreo(0, "", Año, U, Coop, 1, 0, T, P)
         AgregarCN.MetasIndicador(0, "", Año, U, Coop, 0, T, P)
         Pulsa(Menu, "MnuIngresoMetasMonitoreo_Click")
-        Dim Monitoreo = AlertaTemprana.My.MyProject.Forms.Datos_IngresoMetasMonitoreo
+        Dim Monitoreo = Formas.Datos_IngresoMetasMonitoreo
         Assert.Equal({"Debe Seleccionar una Institución"}, Pulsa(Monitoreo, "BtAceptar_Click"))
         Monitoreo.TxtInstitucion.Tag = CStr(Coop)
         Monitoreo.TxtInstitucion.Text = "Coop Rep"
@@ -370,7 +383,7 @@ Public Class ReportesTests
         Assert.True(Monitoreo.Visible)
         Monitoreo.Close()
         Pulsa(Menu, "MnuIngresoMetasIndicador_Click")
-        Dim Indicador = AlertaTemprana.My.MyProject.Forms.Datos_IngresoMetasIndicador
+        Dim Indicador = Formas.Datos_IngresoMetasIndicador
         Indicador.TxtInstitucion.Tag = CStr(Coop)
         Indicador.TxtInstitucion.Text = "Coop Rep"
         Assert.Equal({"Ya existe metas ingresadas para el año seleccionado"}, Pulsa(Indicador, "BtAceptar_Click"))
