@@ -5,9 +5,6 @@
 ' behind the SQL Server stand-in; all rows go to country 916: a template with accounts A1 and P1,
 ' variable V1, temporary variable T1 and, under module M1, indicator L1 = A1 / P1 * 100 (red
 ' below 40, yellow from 40 to 60, green from 60).
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports AlertaTemprana
 
 Public Class EvaluacionFormsTests
     Implements IDisposable

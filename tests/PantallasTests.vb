@@ -4,11 +4,6 @@
 ' set on the form's controls, each button's handler is invoked, every MsgBox is answered Yes with
 ' its text kept, and the dialogs that open are worked as a user works them. Against MariaDB behind
 ' the SQL Server stand-in; all rows go to country 78.
-Imports System.IO
-Imports System.IO.Compression
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports AlertaTemprana
 
 Public Class PantallasTests
     Implements IDisposable

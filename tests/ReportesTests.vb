@@ -3,10 +3,6 @@
 ' handler invoked and every MsgBox answered Yes with its text kept. What a report hands FrmInformes
 ' is read from the Crystal stand-in (report name and parameter values). Against MariaDB behind the
 ' SQL Server stand-in; all rows go to country 79.
-Imports System.IO
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports AlertaTemprana
 
 Public Class ReportesTests
     Implements IDisposable

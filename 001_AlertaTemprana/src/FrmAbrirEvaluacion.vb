@@ -1,6 +1,3 @@
-Imports CapaNegocio
-Imports ObjetosBD
-Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
 ''' <summary>
 ''' The user's evaluations, filtered by type, state, year, month, cooperative type, federation

@@ -1,6 +1,3 @@
-Imports CapaNegocio
-Imports ObjetosBD
-Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
 ''' <summary>
 ''' One evaluation in two steps: its header (template, institution, accounting date, type,
