@@ -7,4 +7,4 @@ dotnet build AlertaTemprana.slnx -nologo -v q -clp:ErrorsOnly
 RELOAD=${RELOAD:-1} bash stubs/SqlServer/start.sh
 runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 x=""; [ -n "${DISPLAY:-}" ] || x="xvfb-run -a"
-MONO_IOMAP=all $x mono "$runner" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none "$@"
+MONO_IOMAP=all timeout 2400 $x mono "$runner" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none "$@"
