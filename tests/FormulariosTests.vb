@@ -2,12 +2,6 @@
 ' (001_AlertaTemprana), run as its menu runs them: the same default instances and globals (Friend,
 ' so reached by reflection), each button's handler invoked, and every MsgBox answered Yes with its
 ' text kept. Against MariaDB behind the SQL Server stand-in; all rows go to country 910.
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports AlertaTemprana
-
-' The program's globals and default instances are shared by every test that runs its forms.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class FormulariosTests
     Implements IDisposable
@@ -245,9 +239,9 @@ Public Class FormulariosTests
         Assert.Equal("Crecerá/30-06-2026/Fed Frm", Guardada.Descripcion & "/" & CDate(Guardada.Fecha_Expectativa).ToString("dd-MM-yyyy") & "/" & Guardada.Descripcion_Institucion)
         ' The periods are kept as the dates of the evaluations looked at.
         Dim Periodos As New List(Of String)
-        Using Cn As New SqlClient.SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=AlertaTemprana;User ID=alerta;Password=alerta")
+        Using Cn As New SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=AlertaTemprana;User ID=alerta;Password=alerta")
             Cn.Open()
-            Using Dr = New SqlClient.SqlCommand("SELECT Fecha_Contable3, Fecha_Contable4 FROM Expectativa WHERE Id_Pais = 910", Cn).ExecuteReader()
+            Using Dr = New SqlCommand("SELECT Fecha_Contable3, Fecha_Contable4 FROM Expectativa WHERE Id_Pais = 910", Cn).ExecuteReader()
                 Dr.Read()
                 Periodos.Add(CDate(Dr(0)).ToString("yyyy-MM-dd") & " " & CDate(Dr(1)).ToString("yyyy-MM-dd"))
             End Using

@@ -1,5 +1,3 @@
-Imports CapaNegocio
-Imports Microsoft.VisualBasic.Compatibility.VB6
 ''' <summary>
 ''' Lets a user with several current templates choose one. The choice comes back in
 ''' GId_Plantilla_Usuario and GDescripcion_Plantilla_Usuario ("5.- Base"); leaving without one
@@ -22,7 +20,7 @@ Public Class FrmEleccion_Plantillla
         For I As Integer = 1 To Lista.Count
             With CType(Lista.Item(I), ObjetosBD.PlantillaOBD)
                 cmbPlantilla.Items.Add(.Id_Plantilla & ".- " & .Descripcion)
-                SetItemData(cmbPlantilla, I - 1, .Id_Plantilla)
+                VB6.SetItemData(cmbPlantilla, I - 1, .Id_Plantilla)
             End With
         Next
     End Sub
@@ -32,7 +30,7 @@ Public Class FrmEleccion_Plantillla
             MsgBox(Idioma.BuscaIdioma(363, "Debe seleccionar un registro"), MsgBoxStyle.Information, "Alerta Temprana ")
             Exit Sub
         End If
-        GId_Plantilla_Usuario = GetItemData(cmbPlantilla, cmbPlantilla.SelectedIndex)
+        GId_Plantilla_Usuario = VB6.GetItemData(cmbPlantilla, cmbPlantilla.SelectedIndex)
         GDescripcion_Plantilla_Usuario = cmbPlantilla.SelectedItem.ToString
         Me.Close()
     End Sub

@@ -1,4 +1,3 @@
-Imports CapaNegocio
 ''' <summary>
 ''' An institution's financial expectations: the accounts and the chosen indicators of up to four
 ''' evaluations side by side, and the expectation the user writes about them (description, expected

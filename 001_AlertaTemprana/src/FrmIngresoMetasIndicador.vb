@@ -1,4 +1,3 @@
-Imports CapaNegocio
 ''' <summary>
 ''' Entry of one year's goals, month by month, for each indicator of the template's goal scheme
 ''' (AdmEsquema_MonitoreoIndicador). Datos_IngresoMetasIndicador sets txtAño, txtInstitucion and

@@ -1,4 +1,3 @@
-Imports CapaNegocio
 ''' <summary>
 ''' Entry of one year's financial-statement goals, month by month, for each coded line of the
 ''' template's monitoring scheme (the five tabs of AdmEsquema_Monitoreo_EstadosFinancieros).

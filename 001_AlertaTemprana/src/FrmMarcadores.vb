@@ -1,4 +1,3 @@
-Imports CapaNegocio
 ''' <summary>
 ''' Adds (AuxTipo_Mantencion 1) or edits (2) one Word bookmark of the user in template
 ''' AuxId_Plantilla: its name, its description, the data whose value fills it, picked in
