@@ -54,8 +54,8 @@ Public Class FormulariosTests
     ' An evaluation of the institution at the month's end, with account A100 and indicator I1.
     Private Sub Evaluacion(ByVal Fecha As String, ByVal Cuenta As Double, ByVal Indicador As Double)
         Sql("INSERT INTO Evaluacion (Id_Pais, Id_Plantilla, Id_Institucion, Id_Usuario, Fecha_Contable) VALUES (910, " & T & ", " & Inst & ", " & U & ", '" & Fecha & "')")
-        Sql("INSERT INTO Detalle_Evaluacion_Cuenta (Id_Evaluacion, Id_Cuenta, Valor) SELECT MAX(Id_Evaluacion), 'A100', " & Cuenta & " FROM Evaluacion WHERE Id_Pais = 910")
-        Sql("INSERT INTO Detalle_Evaluacion_Indicador (Id_Evaluacion, Id_Indicador, Valor, TextoSemaforo, EstadoSemaforo) SELECT MAX(Id_Evaluacion), 'I1', " & Indicador & ", 'Bueno', 4 FROM Evaluacion WHERE Id_Pais = 910")
+        Sql("INSERT INTO Detalle_Evaluacion_Cuenta (Id_Evaluacion, Id_Cuenta, Valor) SELECT MAX(Id_Evaluacion), 'A100', " & Cuenta & " FROM Evaluacion WHERE Id_Pais = 910 HAVING COUNT(*) > 0")
+        Sql("INSERT INTO Detalle_Evaluacion_Indicador (Id_Evaluacion, Id_Indicador, Valor, TextoSemaforo, EstadoSemaforo) SELECT MAX(Id_Evaluacion), 'I1', " & Indicador & ", 'Bueno', 4 FROM Evaluacion WHERE Id_Pais = 910 HAVING COUNT(*) > 0")
     End Sub
 
     Private Shared Sub Pon(ByVal Nombre As String, ByVal Valor As Object)

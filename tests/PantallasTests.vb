@@ -331,7 +331,7 @@ Public Class PantallasTests
         AgregarCN.Cuenta("A100", "Caja", 1, T, P)
         For Each Periodo In {"2025-12-31,1000", "2026-03-31,1200"}
             Sql("INSERT INTO Evaluacion (Id_Pais, Id_Plantilla, Id_Institucion, Id_Usuario, Fecha_Contable) VALUES (78, " & T & ", " & Fed & ", 7801, '" & Periodo.Split(","c)(0) & "')")
-            Sql("INSERT INTO Detalle_Evaluacion_Cuenta (Id_Evaluacion, Id_Cuenta, Valor) SELECT MAX(Id_Evaluacion), 'A100', " & Periodo.Split(","c)(1) & " FROM Evaluacion WHERE Id_Pais = 78")
+            Sql("INSERT INTO Detalle_Evaluacion_Cuenta (Id_Evaluacion, Id_Cuenta, Valor) SELECT MAX(Id_Evaluacion), 'A100', " & Periodo.Split(","c)(1) & " FROM Evaluacion WHERE Id_Pais = 78 HAVING COUNT(*) > 0")
         Next
         AgregarCN.Marcador("Caja", "Caja del mes", "", "", "", "A100", 2, U, T, P)
         AgregarCN.Marcador("Tendencia", "Caja sube o baja", "Sube", "Igual", "Baja", "A100", 2, U, T, P)

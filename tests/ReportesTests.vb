@@ -35,8 +35,8 @@ Public Class ReportesTests
         For Each E In {(Año - 1) & "-12-31,1,1000,7.5", Año & "-03-31,0,1200,8"}
             Dim V = E.Split(","c)
             Sql("INSERT INTO Evaluacion (Id_Pais, Id_Plantilla, Id_Institucion, Id_Usuario, Fecha_Contable, VistoBueno) VALUES (79, " & T & ", " & Coop & ", " & U & ", '" & V(0) & "', " & V(1) & ")")
-            Sql("INSERT INTO Detalle_Evaluacion_Cuenta (Id_Evaluacion, Id_Cuenta, Valor) SELECT MAX(Id_Evaluacion), 'A100', " & V(2) & " FROM Evaluacion WHERE Id_Pais = 79")
-            Sql("INSERT INTO Detalle_Evaluacion_Indicador (Id_Evaluacion, Id_Indicador, Valor) SELECT MAX(Id_Evaluacion), 'I1', " & V(3) & " FROM Evaluacion WHERE Id_Pais = 79")
+            Sql("INSERT INTO Detalle_Evaluacion_Cuenta (Id_Evaluacion, Id_Cuenta, Valor) SELECT MAX(Id_Evaluacion), 'A100', " & V(2) & " FROM Evaluacion WHERE Id_Pais = 79 HAVING COUNT(*) > 0")
+            Sql("INSERT INTO Detalle_Evaluacion_Indicador (Id_Evaluacion, Id_Indicador, Valor) SELECT MAX(Id_Evaluacion), 'I1', " & V(3) & " FROM Evaluacion WHERE Id_Pais = 79 HAVING COUNT(*) > 0")
         Next
         Dim Ids = Filas("SELECT Id_Evaluacion FROM Evaluacion WHERE Id_Pais = 79 ORDER BY Fecha_Contable")
         Ev1 = Ids(0) : Ev2 = Ids(1)
