@@ -3,11 +3,8 @@
 # and runs the xunit tests under Mono (under Xvfb where there is no display).
 set -e
 cd "$(dirname "$0")/.."
-# One run at a time: runs share the database and each test class's rows, and a run rebuilds Tests.dll
-# (the build servers and the database that outlive the run don't hold the lock).
-exec 9>/tmp/alerta-tests.lock && flock 9
-dotnet build AlertaTemprana.slnx -nologo -v q -clp:ErrorsOnly 9>&-
-RELOAD=${RELOAD:-1} bash stubs/SqlServer/start.sh 9>&-
+dotnet build AlertaTemprana.slnx -nologo -v q -clp:ErrorsOnly
+RELOAD=${RELOAD:-1} bash stubs/SqlServer/start.sh
 runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 x=""; [ -n "${DISPLAY:-}" ] || x="xvfb-run -a"
 MONO_IOMAP=all timeout 2400 $x mono "$runner" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none "$@"
