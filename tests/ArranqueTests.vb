@@ -1,7 +1,7 @@
 ' The start's login path (Arranque.Ingreso_Usuario) over the database script's administrator.
 Public Class ArranqueTests
     Public Sub New()
-        CapaDatos.Conexion.Datos_Conexion("alerta", "alerta", "127.0.0.1,1433", "AlertaTemprana", 1)
+        Conecta()
     End Sub
 
     <Fact>

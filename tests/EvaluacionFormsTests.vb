@@ -1,20 +1,18 @@
 ' The evaluation screens of the program (FrmAntecedentes, FrmAbrirEvaluacion, and FrmVerEvaluacion
 ' with its print dialogs) opened from Menu_Principal as a user works them: the form's own handlers
 ' are invoked, every MsgBox is answered Yes with its text kept, and the dialogs that open are worked
-' as a user works them (the handlers are Private, so reached by reflection). Against MariaDB
-' behind the SQL Server stand-in; all rows go to country 916: a template with accounts A1 and P1,
-' variable V1, temporary variable T1 and, under module M1, indicator L1 = A1 / P1 * 100 (red
-' below 40, yellow from 40 to 60, green from 60).
+' as a user works them (Comun.Haz). Against MariaDB behind the SQL Server stand-in; all rows go
+' to country 916: a template with accounts A1 and P1, variable V1, temporary variable T1 and, under
+' module M1, indicator L1 = A1 / P1 * 100 (red below 40, yellow from 40 to 60, green from 60).
 
 Public Class EvaluacionFormsTests
     Implements IDisposable
 
     Const P As Integer = 916
-    Const Todo As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
     Private ReadOnly Menu As Menu_Principal
 
     Public Sub New()
-        CapaDatos.Conexion.Datos_Conexion("alerta", "alerta", "127.0.0.1,1433", "AlertaTemprana", 1)
+        Conecta()
         Limpia()
         Sql("INSERT INTO Plantilla (Id_Plantilla, Id_Pais, Descripcion, Plantilla_Vigente) VALUES (9161, 916, 'Plant 916', 1)")
         Sql("INSERT INTO Usuario (Id_Usuario, Id_Pais, Login, Nombre, Id_Tipo_Usuario, Id_Plantilla) VALUES (9161, 916, 'eval916', 'Eva', 1, 9161)")
@@ -40,59 +38,9 @@ Public Class EvaluacionFormsTests
         Limpia()
     End Sub
 
-    Private Shared Sub Sql(ByVal Sentencia As String)
-        EjecutarSentenciaCN.EjecutarSentencia(Sentencia)
-    End Sub
-
     Private Shared Sub Limpia()
-        For Each Detalle In {"Cuenta", "Variable", "VarTemp", "Indicador"}
-            Sql("DELETE FROM Detalle_Evaluacion_" & Detalle & " WHERE Id_Evaluacion IN (SELECT Id_Evaluacion FROM Evaluacion WHERE Id_Pais = 916)")
-        Next
-        For Each Tabla In {"Evaluacion", "Indicador", "VarTemp", "Variable", "Cuenta", "Institucion", "Usuario", "Plantilla"}
-            Sql("DELETE FROM " & Tabla & " WHERE Id_Pais = 916")
-        Next
+        Comun.Limpia(P, "Evaluacion", "Indicador", "VarTemp", "Variable", "Cuenta", "Institucion", "Usuario", "Plantilla")
     End Sub
-
-    ' The default instances (My.Forms) that the program's own code reaches by the form's name.
-    Private Shared ReadOnly Property Formas As AlertaTemprana.My.MyProject.MyForms
-        Get
-            Return AlertaTemprana.My.MyProject.Forms
-        End Get
-    End Property
-
-    ' Runs a handler of the form (with Argumento as its event data) and returns the texts of the
-    ' message boxes shown meanwhile, each answered Yes; the other dialogs that open meanwhile go,
-    ' in order, to Dialogos, which work them and close them.
-    Private Shared Function Pulsa(ByVal Formulario As Form, ByVal Handler As String, Optional ByVal Argumento As Object = Nothing,
-                                  Optional ByVal Dialogos As Action(Of Form)() = Nothing) As List(Of String)
-        Dim Mensajes As New List(Of String)
-        Dim Vistos As New HashSet(Of Form)
-        Dim Cola As New Queue(Of Action(Of Form))(If(Dialogos, {}))
-        Dim Fallo As Exception = Nothing
-        Using Reloj As New Timer With {.Interval = 50}
-            AddHandler Reloj.Tick,
-                Sub()
-                    For Each Abierta In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Modal AndAlso Not Vistos.Contains(x)).ToList()
-                        Vistos.Add(Abierta)
-                        If Abierta.GetType().Name = "MessageBoxForm" Then
-                            Mensajes.Add(CStr(Abierta.GetType().GetField("msgbox_text", Todo).GetValue(Abierta)))
-                            Abierta.DialogResult = DialogResult.Yes
-                        ElseIf Cola.Count > 0 Then
-                            Try
-                                Cola.Dequeue()(Abierta)
-                            Catch ex As Exception
-                                Fallo = ex
-                                Abierta.Close()
-                            End Try
-                        End If
-                    Next
-                End Sub
-            Reloj.Start()
-            Formulario.GetType().GetMethod(Handler, Todo).Invoke(Formulario, {Formulario, If(Argumento, EventArgs.Empty)})
-        End Using
-        If Fallo IsNot Nothing Then Throw Fallo
-        Return Mensajes
-    End Function
 
     ' Types a value into the value column of a sheet of FrmAntecedentes, in the row of Codigo.
     Private Shared Sub Valor(ByVal Hoja As AxFPSpread.AxvaSpread, ByVal Codigo As String, ByVal Texto As String)
@@ -163,8 +111,7 @@ Public Class EvaluacionFormsTests
     Private Shared Function Graba(ByVal Fecha As String, ByVal A1 As Double) As Long
         Dim Cuentas As New Collection From {New Paso_Detalle_Evaluacion_CuentaOBD With {.Id_Cuenta = "A1", .Valor = A1},
                                             New Paso_Detalle_Evaluacion_CuentaOBD With {.Id_Cuenta = "P1", .Valor = 60}}
-        AgregarCN.Paso_Detalle_Evaluacion(9161, Cuentas, New Collection)
-        Return CType(AgregarCN.Evaluacion(9161, 9162, "", Fecha, "Eval " & Fecha, "", 1, 9161, P).Item(1), EvaluacionOBD).Id_Evaluacion
+        Return CType(AgregarCN.Evaluacion(9161, 9162, "", Fecha, "Eval " & Fecha, "", 1, 9161, P, Cuentas, New Collection).Item(1), EvaluacionOBD).Id_Evaluacion
     End Function
 
     ' The ids in column 1 of a sheet.
@@ -207,6 +154,7 @@ Public Class EvaluacionFormsTests
         Assert.Equal("Cerrada", Hoja.Text)
         Assert.Equal({"¿Esta Seguro de Borrar este registro?", "Registro Eliminado"}, Pulsa(L, "BtEliminar_Click"))
         Assert.Equal({Febrero}, Ids(Hoja))
+        Assert.Empty(ListarCN.Listar_Valores_Cuentas_por_Evaluacion(Enero))
     End Sub
 
     ' Printing a chart of the analysis asks what to print: leaving the question prints nothing;

@@ -1,14 +1,15 @@
 ' Evaluation procedures (002_CapaDatos/sql/05_evaluacion.sql) through the program's own classes,
 ' against MariaDB behind the SQL Server stand-in. Each test builds its own template in country
 ' 505: accounts A1 P1 I1, variable V1, temporary variable VT1 = A1 - P1, and under a derived
-' module M two base indicators, IND1 = VT1 / A1 * 100 and IND2 = I1 / V1, with ranges.
+' module M two base indicators, IND1 = VT1 / A1 * 100 and IND2 = I1 / V1, with ranges. Saving an
+' evaluation, its analysis and its deletion are EvaluacionFormsTests'.
 
 Public Class EvaluacionTests
     Const P As Integer = 505
     Const U As Integer = 5051
 
     Public Sub New()
-        CapaDatos.Conexion.Datos_Conexion("alerta", "alerta", "127.0.0.1,1433", "AlertaTemprana", 1)
+        Conecta()
     End Sub
 
     ' Saves an indicator through ModificarCN (Indicador_Base or Indicador_Derivado): the given
@@ -69,20 +70,16 @@ Public Class EvaluacionTests
             Cuentas.Add(New Paso_Detalle_Evaluacion_CuentaOBD With {.Id_Cuenta = C.Item1, .Valor = C.Item2})
         Next
         Variables.Add(New Paso_Detalle_Evaluacion_VariableOBD With {.Id_Variable = "V1", .Valor = V1})
-        AgregarCN.Paso_Detalle_Evaluacion(U, Cuentas, Variables)
-        Return CType(AgregarCN.Evaluacion(U, Inst, "", Fecha, "Eval " & Fecha, "", 1, Plantilla, P).Item(1), EvaluacionOBD).Id_Evaluacion
+        Return CType(AgregarCN.Evaluacion(U, Inst, "", Fecha, "Eval " & Fecha, "", 1, Plantilla, P, Cuentas, Variables).Item(1), EvaluacionOBD).Id_Evaluacion
     End Function
 
     ' The program's calculation, UI/Evaluaciones.vb Evaluar_Formulas, as the evaluation screen runs
-    ' it for GId_Eval (the module and the globals are Friend, so reached by reflection).
+    ' it for GId_Eval.
     Private Shared Sub Evaluar_Formulas(ByVal Eval As Long, ByVal Plantilla As Integer)
-        Dim Programa = GetType(AlertaTemprana.Menu_Principal).Assembly
-        Dim Globales = Programa.GetType("AlertaTemprana.Globales")
-        Globales.GetField("GId_Eval").SetValue(Nothing, Eval)
-        Globales.GetField("GId_Usuario").SetValue(Nothing, U)
-        Globales.GetField("GId_Pais").SetValue(Nothing, P)
-        Programa.GetType("AlertaTemprana.Evaluaciones").GetMethod("Evaluar_Formulas", Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).
-            Invoke(Nothing, New Object() {New System.Windows.Forms.Label, Plantilla})
+        Globales.GId_Eval = Eval
+        Globales.GId_Usuario = U
+        Globales.GId_Pais = P
+        Evaluaciones.Evaluar_Formulas(New Label, Plantilla)
     End Sub
 
     ' What FrmVerEvaluacion shows of one indicator: value, state and its text per period.
@@ -90,24 +87,6 @@ Public Class EvaluacionTests
         Return ListarCN.Muestra_Analisis_por_Indicador(Eval, 1, Id).Cast(Of IndicadorOBD)().Select(
             Function(x) x.Fecha_Formato & " " & Math.Round(x.Valor, 4).ToString(Globalization.CultureInfo.InvariantCulture) & " " & x.EstadoSemaforo & " " & x.TextoSemaforo).ToList()
     End Function
-
-    <Fact>
-    Public Sub Evaluacion_de_dos_fechas_da_valores_y_semaforos()
-        Dim Pl = Plantilla()
-        Dim Inst = Institucion(Pl, "Coop A")
-        Dim Marzo = Graba(Pl, Inst, "20240331", 1000, 850, 50, 100)
-        Dim Abril = Graba(Pl, Inst, "20240430", 1200, 900, 300, 100)
-        Evaluar_Formulas(Marzo, Pl)
-        Evaluar_Formulas(Abril, Pl)
-
-        Assert.Equal({"Abril 2024 25 5 V+", "Marzo 2024 15 2 A-"}, Periodos(Abril, "IND1"))
-        Assert.Equal({"Abril 2024 3 4 V-", "Marzo 2024 0.5 0 R-"}, Periodos(Abril, "IND2"))
-        ' The module weighs its indicators' states: 50 + 50 in April, 25 + 0 in March.
-        Assert.Equal({"Abril 2024 100 4 V-", "Marzo 2024 25 0 R-"}, Periodos(Abril, "M"))
-        Assert.Equal(300, ListarCN.Listar_Valores_VarTemp(Abril).Cast(Of VarTempOBD)().Single().Valor)
-        ' FrmVerEvaluacion's index of the risk analysis: the module's indicators.
-        Assert.Equal({"M IND1", "M IND2"}, ListarCN.Carga_Indices_Evaluacion(Abril, 0).Cast(Of AuxiliaresOBD)().Select(Function(x) x.Texto3 & " " & x.Texto4))
-    End Sub
 
     <Fact>
     Public Sub Reevaluacion_tras_cambiar_la_formula()
@@ -140,20 +119,8 @@ Public Class EvaluacionTests
             Function(x) x.Id_Cuenta & " " & x.Valor).OrderBy(Function(x) x).ToArray())
         Assert.Equal({"Abril 2024 13.6364 2 A-"}, Periodos(Consolidada, "IND1"))
         Assert.Equal({"Abril 2024 3.1 4 V-"}, Periodos(Consolidada, "IND2"))
-    End Sub
-
-    <Fact>
-    Public Sub Borrar_una_evaluacion_quita_sus_filas()
-        Dim Pl = Plantilla()
-        Dim Inst = Institucion(Pl, "Coop B")
-        Dim Marzo = Graba(Pl, Inst, "20240331", 1000, 850, 50, 100)
-        Evaluar_Formulas(Marzo, Pl)
-
-        Assert.True(EliminarCN.Evaluacion(Marzo))
-        Assert.Equal(0, Validacion_Evaluacion.Valida_Evaluacion(Inst, "20240331", Pl, P).Count)
-        Assert.Equal(0, ListarCN.Listar_Valores_Cuentas_por_Evaluacion(Marzo).Count)
-        Assert.Equal(0, Periodos(Marzo, "IND1").Count)
-        Assert.False(EliminarCN.Evaluacion(Marzo))
+        ' The module weighs its indicators' states: 25 for yellow, 50 for green.
+        Assert.Equal({"Abril 2024 75 4 V-"}, Periodos(Consolidada, "M"))
     End Sub
 
     ' An approved evaluation can't be reopened; approval needs a closed one.

@@ -1,19 +1,18 @@
 ' The indicator editors AdmIndicadores and AdmIndicadores_Fondo of the program, run as its menu
 ' runs them: the default instances, their buttons clicked, tree nodes clicked through their
 ' handlers, the dialogs NuevoIndicador and AdmEditorFormula answered as a user would, and every
-' MsgBox answered Yes with its text kept. Against MariaDB behind the SQL Server stand-in; all
-' rows go to country 88, template 881.
+' MsgBox answered Yes with its text kept (Comun.Haz). Against MariaDB behind the SQL Server
+' stand-in; all rows go to country 88, template 881.
 Public Class IndicadoresTests
     Implements IDisposable
 
     Const P As Integer = 88
     Const T As Integer = 881
-    Const Todo As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
     ' The tree of the template: R (level 1), its derived D1 weighting the bases B1 and B2, whose
     ' ranges R- and V+ are in use with one comparison each.
     Public Sub New()
-        CapaDatos.Conexion.Datos_Conexion("alerta", "alerta", "127.0.0.1,1433", "AlertaTemprana", 1)
+        Conecta()
         Limpia()
         Sql("INSERT INTO Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion, Tipo, Nivel, Nivel1, Nivel2, Nivel3, Rango1, Rango2, " &
             "R0_Usar, R0_Valor1, R0_Oplogico1, R5_Usar, R5_Valor1, R5_Oplogico1) VALUES " &
@@ -33,47 +32,16 @@ Public Class IndicadoresTests
         Limpia()
     End Sub
 
-    Private Shared Sub Sql(ByVal Sentencia As String)
-        EjecutarSentenciaCN.EjecutarSentencia(Sentencia)
-    End Sub
-
     Private Shared Sub Limpia()
-        For Each Tabla In {"Indicador", "Ponderacion_Indicador", "Indicador_Fondo"}
-            Sql("DELETE FROM " & Tabla & " WHERE Id_Pais = 88")
-        Next
+        Comun.Limpia(P, "Indicador", "Ponderacion_Indicador", "Indicador_Fondo")
     End Sub
 
     Private Shared Function Indicador(ByVal Codigo As String) As IndicadorOBD
         Return ListarCN.Indicadores(T, P, Codigo).Cast(Of IndicadorOBD)().SingleOrDefault()
     End Function
 
-    ' Runs Accion and returns the texts of the message boxes shown meanwhile, each answered Yes.
-    ' Dialogo, when given, acts on the first other modal form that opens.
-    Private ReadOnly Mensajes As New List(Of String)
-    Private Function Pulsa(ByVal Accion As Action, Optional ByVal Dialogo As Action(Of Windows.Forms.Form) = Nothing) As List(Of String)
-        Dim Desde = Mensajes.Count
-        Using Reloj As New Windows.Forms.Timer With {.Interval = 50}
-            AddHandler Reloj.Tick,
-                Sub()
-                    For Each Abierta In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().Where(Function(x) x.Visible AndAlso x.Modal).ToList()
-                        If Abierta.GetType().Name = "MessageBoxForm" Then
-                            Mensajes.Add(Abierta.GetType().GetField("msgbox_text", Todo).GetValue(Abierta))
-                            Abierta.DialogResult = Windows.Forms.DialogResult.Yes
-                        ElseIf Dialogo IsNot Nothing Then
-                            Dim Accion2 = Dialogo
-                            Dialogo = Nothing
-                            Accion2(Abierta)
-                        End If
-                    Next
-                End Sub
-            Reloj.Start()
-            Accion()
-        End Using
-        Return Mensajes.GetRange(Desde, Mensajes.Count - Desde)
-    End Function
-
     ' What a user types into NuevoIndicador before Aceptar.
-    Private Shared Function Nuevo(ByVal Codigo As String, ByVal Descripcion As String) As Action(Of Windows.Forms.Form)
+    Private Shared Function Nuevo(ByVal Codigo As String, ByVal Descripcion As String) As Action(Of Form)
         Return Sub(Dialogo)
                    Dim D = CType(Dialogo, AlertaTemprana.NuevoIndicador)
                    D.TxtCodigo.Text = Codigo
@@ -83,10 +51,10 @@ Public Class IndicadoresTests
     End Function
 
     ' A click on the tree node of key Clave ("N" and the positions), as the mouse selects it.
-    Private Sub Clic(ByVal Forma As Windows.Forms.Form, ByVal Handler As String, ByVal Clave As String)
-        Dim Arbol = CType(Forma.Controls.Find("Arbol", True)(0), Windows.Forms.TreeView)
+    Private Shared Sub Clic(ByVal Forma As Form, ByVal Handler As String, ByVal Clave As String)
+        Dim Arbol = CType(Forma.Controls.Find("Arbol", True)(0), TreeView)
         Arbol.SelectedNode = Arbol.Nodes.Find(Clave, True)(0)
-        Pulsa(Sub() Forma.GetType().GetMethod(Handler, Todo).Invoke(Forma, {Arbol, New Windows.Forms.TreeNodeMouseClickEventArgs(Arbol.SelectedNode, Windows.Forms.MouseButtons.Left, 1, 0, 0)}))
+        Pulsa(Forma, Handler, Comun.Clic(Arbol.SelectedNode), Remitente:=Arbol)
     End Sub
 
     Private Shared Function Editor() As AlertaTemprana.AdmIndicadores
@@ -99,8 +67,8 @@ Public Class IndicadoresTests
     Public Sub Base_con_dos_rangos_se_agrega_edita_y_borra()
         Dim F = Editor()
         Clic(F, "Arbol_NodeClick", "N11")
-        Assert.Equal({"El Codigo del Indicador ya existe"}, Pulsa(Sub() F.BtAgregarBase.PerformClick(), Nuevo("B2", "Otra")))
-        Pulsa(Sub() F.BtAgregarBase.PerformClick(), Nuevo("B3", "Inversiones"))
+        Assert.Equal({"El Codigo del Indicador ya existe"}, Haz(Sub() F.BtAgregarBase.PerformClick(), Nuevo("B2", "Otra")))
+        Haz(Sub() F.BtAgregarBase.PerformClick(), Nuevo("B3", "Inversiones"))
         F._chkEstadoUsar_1.Checked = False
         F._chkEstadoUsar_2.Checked = False
         F._chkEstadoUsar_3.Checked = False
@@ -112,7 +80,7 @@ Public Class IndicadoresTests
         F._cboOpLogico1_5.SelectedIndex = 0
         F._cboOpComparacion2_5.SelectedIndex = 4
         F._txtValor2_5.Text = "9"
-        Assert.Equal({"Indicador Modificado"}, Pulsa(Sub() F.BtGrabar.PerformClick()))
+        Assert.Equal({"Indicador Modificado"}, Haz(Sub() F.BtGrabar.PerformClick()))
 
         ' Last among the children of D1, with its two ranges; the others are kept unused.
         Dim B = Indicador("B3")
@@ -124,15 +92,15 @@ Public Class IndicadoresTests
         Assert.Single(ListarCN.Ponderaciones("D1", T, P).Cast(Of Ponderacion_IndicadorOBD)().Where(Function(x) x.Codigo_Ind = "B3"))
 
         ' Edited and moved first among its siblings.
-        Pulsa(Sub() F.BtEditar.PerformClick())
+        Haz(Sub() F.BtEditar.PerformClick())
         F._txtIBase_1.Text = "Inversiones 2"
         F.CmbOrdenBase.SelectedIndex = 0
-        Pulsa(Sub() F.BtGrabar.PerformClick())
+        Haz(Sub() F.BtGrabar.PerformClick())
         Assert.Equal("Inversiones 2/1", Indicador("B3").Descripcion & "/" & Indicador("B3").Nivel3)
         Assert.Equal("2/3", Indicador("B1").Nivel3 & "/" & Indicador("B2").Nivel3)
         Assert.Equal("3/1.5", F.Arbol.Nodes.Find("N111", True)(0).Tag.Replace("B", "") & "/" & F._txtValor1_0.Text)
 
-        Assert.Equal({"¿Esta Seguro de Eliminar el Indicador  B3?", "El Indicador ha sido Eliminado"}, Pulsa(Sub() F.BtEliminar.PerformClick()))
+        Assert.Equal({"¿Esta Seguro de Eliminar el Indicador  B3?", "El Indicador ha sido Eliminado"}, Haz(Sub() F.BtEliminar.PerformClick()))
         Assert.Null(Indicador("B3"))
         Assert.Equal("1/2", Indicador("B1").Nivel3 & "/" & Indicador("B2").Nivel3)
     End Sub
@@ -141,13 +109,13 @@ Public Class IndicadoresTests
     Public Sub Derivado_se_agrega_y_pondera_a_sus_dos_hijos()
         Dim F = Editor()
         Clic(F, "Arbol_NodeClick", "N1")
-        Pulsa(Sub() F.BtAgregarDerivado.PerformClick(), Nuevo("D2", "Solvencia"))
+        Haz(Sub() F.BtAgregarDerivado.PerformClick(), Nuevo("D2", "Solvencia"))
         F._txtIBaseID_2.Text = "Patrimonio sobre activos"
         F._chkEstadoUsarID_0.Checked = True
         F._txtValor1ID_0.Text = "10,5"
         F._chkEstadoUsarID_5.Checked = True
         F._txtValor1ID_5.Text = "90"
-        Assert.Equal({"El indicador fue modificado"}, Pulsa(Sub() F.BtGrabarDerivado.PerformClick()))
+        Assert.Equal({"El indicador fue modificado"}, Haz(Sub() F.BtGrabarDerivado.PerformClick()))
         Dim D = Indicador("D2")
         Assert.Equal("1/2/1/2/1:10.5 0 1:90", D.Tipo & "/" & D.Nivel & "/" & D.Nivel1 & "/" & D.Nivel2 & "/" & D.R0_Usar & ":" & D.R0_Valor1 & " " & D.R1_Usar & " " & D.R5_Usar & ":" & D.R5_Valor1)
         Assert.Equal("D2", F.Arbol.Nodes.Find("N12", True)(0).Tag)
@@ -160,17 +128,17 @@ Public Class IndicadoresTests
                         Return F.GrillaGenerador.Text
                     End Function
         Assert.Equal("B1 B2", Celda(2, 1) & " " & Celda(2, 2))
-        Pulsa(Sub() F.BtEditar.PerformClick())
+        Haz(Sub() F.BtEditar.PerformClick())
         F.GrillaGenerador.SetText(3, 1, "60")
         F.GrillaGenerador.SetText(3, 2, "40")
         F.GrillaGenerador.SetText(8, 1, "100")
         F._txtValor1ID_5.Text = "95"
-        Pulsa(Sub() F.BtGrabarDerivado.PerformClick())
+        Haz(Sub() F.BtGrabarDerivado.PerformClick())
         Assert.Equal({"B1:60/0/100", "B2:40/0/0"}, ListarCN.Ponderaciones("D1", T, P).Cast(Of Ponderacion_IndicadorOBD)().Select(Function(x) x.Codigo_Ind & ":" & x.Ponderacion0 & "/" & x.Ponderacion1 & "/" & x.Ponderacion5))
         Assert.Equal("95", Indicador("D1").R5_Valor1)
 
         ' Deleting D1 takes its bases and their weights with it.
-        Assert.Equal({"¿Esta Seguro de Eliminar el Indicador  D1 y todos sus Indicadores Bases?", "El Indicador ha sido Eliminado"}, Pulsa(Sub() F.BtEliminar.PerformClick()))
+        Assert.Equal({"¿Esta Seguro de Eliminar el Indicador  D1 y todos sus Indicadores Bases?", "El Indicador ha sido Eliminado"}, Haz(Sub() F.BtEliminar.PerformClick()))
         Assert.Equal({"D2", "R"}, ListarCN.Indicadores(T, P, "").Cast(Of IndicadorOBD)().Select(Function(x) x.Id_Indicador).OrderBy(Function(x) x))
         Assert.Empty(ListarCN.Ponderaciones("D1", T, P))
         Assert.Equal(1, Indicador("D2").Nivel2)
@@ -180,19 +148,19 @@ Public Class IndicadoresTests
     Public Sub Editor_de_formula_devuelve_la_formula_al_indicador()
         Dim F = Editor()
         Clic(F, "Arbol_NodeClick", "N111")
-        Pulsa(Sub() F.BtEditar.PerformClick())
-        Dim Escribe = Sub(Dialogo As Windows.Forms.Form)
+        Haz(Sub() F.BtEditar.PerformClick())
+        Dim Escribe = Sub(Dialogo As Form)
                           Dim E = CType(Dialogo, AlertaTemprana.AdmEditorFormula)
                           Assert.Equal("Caja", E.LblDescripcion.Text)
                           E.TxtFormula.Text = "(A1+A2)/2"
                           E.BtAceptar.PerformClick()
                       End Sub
-        Pulsa(Sub() F.BtFormula.PerformClick(), Escribe)
+        Haz(Sub() F.BtFormula.PerformClick(), Escribe)
         Assert.Equal("(A1+A2)/2", F.txtFormula.Text)
         ' Closing the editor without Aceptar keeps the formula.
-        Pulsa(Sub() F.BtFormula.PerformClick(), Sub(Dialogo) CType(Dialogo, AlertaTemprana.AdmEditorFormula).BtSalir.PerformClick())
+        Haz(Sub() F.BtFormula.PerformClick(), Sub(Dialogo) CType(Dialogo, AlertaTemprana.AdmEditorFormula).BtSalir.PerformClick())
         Assert.Equal("(A1+A2)/2", F.txtFormula.Text)
-        Pulsa(Sub() F.BtGrabar.PerformClick())
+        Haz(Sub() F.BtGrabar.PerformClick())
         Assert.Equal("(A1+A2)/2", Indicador("B1").Formula)
     End Sub
 
@@ -201,18 +169,18 @@ Public Class IndicadoresTests
     Public Sub Grabar_base_con_datos_que_faltan_da_el_mensaje_del_programa()
         Dim F = Editor()
         Clic(F, "Arbol_NodeClick", "N111")
-        Pulsa(Sub() F.BtEditar.PerformClick())
+        Haz(Sub() F.BtEditar.PerformClick())
         F._txtIBase_1.Text = " "
-        Assert.Equal({"Debe completar el campo Descripción"}, Pulsa(Sub() F.BtGrabar.PerformClick()))
+        Assert.Equal({"Debe completar el campo Descripción"}, Haz(Sub() F.BtGrabar.PerformClick()))
         F._txtIBase_1.Text = "Caja chica"
         F._txtValor1_5.Text = ""
-        Assert.Equal({"Debe ingresar una Valor para el Rango Verde"}, Pulsa(Sub() F.BtGrabar.PerformClick()))
+        Assert.Equal({"Debe ingresar una Valor para el Rango Verde"}, Haz(Sub() F.BtGrabar.PerformClick()))
         F._chkEstadoUsar_5.Checked = False
-        Assert.Equal({"Debe Ingresar a lo menos 2 Rangos de Clasificación"}, Pulsa(Sub() F.BtGrabar.PerformClick()))
+        Assert.Equal({"Debe Ingresar a lo menos 2 Rangos de Clasificación"}, Haz(Sub() F.BtGrabar.PerformClick()))
         F._chkEstadoUsar_5.Checked = True
         F._txtValor1_5.Text = "2"
         F._txtIBase_0.Text = "B2"
-        Assert.Equal({"El Codigo del Indicador ya existe"}, Pulsa(Sub() F.BtGrabar.PerformClick()))
+        Assert.Equal({"El Codigo del Indicador ya existe"}, Haz(Sub() F.BtGrabar.PerformClick()))
         Assert.Equal("Caja/Bancos", Indicador("B1").Descripcion & "/" & Indicador("B2").Descripcion)
     End Sub
 
@@ -221,22 +189,22 @@ Public Class IndicadoresTests
         Dim F = AlertaTemprana.My.MyProject.Forms.AdmIndicadores_Fondo
         F.Show()
         Clic(F, "Arbol_NodeMouseClick", "N1")
-        Pulsa(Sub() F.BtAgregarDerivado.PerformClick())
+        Haz(Sub() F.BtAgregarDerivado.PerformClick())
         F._txtIBase_0.Text = "FD1"
         F._txtIBase_1.Text = "Solvencia del fondo"
         F._txtValor1_0.Text = "1,5"
         F._txtValor1_1.Text = "2"
         F._txtValor1_2.Text = "3"
         F._txtValor1_3.Text = "4"
-        Assert.Equal({"Indicador Grabado"}, Pulsa(Sub() F.BtGrabar.PerformClick()))
+        Assert.Equal({"Indicador Grabado"}, Haz(Sub() F.BtGrabar.PerformClick()))
         Dim Fondo = Function() ListarCN.Listar_Indicadores_Fondo(T, P).Cast(Of Indicador_FondoOBD)().Select(Function(x) x.Id_Indicador & ":" & x.Descripcion & ":" & x.Nivel & x.Nivel1 & x.Nivel2 & ":" & x.Tipo & ":" & x.R0_Descripcion & "=" & x.R0_Valor1 & ":" & x.R3_Valor1)
         Assert.Equal({"F:Fondo:110:1:=0:0", "FD1:Solvencia del fondo:211:1:Riesgo Bajo=1.5:4"}, Fondo())
 
         Clic(F, "Arbol_NodeMouseClick", "N11")
-        Pulsa(Sub() F.BtEditar.PerformClick())
+        Haz(Sub() F.BtEditar.PerformClick())
         F._txtIBase_1.Text = "Solvencia neta"
         F._txtValor1_3.Text = "5"
-        Assert.Equal({"Indicador Modificado"}, Pulsa(Sub() F.BtGrabar.PerformClick()))
+        Assert.Equal({"Indicador Modificado"}, Haz(Sub() F.BtGrabar.PerformClick()))
         Assert.Equal({"F:Fondo:110:1:=0:0", "FD1:Solvencia neta:211:1:Riesgo Bajo=1.5:5"}, Fondo())
     End Sub
 End Class

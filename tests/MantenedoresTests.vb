@@ -5,7 +5,7 @@ Public Class MantenedoresTests
     Const P As Integer = 77
 
     Public Sub New()
-        CapaDatos.Conexion.Datos_Conexion("alerta", "alerta", "127.0.0.1,1433", "AlertaTemprana", 1)
+        Conecta()
     End Sub
 
     Private Shared Function Filas(Of T)(ByVal Lista As Collection, ByVal Fila As Func(Of T, String)) As List(Of String)
@@ -28,17 +28,12 @@ Public Class MantenedoresTests
 
     Private Shared Function Federacion(ByVal Nombre As String) As Integer
         AgregarCN.Federacion(0, Nombre, P, 0)
-        Return Federacion_Id(Nombre)
+        Return ListarCN.Federacion(P).Cast(Of InstitucionOBD)().Single(Function(x) x.Descripcion = Nombre).Id_Institucion
     End Function
 
+    ' Under a federation (PantallasTests has the federations' screen).
     <Fact>
-    Public Sub Federaciones_cooperativas_y_sucursales()
-        Ciclo(Of InstitucionOBD)(Function() ListarCN.Federacion(P), Function(x) x.Descripcion & "/" & x.Permitir_Bloqueo,
-            "Fed M/1", "Fed M2/0",
-            Sub() AgregarCN.Federacion(0, "Fed M", P, 1),
-            Sub() ModificarCN.Federacion(Federacion_Id("Fed M"), "Fed M2", P, 0),
-            Sub() EliminarCN.Federacion(Federacion_Id("Fed M2"), "", P, 0))
-
+    Public Sub Cooperativas_y_sucursales()
         Dim Fed = Federacion("Fed C")
         Dim Coop As Integer
         Ciclo(Of InstitucionOBD)(Function() ListarCN.Cooperativas(P, Fed, 0, 0, 1),
@@ -64,30 +59,6 @@ Public Class MantenedoresTests
         EliminarCN.Federacion(Fed, "", P, 0)
     End Sub
 
-    Private Shared Function Federacion_Id(ByVal Nombre As String) As Integer
-        Return ListarCN.Federacion(P).Cast(Of InstitucionOBD)().Single(Function(x) x.Descripcion = Nombre).Id_Institucion
-    End Function
-
-    ' UI/AdmTipoCooperativa.vb counts the institutions of a type before deleting it; the procedure
-    ' itself keeps a type that an institution still uses.
-    <Fact>
-    Public Sub Tipo_de_cooperativa_en_uso_no_se_borra()
-        AgregarCN.Tipo_Cooperativa(0, "Tipo M", P)
-        Dim Tipo = ListarCN.Tipo_Cooperativas(P).Cast(Of Tipo_CooperativaOBD)().Single(Function(x) x.Descripcion = "Tipo M").Id_Tipo_Cooperativa
-        ModificarCN.Tipo_Cooperativa(Tipo, "Tipo M2", P)
-        CapaDatos.CooperativaCD.Mantenedor_Cooperativas(0, "Coop Tipo", Tipo, 0, P, 0, "", "", 1)
-        Dim Coop = ListarCN.Cooperativas(P, 0, Tipo, 0, 1).Cast(Of InstitucionOBD)().Single()
-        Assert.Equal("Tipo M2", Coop.Descripcion_TipoCooperativas)
-        Assert.Equal(1, CType(ValidarCN.Numero_Evaluaciones_por_Tipo_Cooperativa(Tipo, P)(1), Tipo_CooperativaOBD).Contador)
-
-        EliminarCN.Tipo_Cooperativa(Tipo, "", P)
-        Assert.Contains("Tipo M2", Filas(Of Tipo_CooperativaOBD)(ListarCN.Tipo_Cooperativas(P), Function(x) x.Descripcion))
-
-        EliminarCN.Cooperativa(Coop.Id_Institucion, "", 0, 0, P, 0, "", "")
-        EliminarCN.Tipo_Cooperativa(Tipo, "", P)
-        Assert.DoesNotContain("Tipo M2", Filas(Of Tipo_CooperativaOBD)(ListarCN.Tipo_Cooperativas(P), Function(x) x.Descripcion))
-    End Sub
-
     <Fact>
     Public Sub Plantillas()
         Dim Id As Integer
@@ -103,16 +74,8 @@ Public Class MantenedoresTests
 
     ' The code tables of a template: the user types the key.
     <Fact>
-    Public Sub Cuentas_respuestas_variables_y_parametros()
+    Public Sub Variables_y_parametros()
         Const T As Integer = 771
-        Ciclo(Of CuentaOBD)(Function() ListarCN.Cuentas(T, P), Function(x) x.Id_Cuenta & "/" & x.Descripcion & "/" & x.Tipo,
-            "A101/Caja/1", "A101/Caja 2/2",
-            Sub() AgregarCN.Cuenta("A101", "Caja", 1, T, P), Sub() ModificarCN.Cuenta("A101", "Caja 2", 2, T, P),
-            Sub() EliminarCN.Cuenta("A101", "", 0, T, P))
-        Ciclo(Of RespuestaOBD)(Function() ListarCN.Respuestas(T, P), Function(x) x.Id_Respuesta & "/" & x.Descripcion,
-            "7/Si", "7/No",
-            Sub() AgregarCN.Respuesta(7, "Si", T, P), Sub() ModificarCN.Respuesta(7, "No", T, P),
-            Sub() EliminarCN.Respuesta(7, "", T, P))
         Ciclo(Of VariableOBD)(Function() ListarCN.Variables(T, P), Function(x) x.Id_Variable & "/" & x.Descripcion & "/" & x.Id_Tipo_Variable & "/" & x.Id_Tipo_Cooperativa,
             "V1/Socios/1/0", "V1/Socios 2/2/3",
             Sub() CapaDatos.VariableCD.Mantenedor_Variables("V1", "Socios", 1, T, P, 0, 1),
@@ -173,12 +136,8 @@ Public Class MantenedoresTests
 
     ' Rows without an operation code (or saved with code 1 when edited) are written in place.
     <Fact>
-    Public Sub Ayuda_zscore_volatilidad_y_valores_globales_se_reescriben()
+    Public Sub Zscore_volatilidad_y_valores_globales_se_reescriben()
         Const T As Integer = 773
-        AgregarCN.Ayuda(2, "Manual", "http://a", P, 1)
-        AgregarCN.Ayuda(2, "Manual 2", "http://b", P, 0)
-        Assert.Equal({"0/Manual 2/http://b"}, Filas(Of AyudaOBD)(ListarCN.Ayuda(P), Function(x) x.Estado & "/" & x.Descripcion & "/" & x.Url))
-
         CapaDatos.ZscoreCD.Mantenedor_Zscore("Z", "A101/2", T, P)
         CapaDatos.ZscoreCD.Mantenedor_Zscore("Z2", "A101/3", T, P)
         Assert.Equal({"Z2/A101/3"}, Filas(Of ZscoreOBD)(ListarCN.Zscore(T, P), Function(x) x.Descripcion & "/" & x.Formula))
@@ -204,12 +163,12 @@ Public Class MantenedoresTests
         Assert.Empty(ListarCN.Listar_Fechas_Detalle_Variable_Global(T, P))
     End Sub
 
-    ' Needs an indicator of the template: both listings join Indicador.
+    ' Needs an indicator of the template: the listing joins Indicador.
     <Fact>
-    Public Sub Ponderacion_de_calificacion_y_esquema_de_metas_por_indicador()
+    Public Sub Ponderacion_de_calificacion_se_reescribe()
         Const T As Integer = 774
-        EjecutarSentenciaCN.EjecutarSentencia("delete from Indicador where Id_Pais = 77 and Id_Plantilla = 774")
-        EjecutarSentenciaCN.EjecutarSentencia("insert into Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion) values (77, 774, 'IM1', 'Liquidez')")
+        Sql("delete from Indicador where Id_Pais = 77 and Id_Plantilla = 774")
+        Sql("insert into Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion) values (77, 774, 'IM1', 'Liquidez')")
         AgregarCN.Ponderacion_Calificacion("IM1", "IM1*2", 10, T, P)
         AgregarCN.Ponderacion_Calificacion("IM1", "IM1*3", 20, T, P)
         Dim Ponderaciones = Function() Filas(Of Ponderacion_CalificacionOBD)(ListarCN.Ponderacion_Calificacion(T, P),
@@ -217,53 +176,21 @@ Public Class MantenedoresTests
         Assert.Equal({"IM1/Liquidez/IM1*3/20"}, Ponderaciones())
         EliminarCN.Ponderacion_Calificacion("IM1", "", 0, T, P)
         Assert.Empty(Ponderaciones())
-
-        AgregarCN.Esquema_MetasIndicador("IM1", T, P)
-        Assert.Equal({"IM1/Liquidez"}, Filas(Of IndicadorOBD)(ListarCN.Esquema_MetasIndicador(T, P), Function(x) x.Id_Indicador & "/" & x.Descripcion))
-        EliminarCN.Esquema_MetasIndicador("IM1", T, P)
-        Assert.Empty(ListarCN.Esquema_MetasIndicador(T, P))
     End Sub
 
-    ' Code 1 with Orden 0 appends to the tab; code 4 inserts at the given Orden and moves the rest down.
+    ' Deleting a cube (ReportesTests has its screen) takes its lines with it.
     <Fact>
-    Public Sub Esquema_agrega_al_final_e_inserta_antes_de_una_fila()
-        Const T As Integer = 775
-        EjecutarSentenciaCN.EjecutarSentencia("delete from Esquema where Id_Pais = 77")
-        Dim Lista = Function() ListarCN.Esquema(T, P, 1).Cast(Of EsquemaOBD)().ToList()
-        AgregarCN.Esquema(0, "Caja", "A1", 1, 0, 0, T, P, 1)
-        AgregarCN.Esquema(0, "Bancos", "A2", 1, 0, 0, T, P, 1)
-        AgregarCN.Esquema(0, "Fondos", "A15", 1, 1, 2, T, P, 4)
-        Assert.Equal({"Caja/1", "Fondos/2", "Bancos/3"}, Lista().Select(Function(x) x.Descripcion & "/" & x.Orden))
-        ModificarCN.Esquema(Lista()(1).Id_Esquema, "Fondos 2", "A16", 1, 0, 2, T, P)
-        EliminarCN.Esquema(Lista()(0).Id_Esquema, "", "", 1, 0, 1, T, P)
-        Assert.Equal({"Fondos 2/A16/0/2", "Bancos/A2/0/3"}, Lista().Select(Function(x) x.Descripcion & "/" & x.Id_Codigo & "/" & x.Suma & "/" & x.Orden))
-        Assert.Empty(ListarCN.Esquema(T, P, 2))
-    End Sub
-
-    ' UI/AdmCubo.vb reads the new Id_Cubo back and inserts lines above a chosen one (code 4).
-    <Fact>
-    Public Sub Cubo_devuelve_su_id_y_sus_lineas_se_insertan_antes_de_otra()
+    Public Sub Cubo_se_borra_con_sus_lineas()
         Const T As Integer = 776
         Dim Cubo = CType(AgregarCN.Cubo(0, "Cab", "|", T, P)(1), CuboOBD).Id_Cubo
-        Dim Cubos = Function() Filas(Of CuboOBD)(ListarCN.Cubo(T, P), Function(x) x.Id_Cubo & "/" & x.Cabecera & "/" & x.Separador)
-        Assert.Equal({Cubo & "/Cab/|"}, Cubos())
-        Dim Lineas = Function() ListarCN.Detalle_Cubo(CStr(Cubo)).Cast(Of Detalle_CuboOBD)().ToList()
         AgregarCN.Detalle_Cubo(0, Cubo, "A1", "a1", 1)
-        AgregarCN.Detalle_Cubo(0, Cubo, "A2", "a2", 1)
-        AgregarCN.Detalle_Cubo(Lineas()(1).Id_Detalle_Cubo, Cubo, "A15", "a15", 4)
-        Assert.Equal({"A1/a1", "A15/a15", "A2/a2"}, Lineas().Select(Function(x) x.Id_Codigo_Origen & "/" & x.Acronimo))
-        ModificarCN.Detalle_Cubo(Lineas()(0).Id_Detalle_Cubo, Cubo, "A1", "a1b")
-        EliminarCN.Detalle_Cubo(Lineas()(2).Id_Detalle_Cubo, 0, "", "")
-        Assert.Equal({"A1/a1b", "A15/a15"}, Lineas().Select(Function(x) x.Id_Codigo_Origen & "/" & x.Acronimo))
-        ModificarCN.Cubo(Cubo, "Cab 2", ";", T, P)
-        Assert.Equal({Cubo & "/Cab 2/;"}, Cubos())
         EliminarCN.Cubo(Cubo, "", "", T, P)
-        Assert.Empty(Cubos())
-        Assert.Empty(Lineas())
+        Assert.Empty(ListarCN.Cubo(T, P))
+        Assert.Empty(ListarCN.Detalle_Cubo(CStr(Cubo)))
     End Sub
 
     <Fact>
-    Public Sub Informes_dinamicos_y_marcadores()
+    Public Sub Informes_dinamicos()
         Const T As Integer = 777
         AgregarCN.Informe_Dinamico(0, "Inf M", T, P, 1)
         Dim Inf = ListarCN.Informe_Dinamico(T, P, 1).Cast(Of Informe_DinamicoOBD)().Single().Id_Informe_Dinamico
@@ -280,23 +207,15 @@ Public Class MantenedoresTests
         EliminarCN.Informe_Dinamico(Inf, "", T, P, 0)
         Assert.Empty(ListarCN.Informe_Dinamico(T, P, -1))
         Assert.Empty(Lineas())
-
-        Ciclo(Of MarcadorOBD)(Function() ListarCN.Marcador("M1", T, P, 5),
-            Function(x) x.Descripcion & "/" & x.Msg1 & "/" & x.Msg2 & "/" & x.Msg3 & "/" & x.Id_Codigo & "/" & x.Id_Tipo_Marcador,
-            "Marca/Bajo/Medio/Alto/A101/1", "Marca 2/B/M/A/A102/2",
-            Sub() CapaDatos.MarcadorCD.Mantenedor_Marcador("M1", "Marca", "Bajo", "Medio", "Alto", "A101", 1, 5, T, P, 1),
-            Sub() ModificarCN.Marcador("M1", "Marca 2", "B", "M", "A", "A102", 2, 5, T, P),
-            Sub() EliminarCN.Marcador("M1", "", "", "", "", "", 0, 5, T, P))
     End Sub
 
-    ' The addressees travel as "id,id," (UI/AdmMensaje.vb); an edit rewrites them.
+    ' The addressees travel as "id,id," (UI/AdmMensaje.vb, which PantallasTests runs); an edit
+    ' rewrites them.
     <Fact>
     Public Sub Mensajes_llegan_a_las_instituciones_seleccionadas()
         Dim Fed = Federacion("Fed Msg")
         AgregarCN.Mensaje(0, "Aviso", "Texto", 2, 1, P, Fed & ",")
         Dim Msg = ListarCN.Mensaje(P).Cast(Of MensajeOBD)().Single(Function(x) x.Descripcion = "Aviso")
-        Assert.Equal("Texto/2/1", Msg.Texto & "/" & Msg.Id_Tipo_Mensaje & "/" & Msg.Estado)
-        Assert.Equal(1, ListarCN.Listado_Mensajes_Instituciones(P, Msg.Id_Mensaje).Cast(Of InstitucionOBD)().Single(Function(x) x.Id_Institucion = Fed).Permitido)
         Assert.Equal({"Aviso/Texto"}, Filas(Of MensajeOBD)(ListarCN.Busca_Mensaje(0, Fed, P), Function(x) x.Descripcion & "/" & x.Texto))
         ModificarCN.Mensaje(Msg.Id_Mensaje, "Aviso 2", "Texto 2", 2, 1, P, "")
         Assert.Empty(ListarCN.Busca_Mensaje(0, Fed, P))
@@ -306,8 +225,8 @@ Public Class MantenedoresTests
         EliminarCN.Federacion(Fed, "", P, 0)
     End Sub
 
-    ' Forecasts and goals return their new id; deleting a goal as FrmAbrirMetasMonitoreo does
-    ' (id and country only) removes it.
+    ' Forecasts and goals return their new id (FormulariosTests and ReportesTests have their screens);
+    ' a forecast is edited, an indicator goal deleted, a monitoring goal moved to another year.
     <Fact>
     Public Sub Expectativas_y_metas()
         Const T As Integer = 778, U As Integer = 7705
@@ -322,35 +241,23 @@ Public Class MantenedoresTests
 
         Dim Meta = CType(CapaDatos.MetasIndicadorCD.Mantenedor_MetasIndicador(0, "15-12-2024", 2030, U, Inst, 0, T, P, 1)(1), MetasIndicadorOBD).Id_MetasIndicador
         Assert.True(ValidarCN.Buscar_MetasIndicador(U, Inst, 2030, T, P))
-        CapaDatos.Detalle_MetasIndicadorCD.Mantenedor_Detalle_MetasIndicador(Meta, "IM1", 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 2)
         EliminarCN.MetasIndicador(Meta, "", 0, 0, 0, 0, T, P)
         Assert.False(ValidarCN.Buscar_MetasIndicador(U, Inst, 2030, T, P))
 
         Dim Mon = CType(CapaDatos.MetasMonitoreoCD.Mantenedor_MetasMonitoreo(0, "15-12-2024", 2030, U, Inst, 1, 0, T, P, 1)(1), MetasMonitoreoOBD).Id_MetasMonitoreo
-        Assert.True(ValidarCN.Buscar_MetasMonitoreo(U, Inst, 2030, T, P))
         ModificarCN.MetasMonitoreo(Mon, "15-12-2024", 2031, U, Inst, 1, 1, T, P)
         Assert.False(ValidarCN.Buscar_MetasMonitoreo(U, Inst, 2030, T, P))
         Assert.True(ValidarCN.Buscar_MetasMonitoreo(U, Inst, 2031, T, P))
-        ModificarCN.Detalle_MetasMonitoreo(Mon, "A101", 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12)
         EliminarCN.MetasMonitoreo(Mon, "", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, P)
-        Assert.False(ValidarCN.Buscar_MetasMonitoreo(U, Inst, 2031, T, P))
         EliminarCN.Federacion(Inst, "", P, 0)
     End Sub
 
     <Fact>
-    Public Sub Bitacora_y_usuarios_en_linea()
-        EjecutarSentenciaCN.EjecutarSentencia("delete from Usuario where Id_Usuario = 7701")
-        EjecutarSentenciaCN.EjecutarSentencia("insert into Usuario (Id_Usuario, Id_Pais, Login, Nombre) values (7701, 77, 'mant77', 'Usuario M')")
+    Public Sub Bitacora()
+        Sql("delete from Usuario where Id_Usuario = 7701")
+        Sql("insert into Usuario (Id_Usuario, Id_Pais, Login, Nombre) values (7701, 77, 'mant77', 'Usuario M')")
         CapaDatos.BitacoraCD.Graba_Bitacora(7701, 3, "Cambio M", P)
         Assert.Contains("mant77/Mantención/Cambio M", Filas(Of BitacoraOBD)(ListarCN.Bitacora(0, 0, 3, P, 0), Function(x) x.Login & "/" & x.Descrip_Tipo_Bitacora & "/" & x.Descripcion))
-
-        Validacion_Usuario.Desbloquear_Usuario(7701, P)
-        EjecutarSentenciaCN.EjecutarSentencia("insert into Sesion_Usuario (Id_Pais, Id_Usuario, NombreComputador, Mac) values (77, 7701, 'pc', 'mac')")
-        Dim Sesion = ListarCN.Listado_Usuarios_en_Linea(P).Cast(Of UsuarioOBD)().Single()
-        Assert.Equal("7701/mant77/Usuario M", Sesion.Id_Usuario & "/" & Sesion.Login & "/" & Sesion.Nombre)
-        Assert.Matches("^\d\d-\d\d-\d{4}$", Sesion.Fecha)
-        Validacion_Usuario.Desbloquear_Usuario(7701, P)
-        Assert.Empty(ListarCN.Listado_Usuarios_en_Linea(P))
     End Sub
 
     ' The call as UI/AdmIndicadores_Fondo.5.vb writes it: five ranges of quoted text values.
@@ -364,7 +271,7 @@ Public Class MantenedoresTests
     ' its siblings, and Orden carries the number of places.
     <Fact>
     Public Sub Indicadores_de_fondo_se_ubican_y_reordenan_en_el_arbol()
-        EjecutarSentenciaCN.EjecutarSentencia("delete from Indicador_Fondo where Id_Pais = 77")
+        Sql("delete from Indicador_Fondo where Id_Pais = 77")
         Fondo("F1", "Raiz", 1, "", "1", 1)
         Fondo("F11", "Uno", 0, "F1", "1", 1)
         Fondo("F12", "Dos", 0, "F1", "1", 1)

@@ -9,37 +9,28 @@ Public Class ReportesTests
 
     Const P As Integer = 79
     Const U As Integer = 7901
-    Const Todo As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
     Private T, Fed, Coop, Informe As Integer
     Private Ev1, Ev2 As Long
     Private ReadOnly Año As Integer = Today.Year
     Private ReadOnly Menu As Menu_Principal
-    ' The default instances through which the menu and the forms reach each other.
-    Private ReadOnly Formas As AlertaTemprana.My.MyProject.MyForms = AlertaTemprana.My.MyProject.Forms
 
     Public Sub New()
-        CapaDatos.Conexion.Datos_Conexion("alerta", "alerta", "127.0.0.1,1433", "AlertaTemprana", 1)
+        Conecta()
         Limpia()
         CapaDatos.PlantillaCD.Mantenedor_Plantilla(0, "Plant Rep", 1, P, 1, 1, 1)
         T = ListarCN.Plantilla(P).Cast(Of PlantillaOBD)().Single().Id_Plantilla
-        Sql("INSERT INTO Usuario (Id_Usuario, Id_Pais, Login, Nombre, Id_Tipo_Usuario, Id_Plantilla, Estado) VALUES (7901, 79, 'rep79', 'Rep', 1, " & T & ", 1)")
+        Sql("INSERT INTO Usuario (Id_Usuario, Id_Pais, Login, Nombre, Id_Tipo_Usuario, Id_Plantilla, Estado) VALUES (7901, 79, 'rep79', 'Rep', 1, @0, 1)", T)
         AgregarCN.Federacion(0, "Fed Rep", P, 0)
         Fed = ListarCN.Federacion(P).Cast(Of InstitucionOBD)().Single().Id_Institucion
         CapaDatos.CooperativaCD.Mantenedor_Cooperativas(0, "Coop Rep", 0, Fed, P, 0, "CR", "IMF-R", 1)
         Coop = ListarCN.Cooperativas(P, Fed, 0, 0, 1).Cast(Of InstitucionOBD)().Single().Id_Institucion
         AgregarCN.Cuenta("A100", "Caja", 1, T, P)
-        Sql("INSERT INTO Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion, Nivel, Nivel1) VALUES (79, " & T & ", 'I1', 'Liquidez', 1, 1)")
+        Sql("INSERT INTO Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion, Nivel, Nivel1) VALUES (79, @0, 'I1', 'Liquidez', 1, 1)", T)
         AgregarCN.Informe_Dinamico(0, "Inf Rep", T, P, 1)
         Informe = ListarCN.Informe_Dinamico(T, P, 1).Cast(Of Informe_DinamicoOBD)().Single().Id_Informe_Dinamico
         ' December of last year, approved, and March of this year.
-        For Each E In {(Año - 1) & "-12-31,1,1000,7.5", Año & "-03-31,0,1200,8"}
-            Dim V = E.Split(","c)
-            Sql("INSERT INTO Evaluacion (Id_Pais, Id_Plantilla, Id_Institucion, Id_Usuario, Fecha_Contable, VistoBueno) VALUES (79, " & T & ", " & Coop & ", " & U & ", '" & V(0) & "', " & V(1) & ")")
-            Sql("INSERT INTO Detalle_Evaluacion_Cuenta (Id_Evaluacion, Id_Cuenta, Valor) SELECT MAX(Id_Evaluacion), 'A100', " & V(2) & " FROM Evaluacion WHERE Id_Pais = 79 HAVING COUNT(*) > 0")
-            Sql("INSERT INTO Detalle_Evaluacion_Indicador (Id_Evaluacion, Id_Indicador, Valor) SELECT MAX(Id_Evaluacion), 'I1', " & V(3) & " FROM Evaluacion WHERE Id_Pais = 79 HAVING COUNT(*) > 0")
-        Next
-        Dim Ids = Filas("SELECT Id_Evaluacion FROM Evaluacion WHERE Id_Pais = 79 ORDER BY Fecha_Contable")
-        Ev1 = Ids(0) : Ev2 = Ids(1)
+        Ev1 = Evaluacion(P, T, Coop, U, (Año - 1) & "-12-31", 1000, 7.5, VistoBueno:=1)
+        Ev2 = Evaluacion(P, T, Coop, U, Año & "-03-31", 1200, 8)
         Globales.GId_Pais = P
         Globales.GId_Usuario = U
         Globales.GId_Tipo_Usuario = 1
@@ -58,54 +49,10 @@ Public Class ReportesTests
         Limpia()
     End Sub
 
-    Private Shared Sub Sql(ByVal Sentencia As String)
-        EjecutarSentenciaCN.EjecutarSentencia(Sentencia)
-    End Sub
-
     Private Shared Sub Limpia()
-        For Each Detalle In {"Detalle_Evaluacion_Cuenta", "Detalle_Evaluacion_Indicador"}
-            Sql("DELETE FROM " & Detalle & " WHERE Id_Evaluacion IN (SELECT Id_Evaluacion FROM Evaluacion WHERE Id_Pais = 79)")
-        Next
-        Sql("DELETE FROM Detalle_Cubo WHERE Id_Cubo IN (SELECT Id_Cubo FROM Cubo WHERE Id_Pais = 79)")
-        For Each Tabla In {"Evaluacion", "Informe_Evaluacion_Graficos", "Cubo", "Esquema", "Esquema_MetasIndicador", "MetasMonitoreo",
-                           "MetasIndicador", "Informe_Dinamico", "Indicador", "Cuenta", "Institucion", "Usuario", "Plantilla"}
-            Sql("DELETE FROM " & Tabla & " WHERE Id_Pais = 79")
-        Next
+        Comun.Limpia(P, "Evaluacion", "Informe_Evaluacion_Graficos", "Cubo", "Esquema", "Esquema_MetasIndicador", "MetasMonitoreo",
+                     "MetasIndicador", "Informe_Dinamico", "Indicador", "Cuenta", "Institucion", "Usuario", "Plantilla")
     End Sub
-
-    ' Rows of a query, each as its columns joined by "/".
-    Private Shared Function Filas(ByVal Consulta As String) As List(Of String)
-        Dim Lista As New List(Of String)
-        Using Cn As New SqlClient.SqlConnection("Data Source=127.0.0.1,1433;Initial Catalog=AlertaTemprana;User ID=alerta;Password=alerta")
-            Cn.Open()
-            Using Dr = New SqlClient.SqlCommand(Consulta, Cn).ExecuteReader()
-                While Dr.Read()
-                    Lista.Add(String.Join("/", Enumerable.Range(0, Dr.FieldCount).Select(Function(I) Convert.ToString(Dr(I), Globalization.CultureInfo.InvariantCulture))))
-                End While
-            End Using
-        End Using
-        Return Lista
-    End Function
-
-    ' Runs a handler (or any Sub) of a form and returns the texts of the message boxes shown
-    ' meanwhile, each answered Yes.
-    Private Shared Function Pulsa(ByVal Formulario As Object, ByVal Handler As String, Optional ByVal Remitente As Object = Nothing,
-                                  Optional ByVal Argumento As Object = Nothing) As List(Of String)
-        Dim Textos As New List(Of String)
-        Using Reloj As New Timer With {.Interval = 50}
-            AddHandler Reloj.Tick,
-                Sub()
-                    For Each Caja In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso x.Visible).ToList()
-                        Textos.Add(Caja.GetType().GetField("msgbox_text", Todo).GetValue(Caja))
-                        Caja.DialogResult = DialogResult.Yes
-                    Next
-                End Sub
-            Reloj.Start()
-            Dim Metodo = Formulario.GetType().GetMethod(Handler, Todo)
-            Metodo.Invoke(Formulario, If(Metodo.GetParameters().Length = 0, Nothing, {If(Remitente, Formulario), If(Argumento, EventArgs.Empty)}))
-        End Using
-        Return Textos
-    End Function
 
     ' The report the last FrmInformes shows (its name and parameters, one line each), closing it.
     Private Shared Function Reporte() As String
@@ -163,7 +110,7 @@ Public Class ReportesTests
 
     ' The chart or volatility window as the menu opens it, with the institution chosen.
     Private Function Graficos(ByVal Opcion As ToolStripMenuItem) As Datos_Reporte_Graficos
-        Pulsa(Menu, "MnuInformeGraficos_Click", Opcion)
+        Pulsa(Menu, "MnuInformeGraficos_Click", Remitente:=Opcion)
         Dim Datos = Formas.Datos_Reporte_Graficos
         Datos.TxtInstitucion.Tag = CStr(Coop)
         Datos.TxtInstitucion.Text = "Coop Rep"
@@ -247,16 +194,17 @@ Public Class ReportesTests
         Assert.Empty(Pulsa(Cubo, "BtGrabarInsert_Click"))
         Dim Lineas = Function() Enumerable.Range(1, Cubo.Grilla.Rows - 1).Select(Function(F) Cubo.Grilla.get_TextMatrix(F, 1) & " " & Cubo.Grilla.get_TextMatrix(F, 2))
         Assert.Equal({"I1 LIQ", "A100 CAJA"}, Lineas())
-        ' The selected line edited, then the other deleted.
+        ' The selected line and the separator edited, then the other line deleted.
         Pulsa(Cubo, "Grilla_ClickEvent")
         Pulsa(Cubo, "BtEditar_Click")
         Cubo.txtAcronimo.Text = "LIQUIDEZ"
+        Cubo.txtSeparador.Text = "|"
         Assert.Empty(Pulsa(Cubo, "BtGrabar_Click"))
         Cubo.Grilla.Row = 2
         Pulsa(Cubo, "Grilla_ClickEvent")
         Assert.Equal({"¿Esta seguro de eliminar este item?"}, Pulsa(Cubo, "BtEliminar_Click"))
         Assert.Equal({"I1 LIQUIDEZ"}, Lineas())
-        Assert.Equal({"IMF_ID;CTA_ID;VALOR/;"}, Filas("SELECT Cabecera, Separador FROM Cubo WHERE Id_Pais = 79"))
+        Assert.Equal({"IMF_ID;CTA_ID;VALOR/|"}, Filas("SELECT Cabecera, Separador FROM Cubo WHERE Id_Pais = 79"))
         Cubo.Close()
     End Sub
 
@@ -310,6 +258,12 @@ Public Class ReportesTests
         Pulsa(Esquema, "GrillaActivos_ClickEvent")
         Assert.Equal({"¿Esta seguro de eliminar el registro?", "Se ha eliminado el datos"}, Pulsa(Esquema, "BtEliminar_Click"))
         Assert.Equal({"Disponible/No Sumar", "Total/Sumar"}, Grilla())
+        ' The last row edited.
+        Esquema.GrillaActivos.Row = 2
+        Pulsa(Esquema, "GrillaActivos_ClickEvent")
+        Pulsa(Esquema, "BtEditar_Click")
+        Graba("Total 2", 0)
+        Assert.Equal({"Disponible/No Sumar", "Total 2/No Sumar"}, Grilla())
         Esquema.Close()
     End Sub
 
@@ -340,14 +294,14 @@ Public Class ReportesTests
                     End Function
         Assert.Equal(Año & "/Coop Rep/Automatico/Pendiente", Celda(3) & "/" & Celda(4) & "/" & Celda(5) & "/" & Celda(7))
         Dim Id = Celda(1)
-        Pulsa(Metas, "Sp_Periodo_ClickEvent", Metas.Sp_Periodo, New AxFPSpread._DSpreadEvents_ClickEvent(1, 1))
+        Pulsa(Metas, "Sp_Periodo_ClickEvent", New AxFPSpread._DSpreadEvents_ClickEvent(1, 1), Remitente:=Metas.Sp_Periodo)
         Pulsa(Metas, "BtImprimir_Click")
         Assert.Equal("Informe_MetasMonitoreo|0: " & Id, Reporte())
         ' Nueva opens the goal launcher inside the main window.
         Pulsa(Metas, "BtAgregar_Click")
         Assert.Same(Menu, Formas.Datos_IngresoMetasMonitoreo.MdiParent)
         Formas.Datos_IngresoMetasMonitoreo.Close()
-        Pulsa(Metas, "Sp_Periodo_ClickEvent", Metas.Sp_Periodo, New AxFPSpread._DSpreadEvents_ClickEvent(1, 1))
+        Pulsa(Metas, "Sp_Periodo_ClickEvent", New AxFPSpread._DSpreadEvents_ClickEvent(1, 1), Remitente:=Metas.Sp_Periodo)
         Assert.Equal({"¿Esta Seguro de Borrar este registro?", "Registro Eliminado"}, Pulsa(Metas, "BtEliminar_Click"))
         Assert.Equal(0, Metas.Sp_Periodo.MaxRows)
         Assert.Empty(ListarCN.MetasMonitoreo(U, P))

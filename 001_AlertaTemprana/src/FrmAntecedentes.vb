@@ -255,10 +255,9 @@ Public Class FrmAntecedentes
         Next
 
         ' Staged under evaluation 0, which SP_GRABA_EVALUACION takes for the evaluation it saves.
-        AgregarCN.Paso_Detalle_Evaluacion(GId_Usuario, Cuentas, Variables)
         Dim Resultado As Collection = AgregarCN.Evaluacion(GId_Usuario, CInt(TxtInstitucion.Tag), Format(Now, "yyyyMMdd"), Fecha_Contable, _
                                                            TxtDescripcion.Text, TxtObservacion.Text, _
-                                                           VB6.GetItemData(CmbTipoEvaluacion, CmbTipoEvaluacion.SelectedIndex), Id_Plantilla, GId_Pais)
+                                                           VB6.GetItemData(CmbTipoEvaluacion, CmbTipoEvaluacion.SelectedIndex), Id_Plantilla, GId_Pais, Cuentas, Variables)
         AuxId_Evaluacion = CType(Resultado.Item(1), EvaluacionOBD).Id_Evaluacion
         GId_Eval = AuxId_Evaluacion
         GId_TipoEval = VB6.GetItemData(CmbTipoEvaluacion, CmbTipoEvaluacion.SelectedIndex)

@@ -25,6 +25,13 @@ Public Class FrmIngresoMetasMonitoreo
         Llena_Grilla()
     End Sub
 
+    ' The launcher hands its values to this form, open or not, and shows it: an open form takes
+    ' them as a new goal, as a new one does when it loads.
+    Public Shadows Sub Show()
+        If Visible Then FrmIngresoMetasMonitoreo_Load(Me, EventArgs.Empty)
+        MyBase.Show()
+    End Sub
+
     ''' <summary>
     ''' One row per scheme line with a code: code, description and the twelve months (columns 2 to
     ''' 13). In automatic entry only December is open to typing.

@@ -63,10 +63,6 @@ CREATE TABLE IF NOT EXISTS Version (
   Descripcion VARCHAR(50) NOT NULL DEFAULT '',
   Url VARCHAR(500) NOT NULL DEFAULT ''
 );
-CREATE TABLE IF NOT EXISTS Funciones_Ocultas (
-  Id_Funciones_Ocultas INT NOT NULL PRIMARY KEY,
-  Descripcion VARCHAR(255) NOT NULL DEFAULT ''
-);
 CREATE TABLE IF NOT EXISTS Detalle_Funciones_Ocultas (
   Id_Funciones_Ocultas INT NOT NULL,
   Id_Pais INT NOT NULL,
@@ -102,7 +98,6 @@ CREATE TABLE IF NOT EXISTS Plantilla (
   Id_Plantilla INT NOT NULL AUTO_INCREMENT,
   Id_Pais INT NOT NULL DEFAULT 0,
   Descripcion VARCHAR(255) NOT NULL DEFAULT '',
-  Id_Tipo_Plantilla INT NOT NULL DEFAULT 1,
   Fecha_Creacion DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
   Fecha_Modificacion DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
   Creado_Usuario INT NOT NULL DEFAULT 0,
@@ -138,7 +133,6 @@ CREATE TABLE IF NOT EXISTS Usuario (
   CrearEvaluacion INT NOT NULL DEFAULT 0,
   Consolidacion INT NOT NULL DEFAULT 0,
   Marcador INT NOT NULL DEFAULT 0,
-  InformeRanking INT NOT NULL DEFAULT 0,
   IngresoMetasEstadosFinancieros INT NOT NULL DEFAULT 0,
   IngresoMetasIndicadores INT NOT NULL DEFAULT 0,
   VisualizarAdministracion INT NOT NULL DEFAULT 0,
@@ -181,7 +175,6 @@ CREATE TABLE IF NOT EXISTS Mensaje (
   Id_Pais INT NOT NULL DEFAULT 0
 );
 CREATE TABLE IF NOT EXISTS Detalle_Mensaje (
-  Id_Detalle_Mensaje BIGINT NOT NULL AUTO_INCREMENT PRIMARY KEY,
   Id_Mensaje INT NOT NULL,
   Id_Usuario INT NOT NULL DEFAULT 0,
   Id_Institucion INT NOT NULL DEFAULT 0,
@@ -338,7 +331,6 @@ CREATE TABLE IF NOT EXISTS Indicador (
   Nivel2 INT NOT NULL DEFAULT 0,
   Nivel3 INT NOT NULL DEFAULT 0,
   Nivel4 INT NOT NULL DEFAULT 0,
-  Orden INT NOT NULL DEFAULT 0,
   Id_Indicador_Precedente VARCHAR(50) NOT NULL DEFAULT '',
   Rango1 DOUBLE NOT NULL DEFAULT 0,
   Rango2 DOUBLE NOT NULL DEFAULT 0,
@@ -612,14 +604,7 @@ CREATE TABLE IF NOT EXISTS Paso_Detalle_Evaluacion_Indicador (
   Id_Evaluacion BIGINT NOT NULL DEFAULT 0,
   Id_Indicador VARCHAR(50) NOT NULL DEFAULT '',
   Valor DOUBLE NOT NULL DEFAULT 0,
-  Respuesta INT NOT NULL DEFAULT 0,
   ResultadoIndicador VARCHAR(20) NOT NULL DEFAULT '',
-  EstadoSemaforo INT NOT NULL DEFAULT 0,
-  TextoSemaforo VARCHAR(255) NOT NULL DEFAULT '',
-  Rojos INT NOT NULL DEFAULT 0,
-  Amarillos INT NOT NULL DEFAULT 0,
-  Verdes INT NOT NULL DEFAULT 0,
-  Nota VARCHAR(50) NOT NULL DEFAULT '',
   KEY (Id_Usuario, Id_Evaluacion)
 );
 -- Must not share Id_Plantilla, Id_Usuario, Comentario or Fecha_* names with Institucion.
@@ -685,27 +670,6 @@ CREATE TABLE IF NOT EXISTS Detalle_MetasMonitoreo (
 );
 
 -- ---------------------------------------------------------------- report tables, per user
-CREATE TABLE IF NOT EXISTS Promedio_Sector (
-  Id_Pais INT NOT NULL DEFAULT 0,
-  Id_Plantilla INT NOT NULL DEFAULT 0,
-  Id_Usuario INT NOT NULL DEFAULT 0,
-  Fecha_Contable DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
-  Id_Indicador VARCHAR(50) NOT NULL DEFAULT '',
-  Promedio DOUBLE NOT NULL DEFAULT 0,
-  NumEvaluaciones INT NOT NULL DEFAULT 0,
-  KEY (Id_Pais, Id_Plantilla, Id_Usuario)
-);
-CREATE TABLE IF NOT EXISTS Promedio_Tipo_Cooperativa (
-  Id_Pais INT NOT NULL DEFAULT 0,
-  Id_Plantilla INT NOT NULL DEFAULT 0,
-  Id_Usuario INT NOT NULL DEFAULT 0,
-  Id_Tipo_Cooperativa INT NOT NULL DEFAULT 0,
-  Fecha_Contable DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
-  Id_Indicador VARCHAR(50) NOT NULL DEFAULT '',
-  Promedio DOUBLE NOT NULL DEFAULT 0,
-  NumEvaluaciones INT NOT NULL DEFAULT 0,
-  KEY (Id_Pais, Id_Plantilla, Id_Usuario)
-);
 -- Filled by SP_CARGA_TABLA_INFORME_RANKING: up to five indicators with their sort direction.
 CREATE TABLE IF NOT EXISTS Informe_Ranking (
   Id_Pais INT NOT NULL DEFAULT 0,

@@ -34,21 +34,25 @@ INSERT IGNORE INTO Tipo_Bitacora (Id_Tipo_Bitacora, Descripcion) VALUES
 INSERT IGNORE INTO Tipo_Mensaje (Id_Tipo_Mensaje, Descripcion) VALUES
   (1, 'Usuarios'), (2, 'Instituciones');
 
-INSERT IGNORE INTO Plantilla (Id_Plantilla, Id_Pais, Descripcion, Id_Tipo_Plantilla, Creado_Usuario,
-  Modificado_Usuario, Plantilla_Vigente, Id_Tipo_Cuadratura)
-  VALUES (1, 1, 'Plantilla', 1, 1, 1, 1, 1);
+-- The kinds of data a bookmark shows (FrmMarcadores), under which AdmMarcadores groups them.
+INSERT IGNORE INTO Tipo_Marcador (Id_Tipo_Marcador, Descripcion) VALUES
+  (1, 'Indicador'), (2, 'Cuentas'), (3, 'Variables'), (4, 'Variable Temporal');
+
+INSERT IGNORE INTO Plantilla (Id_Plantilla, Id_Pais, Descripcion, Creado_Usuario, Modificado_Usuario,
+  Plantilla_Vigente, Id_Tipo_Cuadratura)
+  VALUES (1, 1, 'Plantilla', 1, 1, 1, 1);
 
 -- The administrator: type 1, every permission flag set; VisualizarAdministracion 0, the value
 -- with which FrmAbrirMetasMonitoreo grants type 1 the delete button.
 INSERT IGNORE INTO Usuario (Id_Usuario, Id_Pais, Login, Passwd, Id_Tipo_Usuario, Id_Institucion, Nombre,
   Id_Tipo_Plantilla, Id_Plantilla, Id_Plantilla_Multiple, Estado, VistoBueno, Restriccion, CambioPassword,
   Bloqueo, Desbloquear, QuitarVistoBueno, EliminarEvaluacion, ModificarEvaluacion, CrearEvaluacion,
-  Consolidacion, Marcador, InformeRanking, IngresoMetasEstadosFinancieros, IngresoMetasIndicadores,
+  Consolidacion, Marcador, IngresoMetasEstadosFinancieros, IngresoMetasIndicadores,
   VisualizarAdministracion, ExpectativasFinancieras)
   VALUES (1, 1, 'admin', 'admin', 1, 0, 'Administrador',
   1, 1, '', 1, 1, 0, 0,
   0, 1, 1, 1, 1, 1,
-  1, 1, 1, 1, 1,
+  1, 1, 1, 1,
   0, 1);
 
 -- Compared with the program's build version (VersionCN); Url is offered when they differ.
@@ -57,7 +61,7 @@ INSERT IGNORE INTO Version (Id_Version, Descripcion, Url) VALUES (1, '1.0.0.0', 
 -- The first level of the template's indicator trees, under which the indicator editors add the
 -- rest: the risk and management analyses (derived, Subtipo 0 and 1; SP_LISTADO_INDICADOR_MODULO
 -- reads their modules), and the root of the fund indicators (AdmIndicadores_Fondo).
-INSERT IGNORE INTO Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion, Tipo, Subtipo, Nivel, Nivel1, Orden, Rango1, Rango2)
-  VALUES (1, 1, 'RIESGO', 'Análisis de Riesgo', 1, 0, 1, 1, 1, -999, -999), (1, 1, 'GESTION', 'Análisis de Gestión', 1, 1, 1, 2, 2, -999, -999);
+INSERT IGNORE INTO Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion, Tipo, Subtipo, Nivel, Nivel1, Rango1, Rango2)
+  VALUES (1, 1, 'RIESGO', 'Análisis de Riesgo', 1, 0, 1, 1, -999, -999), (1, 1, 'GESTION', 'Análisis de Gestión', 1, 1, 1, 2, -999, -999);
 INSERT IGNORE INTO Indicador_Fondo (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion, Tipo, Nivel, Nivel1, Orden)
   VALUES (1, 1, 'FONDO', 'Indicadores del Fondo', 1, 1, 1, 1);

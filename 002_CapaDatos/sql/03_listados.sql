@@ -216,28 +216,22 @@ DROP PROCEDURE IF EXISTS SP_LISTADO_FECHAS_DETALLE_VARIABLE_GLOBAL $$
 CREATE PROCEDURE SP_LISTADO_FECHAS_DETALLE_VARIABLE_GLOBAL(IN p_Id_Plantilla INT, IN p_Id_Pais INT)
 BEGIN
   SELECT DATE_FORMAT(F.Fecha_Contable, '%d-%m-%Y') AS Fecha,
-         CONCAT(ELT(MONTH(F.Fecha_Contable), 'Enero', 'Febrero', 'Marzo', 'Abril', 'Mayo', 'Junio', 'Julio',
-                    'Agosto', 'Septiembre', 'Octubre', 'Noviembre', 'Diciembre'), ' ', YEAR(F.Fecha_Contable)) AS FechaTxt,
+         CONCAT(FN_EVAL_MES(MONTH(F.Fecha_Contable)), ' ', YEAR(F.Fecha_Contable)) AS FechaTxt,
          DATE_FORMAT(F.Fecha_Contable, '%Y%m%d') AS Fecha_Contable
     FROM (SELECT DISTINCT DATE(Fecha_Contable) AS Fecha_Contable FROM Detalle_Variable_Global
            WHERE Id_Plantilla = p_Id_Plantilla AND Id_Pais = p_Id_Pais) F
    ORDER BY F.Fecha_Contable DESC;
 END $$
 
--- The global-variable values of one date (yyyymmdd, yyyy-mm-dd or dd-mm-yyyy).
+-- The global-variable values of one date (FN_MANT_FECHA).
 DROP PROCEDURE IF EXISTS SP_BUSCA_DETALLE_VARIABLE_GLOBAL $$
 CREATE PROCEDURE SP_BUSCA_DETALLE_VARIABLE_GLOBAL(IN p_Fecha_Contable VARCHAR(30), IN p_Id_Plantilla INT,
   IN p_Id_Pais INT)
 BEGIN
-  DECLARE v_Fecha DATE;
-  SET v_Fecha = CASE
-    WHEN p_Fecha_Contable REGEXP '^[0-9]{8}$' THEN STR_TO_DATE(p_Fecha_Contable, '%Y%m%d')
-    WHEN p_Fecha_Contable REGEXP '^[0-9]{1,2}[-/.][0-9]{1,2}[-/.][0-9]{4}'
-      THEN STR_TO_DATE(REPLACE(REPLACE(LEFT(p_Fecha_Contable, 10), '/', '-'), '.', '-'), '%d-%m-%Y')
-    ELSE STR_TO_DATE(LEFT(p_Fecha_Contable, 10), '%Y-%m-%d') END;
   SELECT Id_Variable_Global, Valor, DATE_FORMAT(Fecha_Contable, '%d-%m-%Y') AS Fecha
     FROM Detalle_Variable_Global
-   WHERE Id_Plantilla = p_Id_Plantilla AND Id_Pais = p_Id_Pais AND DATE(Fecha_Contable) = v_Fecha
+   WHERE Id_Plantilla = p_Id_Plantilla AND Id_Pais = p_Id_Pais
+     AND DATE(Fecha_Contable) = DATE(FN_MANT_FECHA(p_Fecha_Contable))
    ORDER BY Id_Variable_Global;
 END $$
 

@@ -7,31 +7,24 @@ SET NAMES utf8mb4;
 
 DELIMITER $$
 
--- Date text sent by the program as yyyymmdd, yyyymm, yyyy-mm-dd[ hh:mm:ss] or dd-mm-yyyy[ hh:mm:ss]
--- ('/' also taken; mm/dd/yyyy when the middle part is above 12). '' is 1900-01-01, as SQL Server
--- converts it; other text gives NULL.
+-- Date text sent by the program: yyyymmdd; yyyymm or a month as the lists show it ("Diciembre
+-- 2025"), both its last day; yyyy-mm-dd or dd-mm-yyyy with an optional hh:mm:ss ('/' or '.' also
+-- taken between the parts of the date; mm-dd-yyyy when the middle part is above 12). '' is
+-- 1900-01-01, as SQL Server converts it; NULL and other text give NULL.
 DROP FUNCTION IF EXISTS FN_MANT_FECHA $$
 CREATE FUNCTION FN_MANT_FECHA(p_Texto VARCHAR(40)) RETURNS DATETIME DETERMINISTIC
 BEGIN
-  DECLARE v VARCHAR(40) DEFAULT REPLACE(TRIM(IFNULL(p_Texto, '')), '/', '-');
-  IF v = '' THEN RETURN '1900-01-01'; END IF;
-  -- A period as the evaluation lists show it, month name and year ("Diciembre 2025"): its last day.
+  DECLARE v VARCHAR(40) DEFAULT REGEXP_REPLACE(TRIM(p_Texto), '^([0-9]+)[/.]([0-9]+)[/.]', '\\1-\\2-');
   IF v REGEXP '^[a-z]+ [0-9]{4}$' THEN
-    RETURN LAST_DAY(STR_TO_DATE(CONCAT(SUBSTRING_INDEX(v, ' ', -1), '-', FIELD(SUBSTRING_INDEX(v, ' ', 1), 'Enero', 'Febrero',
-      'Marzo', 'Abril', 'Mayo', 'Junio', 'Julio', 'Agosto', 'Septiembre', 'Octubre', 'Noviembre', 'Diciembre'), '-01'), '%Y-%m-%d'));
+    SET v = CONCAT(SUBSTRING_INDEX(v, ' ', -1), LPAD(FIELD(SUBSTRING_INDEX(v, ' ', 1), 'Enero', 'Febrero', 'Marzo', 'Abril',
+      'Mayo', 'Junio', 'Julio', 'Agosto', 'Septiembre', 'Octubre', 'Noviembre', 'Diciembre'), 2, '0'));
   END IF;
-  IF v REGEXP '^[0-9]{8}$' THEN RETURN STR_TO_DATE(v, '%Y%m%d'); END IF;
-  IF v REGEXP '^[0-9]{6}$' THEN RETURN STR_TO_DATE(CONCAT(v, '01'), '%Y%m%d'); END IF;
-  IF v REGEXP '^[0-9]{4}-' THEN
-    RETURN IF(LENGTH(v) > 10, STR_TO_DATE(v, '%Y-%m-%d %H:%i:%s'), STR_TO_DATE(v, '%Y-%m-%d'));
-  END IF;
-  IF v REGEXP '^[0-9]{1,2}-[0-9]{1,2}-[0-9]{4}' THEN
-    IF CAST(SUBSTRING_INDEX(SUBSTRING_INDEX(v, '-', 2), '-', -1) AS UNSIGNED) > 12 THEN
-      RETURN IF(LENGTH(v) > 10, STR_TO_DATE(v, '%m-%d-%Y %H:%i:%s'), STR_TO_DATE(v, '%m-%d-%Y'));
-    END IF;
-    RETURN IF(LENGTH(v) > 10, STR_TO_DATE(v, '%d-%m-%Y %H:%i:%s'), STR_TO_DATE(v, '%d-%m-%Y'));
-  END IF;
-  RETURN NULL;
+  RETURN CASE WHEN v = '' THEN '1900-01-01'
+    WHEN v REGEXP '^[0-9]{8}$' THEN STR_TO_DATE(v, '%Y%m%d')
+    WHEN v REGEXP '^[0-9]{6}$' THEN LAST_DAY(STR_TO_DATE(CONCAT(v, '01'), '%Y%m%d'))
+    WHEN v REGEXP '^[0-9]{4}-' THEN STR_TO_DATE(v, '%Y-%m-%d %H:%i:%s')
+    WHEN v REGEXP '^[0-9]{1,2}-[0-9]{1,2}-[0-9]{4}' THEN STR_TO_DATE(v,
+      IF(SUBSTRING_INDEX(SUBSTRING_INDEX(v, '-', 2), '-', -1) > 12, '%m-%d-%Y %H:%i:%s', '%d-%m-%Y %H:%i:%s')) END;
 END $$
 
 -- ---------------------------------------------------------------- help links and log

@@ -9,7 +9,7 @@
 --
 -- Conventions read from the callers and the indicator editor (AdmIndicadores):
 -- * Dates arrive as text: yyyymm (the month's last day), yyyymmdd, yyyy-mm-dd or dd-mm-yyyy
---   (FN_EVAL_FECHA). One evaluation per institution, template, type and month.
+--   (FN_MANT_FECHA). One evaluation per institution, template, type and month.
 -- * Evaluacion.Estado 0 open, 1 closed; VistoBueno 1 approved; Id_Tipo_Evaluacion 1 individual,
 --   2 consolidated (Id_Institucion 0, told apart by its Descripcion).
 -- * Ranges R0..R5 are the six states R-, R+, A-, A+, V-, V+ (EstadoSemaforo 0..5; -1 error or
@@ -31,20 +31,6 @@ SET NAMES utf8mb4;
 DELIMITER $$
 
 -- ---------------------------------------------------------------- helpers
-DROP FUNCTION IF EXISTS FN_EVAL_FECHA $$
-CREATE FUNCTION FN_EVAL_FECHA(p_Texto VARCHAR(40)) RETURNS DATETIME DETERMINISTIC
-BEGIN
-  DECLARE v VARCHAR(40) DEFAULT TRIM(COALESCE(p_Texto, ''));
-  RETURN CASE
-    WHEN v REGEXP '^[0-9]{6}$' THEN LAST_DAY(STR_TO_DATE(CONCAT(v, '01'), '%Y%m%d'))
-    WHEN v REGEXP '^[0-9]{8}$' THEN STR_TO_DATE(v, '%Y%m%d')
-    WHEN v REGEXP '^[0-9]{4}[-/.][0-9]{1,2}[-/.][0-9]{1,2}'
-      THEN STR_TO_DATE(REPLACE(REPLACE(SUBSTRING_INDEX(v, ' ', 1), '/', '-'), '.', '-'), '%Y-%m-%d')
-    WHEN v REGEXP '^[0-9]{1,2}[-/.][0-9]{1,2}[-/.][0-9]{4}'
-      THEN STR_TO_DATE(REPLACE(REPLACE(SUBSTRING_INDEX(v, ' ', 1), '/', '-'), '.', '-'), '%d-%m-%Y')
-    ELSE NULL END;
-END $$
-
 -- Months since year 0: one number per accounting month.
 DROP FUNCTION IF EXISTS FN_EVAL_MESES $$
 CREATE FUNCTION FN_EVAL_MESES(p_Fecha DATETIME) RETURNS INT DETERMINISTIC
@@ -416,15 +402,16 @@ END $$
 
 -- ---------------------------------------------------------------- procedures the program calls
 -- Creates the evaluation (or, when the institution already has one of that type in that month
--- on the template, takes it again; a closed one is left as it is), takes the account values,
--- variables and answers the user staged in Paso_Detalle_Evaluacion_* (Id_Evaluacion 0 or its
--- id), and adds the detail rows the program's UPDATEs need. Returns Id_Evaluacion.
+-- on the template, takes it again; a closed one is left as it is), takes the account values and
+-- variables the user staged in Paso_Detalle_Evaluacion_Cuenta and _Variable (Id_Evaluacion 0 or
+-- its id), and adds the detail rows the program's UPDATEs need. Returns Id_Evaluacion.
 DROP PROCEDURE IF EXISTS SP_GRABA_EVALUACION $$
 CREATE PROCEDURE SP_GRABA_EVALUACION(IN p_Id_Usuario INT, IN p_Id_Institucion INT, IN p_Fecha_Evaluacion VARCHAR(40),
   IN p_Fecha_Contable VARCHAR(40), IN p_Descripcion VARCHAR(255), IN p_Observacion VARCHAR(2000), IN p_TipoEval INT,
   IN p_Id_Plantilla INT, IN p_Id_Pais INT)
 BEGIN
-  DECLARE v_Fecha DATETIME DEFAULT COALESCE(FN_EVAL_FECHA(p_Fecha_Contable), CURDATE());
+  DECLARE v_Fecha DATETIME DEFAULT COALESCE(FN_MANT_FECHA(NULLIF(TRIM(p_Fecha_Contable), '')), CURDATE());
+  DECLARE v_Evaluada DATETIME DEFAULT COALESCE(FN_MANT_FECHA(NULLIF(TRIM(p_Fecha_Evaluacion), '')), NOW());
   DECLARE v_Tipo INT DEFAULT IF(p_TipoEval > 0, p_TipoEval, 1);
   DECLARE v_Id BIGINT;
   DECLARE v_Estado INT DEFAULT 0;
@@ -434,13 +421,13 @@ BEGIN
   IF v_Id IS NULL THEN
     INSERT INTO Evaluacion (Id_Pais, Id_Plantilla, Id_Institucion, Id_Usuario, Fecha_Evaluacion, Fecha_Contable,
       Descripcion, Observacion, Id_Tipo_Evaluacion, Estado, VistoBueno)
-    VALUES (p_Id_Pais, p_Id_Plantilla, p_Id_Institucion, p_Id_Usuario, COALESCE(FN_EVAL_FECHA(p_Fecha_Evaluacion), NOW()),
+    VALUES (p_Id_Pais, p_Id_Plantilla, p_Id_Institucion, p_Id_Usuario, v_Evaluada,
       v_Fecha, COALESCE(p_Descripcion, ''), COALESCE(p_Observacion, ''), v_Tipo, 0, 0);
     SET v_Id = LAST_INSERT_ID();
   ELSE
     SET v_Estado = (SELECT Estado FROM Evaluacion WHERE Id_Evaluacion = v_Id);
     IF v_Estado = 0 THEN
-      UPDATE Evaluacion SET Id_Usuario = p_Id_Usuario, Fecha_Evaluacion = COALESCE(FN_EVAL_FECHA(p_Fecha_Evaluacion), NOW()),
+      UPDATE Evaluacion SET Id_Usuario = p_Id_Usuario, Fecha_Evaluacion = v_Evaluada,
              Fecha_Contable = v_Fecha, Descripcion = COALESCE(p_Descripcion, ''), Observacion = COALESCE(p_Observacion, '')
        WHERE Id_Evaluacion = v_Id;
     END IF;
@@ -455,12 +442,8 @@ BEGIN
       SELECT v_Id, Id_Variable, Valor FROM Paso_Detalle_Evaluacion_Variable
        WHERE Id_Usuario = p_Id_Usuario AND Id_Evaluacion IN (0, v_Id) AND Id_Variable <> ''
     ON DUPLICATE KEY UPDATE Valor = VALUES(Valor);
-    UPDATE Detalle_Evaluacion_Indicador D JOIN Paso_Detalle_Evaluacion_Indicador P ON P.Id_Indicador = D.Id_Indicador
-       SET D.Respuesta = P.Respuesta, D.Nota = P.Nota
-     WHERE D.Id_Evaluacion = v_Id AND P.Id_Usuario = p_Id_Usuario AND P.Id_Evaluacion IN (0, v_Id);
     DELETE FROM Paso_Detalle_Evaluacion_Cuenta WHERE Id_Usuario = p_Id_Usuario AND Id_Evaluacion IN (0, v_Id);
     DELETE FROM Paso_Detalle_Evaluacion_Variable WHERE Id_Usuario = p_Id_Usuario AND Id_Evaluacion IN (0, v_Id);
-    DELETE FROM Paso_Detalle_Evaluacion_Indicador WHERE Id_Usuario = p_Id_Usuario AND Id_Evaluacion IN (0, v_Id);
   END IF;
   SELECT v_Id AS Id_Evaluacion;
 END $$
@@ -593,34 +576,16 @@ CREATE PROCEDURE SP_LISTADO_PREGUNTAS_NET(IN p_Id_Evaluacion BIGINT, IN p_Id_Pla
 BEGIN
   DROP TEMPORARY TABLE IF EXISTS tmp_eval_respuestas;
   CREATE TEMPORARY TABLE tmp_eval_respuestas
-SELECT Id_Pais, Id_Plantilla, Id_Indicador, R0_Respuesta1 AS Id FROM Indicador WHERE R0_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R0_Respuesta2 AS Id FROM Indicador WHERE R0_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R0_Respuesta3 AS Id FROM Indicador WHERE R0_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R0_Respuesta4 AS Id FROM Indicador WHERE R0_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R1_Respuesta1 AS Id FROM Indicador WHERE R1_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R1_Respuesta2 AS Id FROM Indicador WHERE R1_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R1_Respuesta3 AS Id FROM Indicador WHERE R1_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R1_Respuesta4 AS Id FROM Indicador WHERE R1_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R2_Respuesta1 AS Id FROM Indicador WHERE R2_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R2_Respuesta2 AS Id FROM Indicador WHERE R2_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R2_Respuesta3 AS Id FROM Indicador WHERE R2_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R2_Respuesta4 AS Id FROM Indicador WHERE R2_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R3_Respuesta1 AS Id FROM Indicador WHERE R3_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R3_Respuesta2 AS Id FROM Indicador WHERE R3_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R3_Respuesta3 AS Id FROM Indicador WHERE R3_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R3_Respuesta4 AS Id FROM Indicador WHERE R3_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R4_Respuesta1 AS Id FROM Indicador WHERE R4_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R4_Respuesta2 AS Id FROM Indicador WHERE R4_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R4_Respuesta3 AS Id FROM Indicador WHERE R4_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R4_Respuesta4 AS Id FROM Indicador WHERE R4_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R5_Respuesta1 AS Id FROM Indicador WHERE R5_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R5_Respuesta2 AS Id FROM Indicador WHERE R5_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R5_Respuesta3 AS Id FROM Indicador WHERE R5_Usar = 1
-      UNION SELECT Id_Pais, Id_Plantilla, Id_Indicador, R5_Respuesta4 AS Id FROM Indicador WHERE R5_Usar = 1;
+    SELECT Id_Indicador, ELT(S.seq, R0_Respuesta1, R0_Respuesta2, R0_Respuesta3, R0_Respuesta4, R1_Respuesta1,
+             R1_Respuesta2, R1_Respuesta3, R1_Respuesta4, R2_Respuesta1, R2_Respuesta2, R2_Respuesta3, R2_Respuesta4,
+             R3_Respuesta1, R3_Respuesta2, R3_Respuesta3, R3_Respuesta4, R4_Respuesta1, R4_Respuesta2, R4_Respuesta3,
+             R4_Respuesta4, R5_Respuesta1, R5_Respuesta2, R5_Respuesta3, R5_Respuesta4) AS Id
+      FROM Indicador JOIN seq_1_to_24 S
+     WHERE Id_Plantilla = p_Id_Plantilla AND Id_Pais = p_Id_Pais
+       AND ELT((S.seq + 3) DIV 4, R0_Usar, R1_Usar, R2_Usar, R3_Usar, R4_Usar, R5_Usar) = 1;
   SELECT I.Id_Indicador, I.Descripcion, I.Pregunta, COALESCE(R.Descripcion, '') AS Descrip_Respuesta,
-         COALESCE((SELECT CONCAT(GROUP_CONCAT(X.Id ORDER BY X.Id SEPARATOR ','), ',') FROM tmp_eval_respuestas X
-                    WHERE X.Id_Pais = I.Id_Pais AND X.Id_Plantilla = I.Id_Plantilla AND X.Id_Indicador = I.Id_Indicador
-                      AND X.Id > 0), '') AS Conjunto_Respuestas,
+         COALESCE((SELECT CONCAT(GROUP_CONCAT(DISTINCT X.Id ORDER BY X.Id SEPARATOR ','), ',') FROM tmp_eval_respuestas X
+                    WHERE X.Id_Indicador = I.Id_Indicador AND X.Id > 0), '') AS Conjunto_Respuestas,
          COALESCE(D.Nota, '') AS NotaAux, COALESCE(D.Respuesta, 0) AS Respuesta
     FROM Indicador I
     LEFT JOIN Detalle_Evaluacion_Indicador D ON D.Id_Evaluacion = p_Id_Evaluacion AND D.Id_Indicador = I.Id_Indicador
@@ -649,7 +614,7 @@ CREATE PROCEDURE SP_VALIDA_EVALUACION(IN p_Id_Institucion INT, IN p_Fecha_Contab
 BEGIN
   SELECT Id_Evaluacion, Estado FROM Evaluacion
    WHERE Id_Institucion = p_Id_Institucion AND Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla
-     AND FN_EVAL_MESES(Fecha_Contable) = FN_EVAL_MESES(FN_EVAL_FECHA(p_Fecha_Contable))
+     AND FN_EVAL_MESES(Fecha_Contable) = FN_EVAL_MESES(FN_MANT_FECHA(p_Fecha_Contable))
    ORDER BY Id_Evaluacion;
 END $$
 
@@ -663,7 +628,7 @@ BEGIN
     FROM Evaluacion
    WHERE Id_Institucion = p_Id_Institucion AND Id_Plantilla = p_Id_Plantilla AND Id_Pais = p_Id_Pais
      AND Id_Tipo_Evaluacion = 1
-     AND FN_EVAL_MESES(Fecha_Contable) < COALESCE(FN_EVAL_MESES(FN_EVAL_FECHA(p_Fecha_Contable)), 2147483647)
+     AND FN_EVAL_MESES(Fecha_Contable) < COALESCE(FN_EVAL_MESES(FN_MANT_FECHA(NULLIF(TRIM(p_Fecha_Contable), ''))), 2147483647)
    ORDER BY Fecha_Contable DESC, Id_Evaluacion DESC LIMIT 1;
 END $$
 
@@ -812,7 +777,7 @@ CREATE PROCEDURE SP_LISTADO_REEVALUACION(IN p_Fecha VARCHAR(40), IN p_Id_Plantil
 BEGIN
   SELECT Id_Evaluacion FROM Evaluacion
    WHERE Id_Plantilla = p_Id_Plantilla AND Id_Pais = p_Id_Pais
-     AND FN_EVAL_MESES(Fecha_Contable) = FN_EVAL_MESES(FN_EVAL_FECHA(p_Fecha))
+     AND FN_EVAL_MESES(Fecha_Contable) = FN_EVAL_MESES(FN_MANT_FECHA(p_Fecha))
      AND (p_TipoListado = 1 OR VistoBueno = 1)
    ORDER BY Id_Evaluacion;
 END $$
@@ -833,7 +798,7 @@ BEGIN
   SELECT DISTINCT I.Id_Institucion, I.Descripcion, I.Id_Federacion
     FROM Evaluacion E JOIN Institucion I ON I.Id_Pais = E.Id_Pais AND I.Id_Institucion = E.Id_Institucion
    WHERE E.Id_Plantilla = p_Id_Plantilla AND E.Id_Pais = p_Id_Pais AND E.Id_Tipo_Evaluacion = 1
-     AND FN_EVAL_MESES(E.Fecha_Contable) = FN_EVAL_MESES(FN_EVAL_FECHA(p_Fecha_Contable))
+     AND FN_EVAL_MESES(E.Fecha_Contable) = FN_EVAL_MESES(FN_MANT_FECHA(p_Fecha_Contable))
      AND (p_Id_Tipo_Cooperativa = 0 OR I.Id_Tipo_Cooperativa = p_Id_Tipo_Cooperativa)
      AND (p_Id_Federacion = 0 OR I.Id_Federacion = p_Id_Federacion OR I.Id_Institucion = p_Id_Federacion)
      AND FN_EVAL_VISIBLE(p_Id_Usuario, p_Id_Pais, I.Id_Institucion)
@@ -848,7 +813,7 @@ CREATE PROCEDURE SP_CREA_CONSOLIDACION(IN p_Descripcion VARCHAR(255), IN p_Fecha
   IN p_Instituciones VARCHAR(4000), IN p_Id_Usuario INT, IN p_Id_Pais INT, IN p_Id_Plantilla INT,
   IN p_Descripcion_Tipo_Institucion VARCHAR(255))
 BEGIN
-  DECLARE v_Fecha DATETIME DEFAULT FN_EVAL_FECHA(p_Fecha_Contable);
+  DECLARE v_Fecha DATETIME DEFAULT FN_MANT_FECHA(p_Fecha_Contable);
   DECLARE v_Lista VARCHAR(4000) DEFAULT REPLACE(REPLACE(COALESCE(p_Instituciones, ''), ' ', ''), ';', ',');
   DECLARE v_Nombres TEXT;
   DECLARE v_Id BIGINT DEFAULT 0;

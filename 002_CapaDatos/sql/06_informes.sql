@@ -7,10 +7,6 @@
 -- FN_EVAL_VISIBLE, SP_EVAL_FORMULA) are used here.
 SET NAMES utf8mb4;
 
--- The kinds of data a bookmark shows (FrmMarcadores), under which AdmMarcadores groups them.
-INSERT IGNORE INTO Tipo_Marcador (Id_Tipo_Marcador, Descripcion) VALUES
-  (1, 'Indicador'), (2, 'Cuentas'), (3, 'Variables'), (4, 'Variable Temporal');
-
 DELIMITER $$
 
 -- ---------------------------------------------------------------- helpers
@@ -70,121 +66,37 @@ CREATE PROCEDURE SP_DUPLICA_PLANTILLA(IN p_Id_Plantilla INT, IN p_Id_Usuario INT
 BEGIN
   DECLARE v_Nueva, v_Viejo, v_Nuevo INT;
   DECLARE v_Fin INT DEFAULT 0;
+  DECLARE v_Tabla VARCHAR(64);
+  DECLARE v_Tablas VARCHAR(1000) DEFAULT CONCAT('Cuenta,Variable,VarTemp,Variable_Global,Detalle_Variable_Global,',
+    'VarPeriodo_Anterior,VarAcumulado_Cuenta,VarAcumulado_Variable,VarAcumulado_VarTemp,VarPromedio_Cuenta,',
+    'VarPromedio_Variable,VarPromedio_VarTemp,Respuesta,Indicador,Ponderacion_Indicador,Ponderacion_Calificacion,',
+    'Indicador_Fondo,Parametro,Volatilidad,Zscore,Esquema_MetasIndicador,Marcador');
   DECLARE c_Cubos CURSOR FOR SELECT Id_Cubo FROM Cubo
     WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla ORDER BY Id_Cubo;
   DECLARE c_Informes CURSOR FOR SELECT Id_Informe_Dinamico FROM Informe_Dinamico
     WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla ORDER BY Id_Informe_Dinamico;
   DECLARE CONTINUE HANDLER FOR NOT FOUND SET v_Fin = 1;
   IF EXISTS (SELECT 1 FROM Plantilla WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla) THEN
-    INSERT INTO Plantilla (Id_Pais, Descripcion, Id_Tipo_Plantilla, Fecha_Creacion, Fecha_Modificacion, Creado_Usuario,
+    INSERT INTO Plantilla (Id_Pais, Descripcion, Fecha_Creacion, Fecha_Modificacion, Creado_Usuario,
       Modificado_Usuario, Plantilla_Vigente, Id_Tipo_Cuadratura)
-      SELECT Id_Pais, '', Id_Tipo_Plantilla, NOW(), NOW(), p_Id_Usuario,
-        p_Id_Usuario, 0, Id_Tipo_Cuadratura
+      SELECT Id_Pais, '', NOW(), NOW(), p_Id_Usuario, p_Id_Usuario, 0, Id_Tipo_Cuadratura
       FROM Plantilla WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
     SET v_Nueva = LAST_INSERT_ID();
 
     -- Tables keyed by (Id_Pais, Id_Plantilla, code): their rows with the new template id.
-    DROP TEMPORARY TABLE IF EXISTS Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Cuenta WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Cuenta SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Variable WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Variable SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarTemp WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO VarTemp SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Variable_Global
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Variable_Global SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Detalle_Variable_Global
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Detalle_Variable_Global SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarPeriodo_Anterior
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO VarPeriodo_Anterior SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarAcumulado_Cuenta
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO VarAcumulado_Cuenta SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarAcumulado_Variable
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO VarAcumulado_Variable SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarAcumulado_VarTemp
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO VarAcumulado_VarTemp SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarPromedio_Cuenta
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO VarPromedio_Cuenta SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarPromedio_Variable
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO VarPromedio_Variable SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM VarPromedio_VarTemp
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO VarPromedio_VarTemp SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Respuesta WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Respuesta SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Indicador WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Indicador SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Ponderacion_Indicador
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Ponderacion_Indicador SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Ponderacion_Calificacion
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Ponderacion_Calificacion SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Indicador_Fondo
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Indicador_Fondo SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Parametro WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Parametro SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Volatilidad WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Volatilidad SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Zscore WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Zscore SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Esquema_MetasIndicador
-      WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Esquema_MetasIndicador SELECT * FROM Tmp_Inf_Copia;
-    DROP TEMPORARY TABLE Tmp_Inf_Copia;
-    CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM Marcador WHERE Id_Pais = p_Id_Pais AND Id_Plantilla = p_Id_Plantilla;
-    UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
-    INSERT INTO Marcador SELECT * FROM Tmp_Inf_Copia;
+    WHILE v_Tablas <> '' DO
+      SET v_Tabla = SUBSTRING_INDEX(v_Tablas, ',', 1), v_Tablas = SUBSTRING(v_Tablas, CHAR_LENGTH(v_Tabla) + 2);
+      DROP TEMPORARY TABLE IF EXISTS Tmp_Inf_Copia;
+      SET @inf_sql = CONCAT('CREATE TEMPORARY TABLE Tmp_Inf_Copia AS SELECT * FROM ', v_Tabla,
+        ' WHERE Id_Pais = ? AND Id_Plantilla = ?');
+      PREPARE st_copia FROM @inf_sql;
+      EXECUTE st_copia USING p_Id_Pais, p_Id_Plantilla;
+      UPDATE Tmp_Inf_Copia SET Id_Plantilla = v_Nueva;
+      SET @inf_sql = CONCAT('INSERT INTO ', v_Tabla, ' SELECT * FROM Tmp_Inf_Copia');
+      PREPARE st_copia FROM @inf_sql;
+      EXECUTE st_copia;
+    END WHILE;
+    DEALLOCATE PREPARE st_copia;
     DROP TEMPORARY TABLE Tmp_Inf_Copia;
 
     -- Tables with their own ids: new ids in the same order.

@@ -18,8 +18,7 @@ CREATE PROCEDURE SP_DESPLAZA_INDICADORES(IN p_Id_Plantilla INT, IN p_Id_Pais INT
 BEGIN
   UPDATE Indicador
      SET Nivel1 = Nivel1 + IF(p_Nivel = 1, p_Delta, 0), Nivel2 = Nivel2 + IF(p_Nivel = 2, p_Delta, 0),
-         Nivel3 = Nivel3 + IF(p_Nivel = 3, p_Delta, 0), Nivel4 = Nivel4 + IF(p_Nivel = 4, p_Delta, 0),
-         Orden = Orden + IF(Nivel = p_Nivel, p_Delta, 0)
+         Nivel3 = Nivel3 + IF(p_Nivel = 3, p_Delta, 0), Nivel4 = Nivel4 + IF(p_Nivel = 4, p_Delta, 0)
    WHERE Id_Plantilla = p_Id_Plantilla AND Id_Pais = p_Id_Pais
      AND (p_Nivel < 2 OR Nivel1 = p_N1) AND (p_Nivel < 3 OR Nivel2 = p_N2) AND (p_Nivel < 4 OR Nivel3 = p_N3)
      AND CASE p_Nivel WHEN 1 THEN Nivel1 WHEN 2 THEN Nivel2 WHEN 3 THEN Nivel3 ELSE Nivel4 END
@@ -194,7 +193,7 @@ BEGIN
     CALL SP_UBICA_INDICADOR_NUEVO(p_Id_Plantilla, p_Id_Pais, p_Id_Indicador_Precedente, p_Orden,
                                   v_Nivel, v_N1, v_N2, v_N3, v_N4);
     INSERT INTO Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Tipo, Nivel, Nivel1, Nivel2, Nivel3, Nivel4,
-         Orden, Id_Indicador_Precedente,
+         Id_Indicador_Precedente,
          Descripcion, Comentario, Formula, Pregunta, EstadoDef, TipoRango,
          R0_Usar, R0_Opcomparacion1, R0_Valor1, R0_Variable1, R0_Respuesta1, R0_Oplogico1,
          R0_Opcomparacion2, R0_Valor2, R0_Variable2, R0_Respuesta2, R0_Oplogico2, R0_Opcomparacion3,
@@ -217,8 +216,7 @@ BEGIN
          R5_Variable2, R5_Respuesta2, R5_Oplogico2, R5_Opcomparacion3, R5_Valor3, R5_Variable3,
          R5_Respuesta3, R5_Oplogico3, R5_Opcomparacion4, R5_Valor4, R5_Variable4, R5_Respuesta4,
          Rango1, Rango2)
-    VALUES (p_Id_Pais, p_Id_Plantilla, p_Id_Indicador, 0, v_Nivel, v_N1, v_N2, v_N3, v_N4,
-         CASE v_Nivel WHEN 1 THEN v_N1 WHEN 2 THEN v_N2 WHEN 3 THEN v_N3 ELSE v_N4 END, p_Id_Indicador_Precedente,
+    VALUES (p_Id_Pais, p_Id_Plantilla, p_Id_Indicador, 0, v_Nivel, v_N1, v_N2, v_N3, v_N4, p_Id_Indicador_Precedente,
          p_Descripcion, p_Comentario, p_Formula, p_Pregunta, p_EstadoDef, p_TipoRango,
          p_R0_Usar, p_R0_Opcomparacion1, p_R0_Valor1, p_R0_Variable1, p_R0_Respuesta1, p_R0_Oplogico1,
          p_R0_Opcomparacion2, p_R0_Valor2, p_R0_Variable2, p_R0_Respuesta2, p_R0_Oplogico2, p_R0_Opcomparacion3,
@@ -305,7 +303,7 @@ BEGIN
     CALL SP_UBICA_INDICADOR_NUEVO(p_Id_Plantilla, p_Id_Pais, p_Id_Indicador_Precedente, p_Orden,
                                   v_Nivel, v_N1, v_N2, v_N3, v_N4);
     INSERT INTO Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Tipo, Nivel, Nivel1, Nivel2, Nivel3, Nivel4,
-         Orden, Id_Indicador_Precedente,
+         Id_Indicador_Precedente,
          Descripcion, Comentario, R0_Opcomparacion1, R0_Valor1, R0_Oplogico1, R0_Opcomparacion2,
          R0_Valor2, R1_Opcomparacion1, R1_Valor1, R1_Oplogico1, R1_Opcomparacion2, R1_Valor2,
          R2_Opcomparacion1, R2_Valor1, R2_Oplogico1, R2_Opcomparacion2, R2_Valor2, R3_Opcomparacion1,
@@ -313,8 +311,7 @@ BEGIN
          R4_Oplogico1, R4_Opcomparacion2, R4_Valor2, R5_Opcomparacion1, R5_Valor1, R5_Oplogico1,
          R5_Opcomparacion2, R5_Valor2, R0_Usar, R1_Usar, R2_Usar, R3_Usar,
          R4_Usar, R5_Usar, Rango1, Rango2)
-    VALUES (p_Id_Pais, p_Id_Plantilla, p_Id_Indicador, 1, v_Nivel, v_N1, v_N2, v_N3, v_N4,
-         CASE v_Nivel WHEN 1 THEN v_N1 WHEN 2 THEN v_N2 WHEN 3 THEN v_N3 ELSE v_N4 END, p_Id_Indicador_Precedente,
+    VALUES (p_Id_Pais, p_Id_Plantilla, p_Id_Indicador, 1, v_Nivel, v_N1, v_N2, v_N3, v_N4, p_Id_Indicador_Precedente,
          p_Descripcion, p_Comentario, p_R0_Opcomparacion1, CAST(p_R0_Valor1 AS CHAR), p_R0_Oplogico1,
          p_R0_Opcomparacion2, CAST(p_R0_Valor2 AS CHAR), p_R1_Opcomparacion1, CAST(p_R1_Valor1 AS CHAR), p_R1_Oplogico1,
          p_R1_Opcomparacion2, CAST(p_R1_Valor2 AS CHAR), p_R2_Opcomparacion1, CAST(p_R2_Valor1 AS CHAR), p_R2_Oplogico1,
@@ -346,9 +343,7 @@ END $$
 
 -- One user row as the login and the user list return it (UsuarioCD.Lee_Usuario). The program
 -- compares the password it was given with Passwd and checks Estado and Bloqueo itself.
-DROP PROCEDURE IF EXISTS SP_VALIDACION_LOGIN $$
-CREATE PROCEDURE SP_VALIDACION_LOGIN(IN p_Login VARCHAR(50))
-BEGIN
+CREATE OR REPLACE VIEW V_Usuario AS
   SELECT U.Id_Usuario, U.Login, U.Passwd, U.Id_Tipo_Usuario,
          COALESCE(TU.Descripcion, '') AS Descripcion_TipoUsuario,
          U.Id_Institucion, COALESCE(I.Descripcion, '') AS Descripcion_Institucion,
@@ -364,37 +359,26 @@ BEGIN
     LEFT JOIN Tipo_Usuario TU ON TU.Id_Tipo_Usuario = U.Id_Tipo_Usuario
     LEFT JOIN Institucion I ON I.Id_Pais = U.Id_Pais AND I.Id_Institucion = U.Id_Institucion
     LEFT JOIN Tipo_Institucion TI ON TI.Id_Tipo_Institucion = I.Id_Tipo_Institucion
-    LEFT JOIN Pais P ON P.Id_Pais = U.Id_Pais
-   WHERE U.Login = p_Login;
+    LEFT JOIN Pais P ON P.Id_Pais = U.Id_Pais $$
+
+DROP PROCEDURE IF EXISTS SP_VALIDACION_LOGIN $$
+CREATE PROCEDURE SP_VALIDACION_LOGIN(IN p_Login VARCHAR(50))
+BEGIN
+  SELECT * FROM V_Usuario WHERE Login = p_Login;
 END $$
 
--- The users of a country by name, with the columns of SP_VALIDACION_LOGIN. Id_Tipo_Usuario and
--- Id_Tipo_Institucion 0 and Estado -1 leave that filter out.
+-- The users of a country by name. Id_Tipo_Usuario and Id_Tipo_Institucion 0 and Estado -1 leave
+-- that filter out.
 DROP PROCEDURE IF EXISTS SP_LISTADO_USUARIOS $$
 CREATE PROCEDURE SP_LISTADO_USUARIOS(IN p_Id_Pais INT, IN p_Id_Tipo_Usuario INT, IN p_Id_Tipo_Institucion INT,
   IN p_Estado INT)
 BEGIN
-  SELECT U.Id_Usuario, U.Login, U.Passwd, U.Id_Tipo_Usuario,
-         COALESCE(TU.Descripcion, '') AS Descripcion_TipoUsuario,
-         U.Id_Institucion, COALESCE(I.Descripcion, '') AS Descripcion_Institucion,
-         COALESCE(I.Id_Tipo_Institucion, 0) AS Id_Tipo_Institucion,
-         COALESCE(TI.Descripcion, '') AS Descripcion_TipoInstitucion,
-         U.Id_Pais, COALESCE(P.Descripcion, '') AS Descripcion_Pais, COALESCE(P.Puntodecimal, '.') AS Puntodecimal,
-         U.Nombre, U.Telefono, U.Email, U.Id_Tipo_Plantilla, U.Id_Plantilla, U.Id_Plantilla_Multiple,
-         U.Estado, U.VistoBueno, U.Restriccion, U.CambioPassword, U.Bloqueo, U.Desbloquear,
-         U.QuitarVistoBueno, U.EliminarEvaluacion, U.ModificarEvaluacion, U.CrearEvaluacion,
-         U.Consolidacion, U.Marcador, U.IngresoMetasEstadosFinancieros, U.IngresoMetasIndicadores,
-         U.VisualizarAdministracion, U.ExpectativasFinancieras
-    FROM Usuario U
-    LEFT JOIN Tipo_Usuario TU ON TU.Id_Tipo_Usuario = U.Id_Tipo_Usuario
-    LEFT JOIN Institucion I ON I.Id_Pais = U.Id_Pais AND I.Id_Institucion = U.Id_Institucion
-    LEFT JOIN Tipo_Institucion TI ON TI.Id_Tipo_Institucion = I.Id_Tipo_Institucion
-    LEFT JOIN Pais P ON P.Id_Pais = U.Id_Pais
-   WHERE U.Id_Pais = p_Id_Pais
-     AND (p_Id_Tipo_Usuario = 0 OR U.Id_Tipo_Usuario = p_Id_Tipo_Usuario)
-     AND (p_Id_Tipo_Institucion = 0 OR I.Id_Tipo_Institucion = p_Id_Tipo_Institucion)
-     AND (p_Estado = -1 OR U.Estado = p_Estado)
-   ORDER BY U.Nombre, U.Login;
+  SELECT * FROM V_Usuario
+   WHERE Id_Pais = p_Id_Pais
+     AND (p_Id_Tipo_Usuario = 0 OR Id_Tipo_Usuario = p_Id_Tipo_Usuario)
+     AND (p_Id_Tipo_Institucion = 0 OR Id_Tipo_Institucion = p_Id_Tipo_Institucion)
+     AND (p_Estado = -1 OR Estado = p_Estado)
+   ORDER BY Nombre, Login;
 END $$
 
 -- Adds (1), modifies (2) or deletes (3) a user; the action code is the tenth argument. An empty

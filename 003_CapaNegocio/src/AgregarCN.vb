@@ -38,15 +38,13 @@ Public Class AgregarCN
     End Function
 
     ''' <summary>
-    ''' Saves an evaluation with the values staged by Paso_Detalle_Evaluacion. Returns the data
-    ''' layer's Collection, whose item 1 holds the evaluation's Id_Evaluacion.
+    ''' Stages the account values and variables (Graba_Paso_Detalle_Evaluacion) and saves an
+    ''' evaluation with them. Returns the data layer's Collection, whose item 1 holds the
+    ''' evaluation's Id_Evaluacion.
     ''' </summary>
-    Public Shared Function Evaluacion(ByVal Id_Usuario As Integer, ByVal Id_Institucion As Integer, ByVal Fecha_Evaluacion As String, ByVal Fecha_Contable As String, ByVal Descripcion As String, ByVal Observacion As String, ByVal TipoEval As Integer, ByVal Id_Plantilla As Integer, ByVal Id_Pais As Integer) As Collection
+    Public Shared Function Evaluacion(ByVal Id_Usuario As Integer, ByVal Id_Institucion As Integer, ByVal Fecha_Evaluacion As String, ByVal Fecha_Contable As String, ByVal Descripcion As String, ByVal Observacion As String, ByVal TipoEval As Integer, ByVal Id_Plantilla As Integer, ByVal Id_Pais As Integer, ByVal Cuentas As Collection, ByVal Variables As Collection) As Collection
+        CapaDatos.EvaluacionCD.Graba_Paso_Detalle_Evaluacion(Id_Usuario, Cuentas, Variables)
         Return CapaDatos.EvaluacionCD.Graba_Evaluacion(Id_Usuario, Id_Institucion, Fecha_Evaluacion, Fecha_Contable, Descripcion, Observacion, TipoEval, Id_Plantilla, Id_Pais)
-    End Function
-
-    Public Shared Function Paso_Detalle_Evaluacion(ByVal Id_Usuario As Integer, ByVal Cuentas As Collection, ByVal Variables As Collection) As Boolean
-        Return CapaDatos.EvaluacionCD.Graba_Paso_Detalle_Evaluacion(Id_Usuario, Cuentas, Variables)
     End Function
 
     ''' <summary>
