@@ -14,7 +14,6 @@ Public Class AxvaSpread
     Private WithEvents Editor As Control
     Private mMaxRows As Integer
     Private mMaxCols As Integer
-    Private mCellBorderColor As Color
     Private mTopRow As Integer = 1
     Private LastCell As DataGridViewCell
 
@@ -174,11 +173,7 @@ Public Class AxvaSpread
     End Function
 
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
-    Public Shadows Property BackColor As Color
-        Get
-            Dim Cell As DataGridViewCell = Current()
-            Return If(Cell Is Nothing, Sheet.DefaultCellStyle.BackColor, Cell.InheritedStyle.BackColor)
-        End Get
+    Public Shadows WriteOnly Property BackColor As Color
         Set(ByVal value As Color)
             For Each Cell As DataGridViewCell In Addressed()
                 Cell.Style.BackColor = value
@@ -187,11 +182,7 @@ Public Class AxvaSpread
     End Property
 
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
-    Public Shadows Property ForeColor As Color
-        Get
-            Dim Cell As DataGridViewCell = Current()
-            Return If(Cell Is Nothing, Sheet.DefaultCellStyle.ForeColor, Cell.InheritedStyle.ForeColor)
-        End Get
+    Public Shadows WriteOnly Property ForeColor As Color
         Set(ByVal value As Color)
             For Each Cell As DataGridViewCell In Addressed()
                 Cell.Style.ForeColor = value
@@ -214,23 +205,15 @@ Public Class AxvaSpread
 
     ' The sheet draws one border colour for all its cells: the last one set.
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
-    Public Property CellBorderColor As Color
-        Get
-            Return mCellBorderColor
-        End Get
+    Public WriteOnly Property CellBorderColor As Color
         Set(ByVal value As Color)
-            mCellBorderColor = value
             Sheet.GridColor = value
         End Set
     End Property
 
     ' Locked cells cannot be edited by the user.
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
-    Public Property Lock As Boolean
-        Get
-            Dim Cell As DataGridViewCell = Current()
-            Return Cell IsNot Nothing AndAlso Cell.ReadOnly
-        End Get
+    Public WriteOnly Property Lock As Boolean
         Set(ByVal value As Boolean)
             For Each Cell As DataGridViewCell In Addressed()
                 Cell.ReadOnly = value
@@ -267,11 +250,7 @@ Public Class AxvaSpread
     Public Property TypePictMaintainScale As Boolean
 
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
-    Public Property TypePictPicture As Image
-        Get
-            Dim Cell As DataGridViewCell = Current()
-            Return If(Cell Is Nothing, Nothing, TryCast(Cell.Tag, Image))
-        End Get
+    Public WriteOnly Property TypePictPicture As Image
         Set(ByVal value As Image)
             For Each Cell As DataGridViewCell In Addressed()
                 Cell.Tag = value
@@ -317,18 +296,10 @@ Public Class AxvaSpread
         RaiseEvent DblClick(Me, New _DSpreadEvents_DblClickEvent(e.ColumnIndex + 1, e.RowIndex + 1))
     End Sub
 
-    Private Sub Sheet_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Sheet.KeyDown
-        Dim Cell As DataGridViewCell = Sheet.CurrentCell
-        If Cell Is Nothing Then Return
-        If e.KeyCode = Keys.Down AndAlso Cell.RowIndex = Sheet.RowCount - 1 Then RaiseEvent Advance(Me, New _DSpreadEvents_AdvanceEvent(True))
-        If e.KeyCode = Keys.Up AndAlso Cell.RowIndex = 0 Then RaiseEvent Advance(Me, New _DSpreadEvents_AdvanceEvent(False))
-    End Sub
-
     Private Sub Sheet_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Sheet.CurrentCellChanged
         Dim Cell As DataGridViewCell = Sheet.CurrentCell
         If LastCell IsNot Nothing AndAlso LastCell.DataGridView Is Sheet Then
-            RaiseEvent LeaveCell(Me, New _DSpreadEvents_LeaveCellEvent(LastCell.ColumnIndex + 1, LastCell.RowIndex + 1,
-                If(Cell Is Nothing, -1, Cell.ColumnIndex + 1), If(Cell Is Nothing, -1, Cell.RowIndex + 1), False))
+            RaiseEvent LeaveCell(Me, New _DSpreadEvents_LeaveCellEvent())
         End If
         LastCell = Cell
     End Sub

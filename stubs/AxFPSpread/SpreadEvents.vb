@@ -31,28 +31,10 @@ Public Class _DSpreadEvents_KeyPressEvent
     End Sub
 End Class
 
-' The user moves past the last cell (advanceNext True) or before the first one (False).
+' The program's handlers of Advance (moving past the last or first cell) do nothing, so the
+' stand-in never raises it; its handlers of LeaveCell read none of the event's fields.
 Public Class _DSpreadEvents_AdvanceEvent
-    Public advanceNext As Boolean
-
-    Public Sub New(ByVal advanceNext As Boolean)
-        Me.advanceNext = advanceNext
-    End Sub
 End Class
 
-' The user leaves the cell col, row for newCol, newRow.
 Public Class _DSpreadEvents_LeaveCellEvent
-    Public col As Integer
-    Public row As Integer
-    Public newCol As Integer
-    Public newRow As Integer
-    Public cancel As Boolean
-
-    Public Sub New(ByVal col As Integer, ByVal row As Integer, ByVal newCol As Integer, ByVal newRow As Integer, ByVal cancel As Boolean)
-        Me.col = col
-        Me.row = row
-        Me.newCol = newCol
-        Me.newRow = newRow
-        Me.cancel = cancel
-    End Sub
 End Class

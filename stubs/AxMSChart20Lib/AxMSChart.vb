@@ -11,8 +11,6 @@ Public Class AxMSChart
 
     Private mChartType As Integer
     Private mRowCount As Short
-    Private mRow As Short = 1
-    Private mColumn As Short = 1
     Private ReadOnly Cells As New Dictionary(Of Point, String)
     Private ReadOnly RowLabels As New Dictionary(Of Short, String)
     Private ReadOnly mTitle As Title
@@ -32,10 +30,7 @@ Public Class AxMSChart
     Public Property DataSource As Object
 
     ''' <summary>The chart type as the program numbers it: 0/1 bars, 2/3 lines, 4/5 areas, 3D then 2D.</summary>
-    Public Property chartType As Integer
-        Get
-            Return mChartType
-        End Get
+    Public WriteOnly Property chartType As Integer
         Set(ByVal Value As Integer)
             mChartType = Value
             Invalidate()
@@ -48,10 +43,7 @@ Public Class AxMSChart
         End Get
     End Property
 
-    Public Property RowCount As Short
-        Get
-            Return mRowCount
-        End Get
+    Public WriteOnly Property RowCount As Short
         Set(ByVal Value As Short)
             mRowCount = Value
             For Each Key As Point In Cells.Keys.Where(Function(P) P.Y > Value).ToList()
@@ -62,44 +54,22 @@ Public Class AxMSChart
     End Property
 
     ''' <summary>The current row, from 1, that RowLabel and Data refer to.</summary>
-    Public Property Row As Short
-        Get
-            Return mRow
-        End Get
-        Set(ByVal Value As Short)
-            mRow = Value
-        End Set
-    End Property
+    Public Property Row As Short = 1
 
     ''' <summary>The current column (series), from 1, that Data refers to.</summary>
-    Public Property Column As Short
-        Get
-            Return mColumn
-        End Get
-        Set(ByVal Value As Short)
-            mColumn = Value
-        End Set
-    End Property
+    Public Property Column As Short = 1
 
-    Public Property RowLabel As String
-        Get
-            Dim Label As String = Nothing
-            Return If(RowLabels.TryGetValue(mRow, Label), Label, "")
-        End Get
+    Public WriteOnly Property RowLabel As String
         Set(ByVal Value As String)
-            RowLabels(mRow) = Value
+            RowLabels(Row) = Value
             Invalidate()
         End Set
     End Property
 
     ''' <summary>The value of the current cell as text; an empty text is no point.</summary>
-    Public Property Data As String
-        Get
-            Dim Text As String = Nothing
-            Return If(Cells.TryGetValue(New Point(mColumn, mRow), Text), Text, "")
-        End Get
+    Public WriteOnly Property Data As String
         Set(ByVal Value As String)
-            Cells(New Point(mColumn, mRow)) = Value
+            Cells(New Point(Column, Row)) = Value
             Invalidate()
         End Set
     End Property

@@ -162,10 +162,7 @@ Public Class AxMSFlexGrid
     End Sub
 
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
-    Public Property CellBackColor As Color
-        Get
-            Return Sheet(mCol, mRow).Style.BackColor
-        End Get
+    Public WriteOnly Property CellBackColor As Color
         Set(ByVal value As Color)
             Sheet(mCol, mRow).Style.BackColor = value
         End Set

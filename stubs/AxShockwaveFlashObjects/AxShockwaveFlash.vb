@@ -11,10 +11,7 @@ Public Class AxShockwaveFlash
     Public Property OcxState As AxHost.State
 
     ''' <summary>The path of the .swf file to play.</summary>
-    Public Property Movie As String
-        Get
-            Return mMovie
-        End Get
+    Public WriteOnly Property Movie As String
         Set(ByVal Value As String)
             mMovie = Value
             Invalidate()

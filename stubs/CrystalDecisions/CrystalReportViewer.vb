@@ -6,8 +6,6 @@ Namespace CrystalDecisions.Windows.Forms
     Public Class CrystalReportViewer
         Inherits System.Windows.Forms.TextBox
 
-        Private mReportSource As Object
-
         Public Sub New()
             Multiline = True
             [ReadOnly] = True
@@ -16,12 +14,8 @@ Namespace CrystalDecisions.Windows.Forms
         End Sub
 
         ''' <summary>The report to show (a ReportDocument).</summary>
-        Public Property ReportSource As Object
-            Get
-                Return mReportSource
-            End Get
+        Public WriteOnly Property ReportSource As Object
             Set(ByVal Value As Object)
-                mReportSource = Value
                 Text = If(Value Is Nothing, "", Value.ToString())
             End Set
         End Property

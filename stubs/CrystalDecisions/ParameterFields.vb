@@ -16,7 +16,7 @@ Namespace CrystalDecisions.Shared
             End Get
         End Property
 
-        Public ReadOnly Property Count As Integer
+        Friend ReadOnly Property Count As Integer
             Get
                 Return Fields.Count
             End Get

@@ -43,10 +43,8 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
 
         ' VB6 Format: numbers take the digit placeholders (# 0 , .) that .NET's custom numeric
         ' formats read the same way; dates take the VB6 letters (y m d h n s, either case).
-        Public Function Format(ByVal Expression As Object, Optional ByVal Style As String = "") As String
+        Public Function Format(ByVal Expression As Object, ByVal Style As String) As String
             If Expression Is Nothing OrElse TypeOf Expression Is DBNull Then Return ""
-            If Style = "" Then Return CStr(Expression)
-            If TypeOf Expression Is Date Then Return CDate(Expression).ToString(DatePattern(Style))
             If TypeOf Expression Is String AndAlso Not IsNumeric(Expression) AndAlso IsDate(Expression) Then
                 Return CDate(Expression).ToString(DatePattern(Style))
             End If

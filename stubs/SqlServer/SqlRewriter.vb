@@ -4,10 +4,9 @@
 Public Class SqlRewriter
 
     Private Enum Kind
-        Space       ' white space and comments
-        Literal     ' 'text' or N'text'
+        Space       ' white space
+        Literal     ' 'text'
         Word        ' identifier or keyword
-        Quoted      ' [name] or "name", written as `name`
         Variable    ' @name
         Number
         Sign        ' operators and punctuation
@@ -39,15 +38,8 @@ Public Class SqlRewriter
         End Function
     End Class
 
-    ' Words that start a MariaDB statement; any other word at the start of a batch names a procedure.
-    Private Shared ReadOnly StatementWords As String() = {"SELECT", "INSERT", "UPDATE", "DELETE", "SET", "CALL", "WITH",
-        "CREATE", "DROP", "ALTER", "USE", "SHOW", "DECLARE", "BEGIN", "COMMIT", "ROLLBACK", "TRUNCATE", "REPLACE", "DO",
-        "EXEC", "EXECUTE", "GRANT", "REVOKE", "START", "DESCRIBE", "DESC", "EXPLAIN", "LOCK", "UNLOCK", "IF", "WHILE",
-        "RETURN", "ANALYZE", "OPTIMIZE", "KILL", "FLUSH", "RENAME", "LOAD", "PREPARE", "DEALLOCATE", "SAVEPOINT",
-        "RELEASE", "VALUES", "TABLE"}
-    ' Words after SET that MariaDB itself knows; other SET words are SQL Server session options.
-    Private Shared ReadOnly MariaDbSetWords As String() = {"NAMES", "CHARACTER", "CHARSET", "TRANSACTION", "PASSWORD",
-        "ROLE", "DEFAULT", "GLOBAL", "SESSION", "LOCAL", "STATEMENT", "PERSIST"}
+    ' Words that start a statement; any other word at the start of a batch names a procedure.
+    Private Shared ReadOnly StatementWords As String() = {"SELECT", "INSERT", "UPDATE", "DELETE"}
     ' Words that end an operand of + (and so a chain of string concatenation).
     Private Shared ReadOnly Boundaries As String() = {",", "=", "<", ">", "<=", ">=", "<>", "!=", ":=", "SELECT", "FROM",
         "WHERE", "AND", "OR", "NOT", "WHEN", "THEN", "ELSE", "AS", "ON", "JOIN", "ORDER", "GROUP", "BY", "HAVING",
@@ -58,20 +50,11 @@ Public Class SqlRewriter
     ' convert(varchar(n), date, style): the styles as MariaDB's DATE_FORMAT patterns.
     Private Shared ReadOnly DateStyles As New Dictionary(Of String, String) From {{"112", "%Y%m%d"}, {"105", "%d-%m-%Y"}}
 
-    ''' <summary>
-    ''' Splits a batch into its statements and returns each one in MariaDB's form. SQL Server
-    ''' session options (SET NOCOUNT ON ...) have no MariaDB statement and are left out.
-    ''' </summary>
+    ''' <summary>Splits a batch into its statements and returns each one in MariaDB's form.</summary>
     Public Shared Function Rewrite(ByVal Batch As String) As List(Of String)
         Dim Position As Integer = 0
-        Dim Root = Nest(Tokenize(Batch), Position, Nothing)
-        Dim Result As New List(Of String)
-        Dim Statements = SplitStatements(Root)
-        For i = 0 To Statements.Count - 1
-            Dim Text = RewriteStatement(Statements(i), i = 0)
-            If Text IsNot Nothing Then Result.Add(Text)
-        Next
-        Return Result
+        Dim Statements = SplitStatements(Nest(Tokenize(Batch), Position, Nothing))
+        Return Statements.ConvertAll(Function(St) RewriteStatement(St, St Is Statements(0)))
     End Function
 
     Private Shared Function Tokenize(ByVal S As String) As List(Of Node)
@@ -85,15 +68,7 @@ Public Class SqlRewriter
             If Char.IsWhiteSpace(C) Then
                 While j < S.Length AndAlso Char.IsWhiteSpace(S(j)) : j += 1 : End While
                 Type = Kind.Space
-            ElseIf C = "-"c AndAlso NextC = "-"c Then
-                While j < S.Length AndAlso S(j) <> vbLf : j += 1 : End While
-                Tokens.Add(New Node(Kind.Space, " ")) : i = j : Continue While
-            ElseIf C = "/"c AndAlso NextC = "*"c Then
-                j = S.IndexOf("*/", i + 2, StringComparison.Ordinal)
-                j = If(j < 0, S.Length, j + 2)
-                Tokens.Add(New Node(Kind.Space, " ")) : i = j : Continue While
-            ElseIf C = "'"c OrElse ((C = "N"c OrElse C = "n"c) AndAlso NextC = "'"c) Then
-                j = If(C = "'"c, i + 1, i + 2)
+            ElseIf C = "'"c Then
                 While j < S.Length
                     If S(j) = "'"c Then
                         If j + 1 < S.Length AndAlso S(j + 1) = "'"c Then j += 1 Else Exit While
@@ -102,17 +77,6 @@ Public Class SqlRewriter
                 End While
                 j = Math.Min(j + 1, S.Length)
                 Type = Kind.Literal
-            ElseIf C = "["c OrElse C = """"c OrElse C = "`"c Then
-                Dim Closer = If(C = "["c, "]"c, C)
-                Dim Name As New StringBuilder
-                While j < S.Length
-                    If S(j) = Closer Then
-                        If j + 1 < S.Length AndAlso S(j + 1) = Closer Then j += 1 Else Exit While
-                    End If
-                    Name.Append(S(j)) : j += 1
-                End While
-                Tokens.Add(New Node(Kind.Quoted, "`" & Name.ToString().Replace("`", "``") & "`"))
-                i = Math.Min(j + 1, S.Length) : Continue While
             ElseIf C = "@"c Then
                 While j < S.Length AndAlso (Char.IsLetterOrDigit(S(j)) OrElse "_@#$".IndexOf(S(j)) >= 0) : j += 1 : End While
                 Type = Kind.Variable
@@ -153,72 +117,32 @@ Public Class SqlRewriter
         Return Result
     End Function
 
-    ' A new statement starts at ; and at a statement word that can't continue the one before.
+    ' A new statement starts at each INSERT, UPDATE or DELETE after the first.
     Private Shared Function SplitStatements(ByVal Root As List(Of Node)) As List(Of List(Of Node))
-        Dim Result As New List(Of List(Of Node))
-        Dim Current As New List(Of Node)
+        Dim Result As New List(Of List(Of Node)) From {New List(Of Node)}
         For Each N In Root
-            Dim Starts As Boolean = False
-            Dim First = FirstNode(Current)
-            If First IsNot Nothing AndAlso N.Type = Kind.Word Then
-                Dim Before = Current(PreviousSignificant(Current, Current.Count))
-                If N.Matches("INSERT", "EXEC", "EXECUTE") Then
-                    Starts = True
-                ElseIf N.Matches("DELETE", "UPDATE") Then
-                    Starts = Not Before.Matches("ON", "FOR", "KEY")
-                ElseIf N.Matches("SELECT") Then
-                    Starts = Not Before.Matches("UNION", "ALL", "EXCEPT", "INTERSECT", "MINUS") AndAlso
-                             (First.Matches("SELECT", "UPDATE", "DELETE") OrElse (First.Matches("INSERT") AndAlso Current.Exists(Function(x) x.Matches("VALUES"))))
-                End If
-            End If
-            If N.Matches(";") OrElse Starts Then
-                If FirstNode(Current) IsNot Nothing Then Result.Add(Current)
-                Current = New List(Of Node)
-                If N.Matches(";") Then Continue For
-            End If
-            Current.Add(N)
+            If N.Matches("INSERT", "UPDATE", "DELETE") AndAlso FirstNode(Result.Last()) IsNot Nothing Then Result.Add(New List(Of Node))
+            Result.Last().Add(N)
         Next
-        If FirstNode(Current) IsNot Nothing Then Result.Add(Current)
-        Return Result
+        Return Result.FindAll(Function(St) FirstNode(St) IsNot Nothing)
     End Function
 
     Private Shared Function RewriteStatement(ByVal St As List(Of Node), ByVal FirstInBatch As Boolean) As String
         RewriteExpressions(St)
         Dim F = NextSignificant(St, -1)
         Dim Head = St(F)
-        If Head.Matches("EXEC", "EXECUTE") Then Return ProcedureCall(St, NextSignificant(St, F))
-        If FirstInBatch AndAlso (Head.Type = Kind.Word OrElse Head.Type = Kind.Quoted) AndAlso Not Head.Matches(StatementWords) Then
-            Return ProcedureCall(St, F)
-        End If
-        If Head.Matches("SET") Then
-            Dim Name = NextSignificant(St, F)
-            Dim After = If(Name < 0, -1, NextSignificant(St, Name))
-            If After >= 0 AndAlso St(Name).Type = Kind.Word AndAlso Not St(Name).Matches(MariaDbSetWords) AndAlso Not St(After).Matches("=", ":=") Then Return Nothing
-        End If
-        If Head.Matches("DELETE") Then
-            Dim Target = NextSignificant(St, F)
-            If Target >= 0 AndAlso Not St(Target).Matches("FROM") AndAlso Not St.Exists(Function(x) x.Matches("FROM")) Then
-                St.Insert(F + 1, New Node(Kind.Word, " FROM"))
-            End If
-        End If
+        If FirstInBatch AndAlso Head.Type = Kind.Word AndAlso Not Head.Matches(StatementWords) Then Return ProcedureCall(St, F)
+        If Head.Matches("DELETE") AndAlso Not St(NextSignificant(St, F)).Matches("FROM") Then St.Insert(F + 1, New Node(Kind.Word, " FROM"))
         If Head.Matches("UPDATE") Then Return UpdateFrom(St, F)
         Return JoinNodes(St)
     End Function
 
-    ' SP_X a,@b,'c'  or  EXEC SP_X a,...  becomes  CALL SP_X(a,@b,'c').
+    ' SP_X a,@b,'c'  becomes  CALL SP_X(a,@b,'c').
     Private Shared Function ProcedureCall(ByVal St As List(Of Node), ByVal NameAt As Integer) As String
-        If NameAt < 0 Then Return JoinNodes(St)
-        Dim Name = St(NameAt).Text
-        Dim i = NameAt + 1
-        While i + 1 < St.Count AndAlso St(i).Matches(".") AndAlso (St(i + 1).Type = Kind.Word OrElse St(i + 1).Type = Kind.Quoted)
-            Name &= "." & St(i + 1).Text
-            i += 2
-        End While
-        Return "CALL " & Name & "(" & JoinNodes(St.GetRange(i, St.Count - i)).Trim() & ")"
+        Return "CALL " & St(NameAt).Text & "(" & JoinNodes(St.GetRange(NameAt + 1, St.Count - NameAt - 1)).Trim() & ")"
     End Function
 
-    ' UPDATE T SET c=P.c FROM P WHERE ...  becomes  UPDATE T, P SET T.c=P.c WHERE ...; when the
-    ' FROM list names T itself (or T is an alias there), the FROM list is the table list.
+    ' UPDATE T SET c=P.c FROM P WHERE ...  becomes  UPDATE T, P SET T.c=P.c WHERE ...
     Private Shared Function UpdateFrom(ByVal St As List(Of Node), ByVal F As Integer) As String
         Dim SetAt = St.FindIndex(F, Function(x) x.Matches("SET"))
         Dim FromAt = If(SetAt < 0, -1, St.FindIndex(SetAt, Function(x) x.Matches("FROM")))
@@ -231,18 +155,10 @@ Public Class SqlRewriter
             Dim A = NextSignificant(Item, -1)
             Dim B = If(A < 0, -1, NextSignificant(Item, A))
             Dim Text = JoinNodes(Item).Trim()
-            If B >= 0 AndAlso Item(B).Matches("=") AndAlso (Item(A).Type = Kind.Word OrElse Item(A).Type = Kind.Quoted) Then Text = Target & "." & Text
+            If B >= 0 AndAlso Item(B).Matches("=") AndAlso Item(A).Type = Kind.Word Then Text = Target & "." & Text
             Sets.Add(Text)
         Next
-        Dim FromList = St.GetRange(FromAt + 1, WhereAt - FromAt - 1)
-        Dim NamesTarget As Boolean = False
-        For k = 0 To FromList.Count - 1
-            Dim Nx = NextSignificant(FromList, k)
-            If (FromList(k).Type = Kind.Word OrElse FromList(k).Type = Kind.Quoted) AndAlso String.Equals(FromList(k).Text, Target, StringComparison.OrdinalIgnoreCase) AndAlso
-               (Nx < 0 OrElse Not FromList(Nx).Matches(".")) Then NamesTarget = True
-        Next
-        Dim Tables = JoinNodes(FromList).Trim()
-        If Not NamesTarget Then Tables = Target & ", " & Tables
+        Dim Tables = Target & ", " & JoinNodes(St.GetRange(FromAt + 1, WhereAt - FromAt - 1)).Trim()
         Return "UPDATE " & Tables & " SET " & String.Join(", ", Sets) & " " & JoinNodes(St.GetRange(WhereAt, St.Count - WhereAt))
     End Function
 
@@ -340,7 +256,7 @@ Public Class SqlRewriter
             End While
             For n = Items.Count - 1 To 0 Step -1
                 Dim A = NextSignificant(L, Items(n)(0) - 1)
-                If A < 0 OrElse A >= Items(n)(1) OrElse (L(A).Type <> Kind.Word AndAlso L(A).Type <> Kind.Quoted) Then Continue For
+                If A < 0 OrElse A >= Items(n)(1) OrElse L(A).Type <> Kind.Word Then Continue For
                 Dim B = NextSignificant(L, A)
                 If B < 0 OrElse B >= Items(n)(1) OrElse Not L(B).Matches("=") Then Continue For
                 Dim AliasName = L(A)

@@ -175,20 +175,12 @@ Public Class TdsSession
         Return Encoding.Unicode.GetString(B, Pos, B.Length - Pos)
     End Function
 
-    ' An RPC of sp_executesql: the statement, the declarations, then the values of the @parameters.
+    ' An RPC of sp_executesql, which SqlClient names by its procedure id (10): the statement, the
+    ' declarations, then the values of the @parameters.
     Private Shared Function RpcText(ByVal B As Byte(), ByVal Params As List(Of KeyValuePair(Of String, Object))) As String
         Dim Pos = BitConverter.ToInt32(B, 0)
-        Dim Length = BitConverter.ToUInt16(B, Pos)
-        Dim Name As String
-        If Length = &HFFFF Then
-            Name = If(BitConverter.ToUInt16(B, Pos + 2) = 10, "sp_executesql", "procedure id " & BitConverter.ToUInt16(B, Pos + 2))
-            Pos += 4
-        Else
-            Name = Encoding.Unicode.GetString(B, Pos + 2, Length * 2)
-            Pos += 2 + Length * 2
-        End If
-        If Not Name.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase) Then Throw New NotSupportedException("Only sp_executesql can be called, not " & Name & ".")
-        Pos += 2
+        If BitConverter.ToUInt16(B, Pos) <> &HFFFF OrElse BitConverter.ToUInt16(B, Pos + 2) <> 10 Then Throw New NotSupportedException("Only sp_executesql can be called.")
+        Pos += 6
         Dim Values As New List(Of KeyValuePair(Of String, Object))
         While Pos < B.Length AndAlso B(Pos) < &H80
             Dim ParamName = Encoding.Unicode.GetString(B, Pos + 1, B(Pos) * 2)

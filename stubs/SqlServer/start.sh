@@ -1,7 +1,8 @@
 #!/usr/bin/env bash
-# Starts MariaDB (own data folder, 127.0.0.1:3306, lower_case_table_names=1), loads the program's
-# database script from 002_CapaDatos/sql/ when the database is absent, then starts the SQL Server
-# stand-in (stubs/SqlServer) on 127.0.0.1:1433. Stop both with stop.sh.
+# Part of the stand-in for Microsoft SQL Server: starts MariaDB (own data folder, 127.0.0.1:3306,
+# lower_case_table_names=1), loads the program's database script from 002_CapaDatos/sql/ when the
+# database is absent, then starts the SQL Server stand-in (stubs/SqlServer) on 127.0.0.1:1433.
+# Stop both with stop.sh.
 # RELOAD=1 drops the database and loads the script again.
 set -e
 here=$(cd "$(dirname "$0")" && pwd)

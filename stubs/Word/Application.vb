@@ -139,17 +139,13 @@ End Class
 
 Public Class Selection
     Private Target As Bookmark
-    Private Typed As Boolean
 
     Friend Sub SelectBookmark(ByVal Mark As Bookmark)
         Target = Mark
-        Typed = False
     End Sub
 
-    ''' <summary>The first text typed replaces the selected bookmark's text; later text follows it.</summary>
+    ''' <summary>The text typed replaces the selected bookmark's text.</summary>
     Public Sub TypeText(ByVal Text As String)
-        If Target Is Nothing Then Return
-        Target.Text = If(Typed, Target.Text, "") & Text
-        Typed = True
+        If Target IsNot Nothing Then Target.Text = Text
     End Sub
 End Class
