@@ -2,8 +2,9 @@
 ' with its print dialogs) opened from Menu_Principal as a user works them: the form's own handlers
 ' are invoked, every MsgBox is answered Yes with its text kept, and the dialogs that open are worked
 ' as a user works them (Comun.Haz). Against MariaDB behind the SQL Server stand-in; all rows go
-' to country 916: a template with accounts A1 and P1, variable V1, temporary variable T1 and, under
-' module M1, indicator L1 = A1 / P1 * 100 (red below 40, yellow from 40 to 60, green from 60).
+' to country 916: a template, as the program makes one, with no temporary variables: accounts A1 and
+' P1, variable V1 and, under module M1, indicator L1 = A1 / P1 * 100 (red below 40, yellow from 40
+' to 60, green from 60).
 
 Public Class EvaluacionFormsTests
     Implements IDisposable
@@ -19,7 +20,6 @@ Public Class EvaluacionFormsTests
         Sql("INSERT INTO Institucion (Id_Institucion, Id_Pais, Descripcion, Id_Tipo_Institucion) VALUES (9162, 916, 'Coop 916', 2)")
         Sql("INSERT INTO Cuenta (Id_Pais, Id_Plantilla, Id_Cuenta, Descripcion, Tipo) VALUES (916, 9161, 'A1', 'Activo', 1), (916, 9161, 'P1', 'Pasivo', 2)")
         Sql("INSERT INTO Variable (Id_Pais, Id_Plantilla, Id_Variable, Descripcion) VALUES (916, 9161, 'V1', 'Socios')")
-        Sql("INSERT INTO VarTemp (Id_Pais, Id_Plantilla, Id_VarTemp, Formula) VALUES (916, 9161, 'T1', 'A1-P1')")
         Sql("INSERT INTO Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion, Tipo, Nivel, Nivel1, Nivel2) VALUES (916, 9161, 'M1', 'Liquidez', 1, 2, 1, 1)")
         Sql("INSERT INTO Indicador (Id_Pais, Id_Plantilla, Id_Indicador, Descripcion, Nivel, Nivel1, Nivel2, Nivel3, Formula, " &
             "R0_Usar, R0_Opcomparacion1, R0_Valor1, R0_Oplogico1, R2_Usar, R2_Opcomparacion1, R2_Valor1, R2_Oplogico1, R2_Opcomparacion2, R2_Valor2, R2_Oplogico2, " &
@@ -39,7 +39,7 @@ Public Class EvaluacionFormsTests
     End Sub
 
     Private Shared Sub Limpia()
-        Comun.Limpia(P, "Evaluacion", "Indicador", "VarTemp", "Variable", "Cuenta", "Institucion", "Usuario", "Plantilla")
+        Comun.Limpia(P, "Evaluacion", "Indicador", "Variable", "Cuenta", "Institucion", "Usuario", "Plantilla")
     End Sub
 
     ' Types a value into the value column of a sheet of FrmAntecedentes, in the row of Codigo.
@@ -86,6 +86,17 @@ Public Class EvaluacionFormsTests
         Assert.Empty(Pulsa(F, "BtGrabar_Click"))
         Assert.False(F.Visible)
         Assert.Equal("50.00 Alerta | P1 Enero 2024 A- 50.00", Analisis())
+        ' The sector's average and, on a click, the institutions averaged.
+        Dim V = Formas.FrmVerEvaluacion
+        V.grdRiesgo.Row = 1
+        V.grdRiesgo.Col = 6
+        Dim Promediadas = V.grdRiesgo.Text
+        Pulsa(V, "grdRiesgo_ClickEvent", New AxFPSpread._DSpreadEvents_ClickEvent(6, 1),
+              {Sub(D)
+                   Promediadas &= " [" & Formas.Detalle_Promedios.TxtMensaje.Text & "]"
+                   Pulsa(D, "BtSalir_Click")
+               End Sub})
+        Assert.Equal("50 [Coop 916]", Promediadas)
 
         Pulsa(Formas.FrmVerEvaluacion, "BtVolver_Click")
         Assert.True(F.Visible)
@@ -95,16 +106,15 @@ Public Class EvaluacionFormsTests
         Valor(F.SpCuentas, "A1", "70,5")
         Pulsa(F, "BtGrabar_Click")
         Assert.Equal("117.50 Bueno | P1 Febrero 2024 V- 117.50 | P2 Enero 2024 A- 50.00", Analisis())
-        Assert.Equal({"2024-01-31 A1=30 P1=60 V1=3 T1=-30", "2024-02-29 A1=70.5 P1=60 V1=3 T1=10.5"}, Guardado())
+        Assert.Equal({"2024-01-31 A1=30 P1=60 V1=3", "2024-02-29 A1=70.5 P1=60 V1=3"}, Guardado())
     End Sub
 
-    ' Per evaluation of the country, its date and stored accounts, variables and temporary variables.
+    ' Per evaluation of the country, its date and stored accounts and variables.
     Private Shared Function Guardado() As List(Of String)
         Dim Evaluaciones = ListarCN.Lista_Evaluaciones(0, 9161, P, 0, 0, 0, 0, 0, 0, 0, 0).Cast(Of EvaluacionOBD)().OrderBy(Function(x) CDate(x.Fecha))
         Return Evaluaciones.Select(Function(E) CDate(E.Fecha).ToString("yyyy-MM-dd") & String.Concat(
             ListarCN.Listar_Valores_Cuentas_por_Evaluacion(E.Id_Evaluacion).Cast(Of CuentaOBD)().OrderBy(Function(x) x.Id_Cuenta).Select(Function(x) " " & x.Id_Cuenta & "=" & x.Valor.ToString(Globalization.CultureInfo.InvariantCulture))) & String.Concat(
-            ListarCN.Listar_Variables_Evaluacion(E.Id_Evaluacion).Cast(Of VariableOBD)().Select(Function(x) " " & x.Id_Variable & "=" & x.Valor.ToString(Globalization.CultureInfo.InvariantCulture))) & String.Concat(
-            ListarCN.Listar_Valores_VarTemp(E.Id_Evaluacion).Cast(Of VarTempOBD)().Select(Function(x) " " & x.Id_VarTemp & "=" & x.Valor.ToString(Globalization.CultureInfo.InvariantCulture)))).ToList()
+            ListarCN.Listar_Variables_Evaluacion(E.Id_Evaluacion).Cast(Of VariableOBD)().Select(Function(x) " " & x.Id_Variable & "=" & x.Valor.ToString(Globalization.CultureInfo.InvariantCulture)))).ToList()
     End Function
 
     ' Stages A1 (P1 = 60) and saves an evaluation of the month, as FrmAntecedentes does; returns its id.

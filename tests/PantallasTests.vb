@@ -108,14 +108,18 @@ Public Class PantallasTests
         Assert.Empty(ListarCN.Federacion(P))
     End Sub
 
-    ' A code typed under a type node gets the type's letter, and the account hangs from that node.
+    ' A code typed under a type node gets the type's letter, and the account hangs from that node,
+    ' even when an answer is clicked in the answers screen meanwhile.
     <Fact>
     Public Sub Cuentas_por_tipo()
         Globales.GId_Plantilla = T
+        AgregarCN.Respuesta(91, "Si", T, P)
         Dim F = Abre(Of AdmCuentas)("MnuCuentas_Click")
         Dim Pasivo = F.Arbol.Nodes("Pasivo")
         Pulsa(F, "Arbol_NodeClick", Clic(Pasivo))
         Pulsa(F, "BtAgregar_Click")
+        Dim R = Abre(Of AdmRespuestas)("MnuRespuestas_Click")
+        Pulsa(R, "Arbol_NodeClick", Clic(R.Arbol.Nodes(0).Nodes(0)))
         F.txtCodigo.Text = "101"
         Assert.Equal({"Debe ingresar una descripción"}, Pulsa(F, "BtGrabar_Click"))
         F.txtDescripcion.Text = "Obligaciones"

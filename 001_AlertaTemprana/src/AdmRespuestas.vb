@@ -80,9 +80,6 @@ Public Class AdmRespuestas
 			txtDescripcion.Text = ""
 		End If
 		
-		' Every click, the root included, overwrites AdmCuentas.Tag; the root passes Nothing.
-		My.Forms.AdmCuentas.Tag = Node.Tag
-		
 	End Sub
 	
 	Private Sub BtSalir_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BtSalir.Click

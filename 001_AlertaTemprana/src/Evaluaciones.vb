@@ -95,7 +95,7 @@ Module Evaluaciones
             Mensaje.Text = Idioma.BuscaIdioma(666, "Procesando registro") & ":" & i & " / " & ColVarTemp.Count
 
         Next
-        EjecutarSentenciaCN.EjecutarSentencia(MySql)
+        If MySql <> "" Then EjecutarSentenciaCN.EjecutarSentencia(MySql)
         ' This only updates rows that already exist in Detalle_Evaluacion_VarTemp; staging rows
         ' with no match change nothing. The Id_Usuario filter keeps other users' staging rows out
         ' of the join.
@@ -140,7 +140,7 @@ Module Evaluaciones
             Mensaje.Text = Idioma.BuscaIdioma(666, "Procesando registro") & ":" & i & " / " & ColVarTemp.Count
 
         Next
-        EjecutarSentenciaCN.EjecutarSentencia(MySql)
+        If MySql <> "" Then EjecutarSentenciaCN.EjecutarSentencia(MySql)
         MySql = "Update Detalle_Evaluacion_VarTemp  set Valor=P.Valor " & _
                 " from Paso_Detalle_Evaluacion_VarTemp P" & _
                 " where  Detalle_Evaluacion_VarTemp.Id_VarTemp       = P.Id_VarTemp and " & _
@@ -181,7 +181,7 @@ Module Evaluaciones
                 Mensaje.Text = Idioma.BuscaIdioma(666, "Procesando registro") & ":" & i & " / " & ColVarTemp.Count
 
             Next
-            EjecutarSentenciaCN.EjecutarSentencia(MySql)
+            If MySql <> "" Then EjecutarSentenciaCN.EjecutarSentencia(MySql)
             MySql = "Update Detalle_Evaluacion_VarTemp  set Valor=P.Valor " & _
                     " from Paso_Detalle_Evaluacion_VarTemp P" & _
                     " where  Detalle_Evaluacion_VarTemp.Id_VarTemp       = P.Id_VarTemp and " & _
@@ -215,7 +215,7 @@ Module Evaluaciones
             End If
             Mensaje.Text = Idioma.BuscaIdioma(666, "Procesando registro") & ":" & i & " / " & ColinstanciasCue.Count
         Next
-        EjecutarSentenciaCN.EjecutarSentencia(MySql)
+        If MySql <> "" Then EjecutarSentenciaCN.EjecutarSentencia(MySql)
 
         MySql = "Update Detalle_Evaluacion_Indicador " & _
                 " set valor=P.valor, ResultadoIndicador=P.ResultadoIndicador " & _

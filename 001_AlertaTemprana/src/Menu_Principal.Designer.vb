@@ -57,6 +57,7 @@ Partial Class Menu_Principal
         Me.MnuSesiones = New System.Windows.Forms.ToolStripMenuItem
         Me.MnuAcercaDe = New System.Windows.Forms.ToolStripMenuItem
         Me.ProgressBar = New System.Windows.Forms.ProgressBar
+        Me.BarraAyuda = New System.Windows.Forms.ToolStrip
         Me.MenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -261,12 +262,20 @@ Partial Class Menu_Principal
         Me.ProgressBar.TabIndex = 1
         Me.ProgressBar.Visible = False
         '
+        'BarraAyuda
+        '
+        Me.BarraAyuda.Location = New System.Drawing.Point(0, 24)
+        Me.BarraAyuda.Name = "BarraAyuda"
+        Me.BarraAyuda.Size = New System.Drawing.Size(1016, 25)
+        Me.BarraAyuda.TabIndex = 2
+        '
         'Menu_Principal
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1016, 734)
         Me.Controls.Add(Me.ProgressBar)
+        Me.Controls.Add(Me.BarraAyuda)
         Me.Controls.Add(Me.MenuStrip1)
         Me.IsMdiContainer = True
         Me.MainMenuStrip = Me.MenuStrip1
@@ -317,4 +326,5 @@ Partial Class Menu_Principal
     Friend WithEvents MnuSesiones As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuAcercaDe As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents ProgressBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents BarraAyuda As System.Windows.Forms.ToolStrip
 End Class

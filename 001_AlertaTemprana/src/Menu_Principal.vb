@@ -23,6 +23,16 @@ Public Class Menu_Principal
         MnuMensajes.Text = BuscaIdioma(42, MnuMensajes.Text)
         MnuSesiones.Text = BuscaIdioma(38, MnuSesiones.Text)
         MnuSalir.Text = BuscaIdioma(67, MnuSalir.Text)
+
+        ' The help buttons ticked in AdmAyuda, each opening its address.
+        For Each Ayuda As ObjetosBD.AyudaOBD In CapaNegocio.ListarCN.Listar_Ayuda_Visibles(GId_Pais)
+            Dim Url As String = Ayuda.Url
+            BarraAyuda.Items.Add(Ayuda.Descripcion, Nothing, Sub() Process.Start(Url))
+        Next
+        ' The messages sent to this user or to the user's institution (AdmMensaje).
+        For Each Mensaje As ObjetosBD.MensajeOBD In CapaNegocio.ListarCN.Busca_Mensaje(GId_Usuario, GId_Institucion, GId_Pais)
+            MsgBox(Mensaje.Descripcion & vbCrLf & vbCrLf & Mensaje.Texto, MsgBoxStyle.Information, "Alerta Temprana ")
+        Next
     End Sub
 
     ' Opens a form inside this window, or brings it to the front when it is open already.
