@@ -73,6 +73,15 @@ Public Class AdmAnalisisLog_Eventos
             Exit Sub
         End If
 
+        Dim Numero As Short
+        Try
+            Numero = CShort(Me.MkNumero.Text)
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+            MsgBox(BuscaIdioma(338, "Debe ingresar un número"), MsgBoxStyle.Information, "Alerta Temprana ")
+            Me.MkNumero.Focus()
+            Exit Sub
+        End Try
+
         ' Dir returns an empty string when the file is missing, so the user gets a message instead
         ' of Load failing.
         If Dir(My.Application.Info.DirectoryPath & "\Reportes\Analisis_Bitacora.rpt", FileAttribute.Normal) = "" Then
@@ -87,9 +96,9 @@ Public Class AdmAnalisisLog_Eventos
         Reporte.ParameterFields(1).CurrentValues.AddValue(VB6.Format(Me.DtInicio.Text, "YYYYMMDD"))
         Reporte.ParameterFields(2).CurrentValues.AddValue(VB6.Format(Me.DtTermino.Text, "YYYYMMDD"))
         Reporte.ParameterFields(3).CurrentValues.AddValue(Me.CmbComparacion.Text)
-        ' The number must fit a Short (-32768 to 32767); a larger or non-numeric entry throws
-        ' here.
-        Reporte.ParameterFields(4).CurrentValues.AddValue(CShort(Me.MkNumero.Text))
+        ' The number must fit a Short (-32768 to 32767); a larger or non-numeric entry is
+        ' rejected above with a message.
+        Reporte.ParameterFields(4).CurrentValues.AddValue(Numero)
         Reporte.ParameterFields(5).CurrentValues.AddValue(Globales.GId_Pais)
 
         'Muestra El reporte
