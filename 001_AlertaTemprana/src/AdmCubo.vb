@@ -30,8 +30,10 @@ Public Class AdmCubo
         Validaciones.Valida_Menu_Administracion(BtInsertar)
         Validaciones.Valida_Menu_Administracion(BtGrabarInsert)
         ' Must run before the other loads, which read the selected template. Its SelectedIndex
-        ' assignment also fires cmbPlantilla_SelectedIndexChanged.
+        ' assignment also fires cmbPlantilla_SelectedIndexChanged; without a template there is
+        ' nothing to load.
         Llena_Combo_Plantilla()
+        If cmbPlantilla.SelectedIndex < 0 Then Exit Sub
         Llena_Combo_Variables()
         Llena_Datos_Cubo()
         Llena_Datos_Detalle_Cubo()
@@ -46,7 +48,7 @@ Public Class AdmCubo
             ' Collection items are 1-based and combo indexes are 0-based, hence I - 1.
             SetItemData(cmbPlantilla, I - 1, cPlantilla.Id_Plantilla)
         Next
-        cmbPlantilla.SelectedIndex = 0
+        If cmbPlantilla.Items.Count > 0 Then cmbPlantilla.SelectedIndex = 0
     End Sub
     Private Sub Llena_Combo_Variables()
         'Rescatando los indicadores (Descripcion)
@@ -124,7 +126,9 @@ Public Class AdmCubo
             cVarPromedio_VarTemp = VarPromedio_VarTemp.Item(I)
             CmbVariables.Items.Add(cVarPromedio_VarTemp.Id_VarPromedio_VarTemp & ".- " & cVarPromedio_VarTemp.Descripcion)
         Next
-        CmbVariables.SelectedIndex = 0
+        If CmbVariables.Items.Count > 0 Then
+            CmbVariables.SelectedIndex = 0
+        End If
     End Sub
     Private Sub Llena_Datos_Cubo()
         Dim Cubos As Collection, Cubo As CuboOBD
@@ -316,6 +320,12 @@ Public Class AdmCubo
         End If
     End Sub
     Private Sub cmbPlantilla_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPlantilla.SelectedIndexChanged
+        ' The selected detail belongs to the previous template, so a new selection is required.
+        txtId_Detalle_Cubo.Text = ""
+        txtAcronimo.Text = ""
+        txtAcronimo.ReadOnly = True
+        BtGrabar.Visible = False
+        BtGrabarInsert.Visible = False
         ' Order matters: the cube id must be loaded before its detail, and the variables list is
         ' rebuilt for the new template.
         Llena_Datos_Cubo()
