@@ -155,7 +155,10 @@ Public Class AdmCuentas
             ModificarCN.Cuenta(Me.txtCodigo.Text, Me.txtDescripcion.Text, CInt(Me.Tag), GId_Plantilla, GId_Pais)
             ' Renames the node in place instead of reloading, keeping the "code - description"
             ' form parsed on click.
-            Me.Arbol.SelectedNode.Text = Me.txtCodigo.Text & " - " & Me.txtDescripcion.Text
+            Dim Nodos() As TreeNode = Me.Arbol.Nodes.Find(Me.txtCodigo.Text, True)
+            If Nodos.Length > 0 Then
+                Nodos(0).Text = Me.txtCodigo.Text & " - " & Me.txtDescripcion.Text
+            End If
 
         End If
 
