@@ -30,6 +30,7 @@ Public Class AdmDetalle_Informe_Dinamico
         '*****************************
         Llena_Combo_Tipo()
         Llena_Combo_Plantilla()
+        If Me.cmbPlantilla.SelectedIndex < 0 Then Exit Sub
         Llena_Combo_Informe()
     End Sub
 
@@ -45,9 +46,9 @@ Public Class AdmDetalle_Informe_Dinamico
             ' The collection is 1-based and the combo is 0-based, hence X - 1.
             VB6.Support.SetItemData(Me.cmbPlantilla, (X - 1), CInt(Plantilla.Id_Plantilla))
         Next
-        ' Index 0 must exist, so at least one template is expected. This assignment already
-        ' triggers Llena_Combo_Informe through the change handler.
-        Me.cmbPlantilla.SelectedIndex = 0
+        ' With at least one template, this assignment already triggers Llena_Combo_Informe
+        ' through the change handler.
+        If Me.cmbPlantilla.Items.Count > 0 Then Me.cmbPlantilla.SelectedIndex = 0
     End Sub
 
     Private Sub Llena_Combo_Tipo()
@@ -174,7 +175,7 @@ Public Class AdmDetalle_Informe_Dinamico
     End Sub
 
     Private Sub BtEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtEliminar.Click
-        If Trim(Me.txtTitulo.Text) = "" Then
+        If Trim(Me.txtTitulo.Text) = "" Or Me.txtId_Detalle_Informe_Dinamico.Text = "" Then
             MsgBox(Idioma.BuscaIdioma(363, "Debe seleccionar un registro"), MsgBoxStyle.Information, "Alerta Temprana ")
             Exit Sub
         End If
