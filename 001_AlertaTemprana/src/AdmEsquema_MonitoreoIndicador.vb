@@ -37,8 +37,8 @@ Public Class AdmEsquema_MonitoreoIndicador
             SetItemData(cmbPlantilla, I - 1, ClsPlantilla.Id_Plantilla)
         Next I
         ' Setting index 0 raises SelectedIndexChanged, which fills the grid. With no templates
-        ' this assignment throws.
-        cmbPlantilla.SelectedIndex = 0
+        ' nothing is selected.
+        If cmbPlantilla.Items.Count > 0 Then cmbPlantilla.SelectedIndex = 0
     End Sub
 
     Private Sub cmbPlantilla_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPlantilla.SelectedIndexChanged
@@ -56,7 +56,7 @@ Public Class AdmEsquema_MonitoreoIndicador
         Grilla.Clear()
 
         Grilla.set_TextMatrix(0, 0, Idioma.BuscaIdioma(73, "Codigo"))
-        Grilla.set_TextMatrix(0, 1, Idioma.BuscaIdioma(74, "Codigo"))
+        Grilla.set_TextMatrix(0, 1, Idioma.BuscaIdioma(74, "Descripcion"))
         Grilla.set_ColWidth(0, 1600)
         Grilla.set_ColWidth(1, 5000)
 
