@@ -58,6 +58,7 @@ Public Class AdmEsquema_Monitoreo_EstadosFinancieros
         txtItem.Enabled = False
         _OptMarcador_2.Visible = False
         _OptMarcador_4.Visible = False
+        BtInsertar.Visible = True
         CmbSumar.SelectedIndex = 1
 
     End Sub
@@ -75,8 +76,10 @@ Public Class AdmEsquema_Monitoreo_EstadosFinancieros
             ' keeps Id_Plantilla, which every later call reads back with GetItemData.
             SetItemData(cmbPlantilla, Contador - 1, PlantillaBD.Id_Plantilla)
         Next Contador
-        ' With an empty template list there is no index 0, and setting it throws.
-        cmbPlantilla.SelectedIndex = 0
+        ' With an empty template list there is no index 0, so the combo is left without a selection.
+        If cmbPlantilla.Items.Count > 0 Then
+            cmbPlantilla.SelectedIndex = 0
+        End If
     End Sub
     Private Sub Llena_Combo_Tipo()
         CmbSumar.Items.Clear()
@@ -119,6 +122,10 @@ Public Class AdmEsquema_Monitoreo_EstadosFinancieros
         Grilla.set_ColWidth(5, 0)
         Grilla.set_ColWidth(6, 0)
 
+        If cmbPlantilla.SelectedIndex < 0 Then
+            Grilla.Rows = 1
+            Exit Sub
+        End If
         ListaEsquema = CapaNegocio.ListarCN.Esquema(GetItemData(cmbPlantilla, cmbPlantilla.SelectedIndex), Globales.GId_Pais, Tipo_Esquema)
         ' Row 0 is the header, so data rows start at 1.
         Grilla.Rows = 1
@@ -174,7 +181,7 @@ Public Class AdmEsquema_Monitoreo_EstadosFinancieros
 
     Private Sub BtEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtEliminar.Click
 
-        If Trim(txtTitulo.Text) = "" Then
+        If Trim(txtTitulo.Text) = "" Or txtId_Esquema.Text = "" Then
             MsgBox(Idioma.BuscaIdioma(363, "Debe seleccionar un registro"), MsgBoxStyle.Information, "Alerta Temprana ")
             Exit Sub
         End If
@@ -214,7 +221,7 @@ Public Class AdmEsquema_Monitoreo_EstadosFinancieros
       
         Tipo_Esquema = TabControl1.SelectedIndex + 1
         ' An empty txtId_Esquema means a new item. BtInsertar is hidden only between
-        ' BtInsertar_Click and the next grid click, so this branch tells a plain add (order 0,
+        ' BtInsertar_Click and the next grid click or reload, so this branch tells a plain add (order 0,
         ' last argument 1) from an insert above the selected row (txtOrden, last argument 4).
         If txtId_Esquema.Text = "" Then
             If BtInsertar.Visible Then
