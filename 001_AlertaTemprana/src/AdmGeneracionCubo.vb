@@ -81,7 +81,9 @@ Public Class AdmGeneracionCubo
         Me._OptEvaluaciones_0.Enabled = False
         Me._OptEvaluaciones_1.Enabled = False
         ListFecha.Enabled = False
-        Procesa_Evaluaciones()
+        Try
+            Procesa_Evaluaciones()
+        Finally
         Me.Enabled = True
         BtAceptar.Enabled = True
         BtSalir.Enabled = True
@@ -90,6 +92,7 @@ Public Class AdmGeneracionCubo
         Me._OptEvaluaciones_0.Enabled = True
         Me._OptEvaluaciones_1.Enabled = True
         ListFecha.Enabled = True
+        End Try
     End Sub
 #End Region
 
@@ -189,6 +192,7 @@ Public Class AdmGeneracionCubo
                         ' Folder and file name come from the first record only, so every record of
                         ' one evaluation goes to that one file. OpenMode.Output overwrites an
                         ' existing file.
+                        Try
                         For k = 1 To Lista_Evaluacion.Count
                             ClaseCubo = Lista_Evaluacion.Item(k)
 
@@ -205,7 +209,9 @@ Public Class AdmGeneracionCubo
                             PrintLine(num, ClaseCubo.Texto)
                         Next k
 
+                        Finally
                         FileClose(num)
+                        End Try
                     Next linea
                 End If
             End If
