@@ -308,7 +308,7 @@ Partial Public Class AdmIndicadores
             Me.BtFormula.Visible = False
             Me.txtPregunta.Visible = True
             Me.txtFormula.Visible = False
-            Me._lblIBase_7.Text = BuscaIdioma(226, "Pregunta :") + " :"
+            Me._lblIBase_7.Text = BuscaIdioma(226, "Pregunta :")
         Else
             Me.Grafica.Visible = True
             Me.BtFormula.Visible = True
@@ -554,6 +554,7 @@ Partial Public Class AdmIndicadores
 
             fraIndBase.Visible = False
 
+            fraIndDerivado.Visible = True
             fraIndDerivado.Enabled = True
             BtGrabarDerivado.Visible = True
 
