@@ -42,10 +42,10 @@ Partial Public Class AdmIndicadores
             GrillaGenerador.Row = i
             GrillaGenerador.Col = 3
             Valor_Aux = GrillaGenerador.Text
-            ' Column 3 may hold "X", which counts as zero; the other columns below skip any
-            ' non-numeric text instead. Assigning to the Integer Valor rounds decimal weightings
+            ' Column 3 may hold "X", which counts as zero; it and the other columns below skip any
+            ' non-numeric text. Assigning to the Integer Valor rounds decimal weightings
             ' to whole numbers.
-            Valor = IIf(Valor_Aux = "X", 0, Valor_Aux)
+            Valor = IIf(IsNumeric(Valor_Aux) = True, Valor_Aux, 0)
             Suma_Dato += Valor
 
             GrillaGenerador.Col = 4
