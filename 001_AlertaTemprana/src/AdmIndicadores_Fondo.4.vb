@@ -194,7 +194,7 @@ Partial Public Class AdmIndicadores_Fondo
         ' A CheckState of 1 is Checked, so each range starts out in use.
         _chkEstadoUsar_0.CheckState = 1
         Dim i As Integer
-        _txtDescripcion_0.Text = Idioma.BuscaIdioma(452, "Nivel") & " " & (i + 1)
+        _txtDescripcion_0.Text = Idioma.BuscaIdioma(452, "Nivel") & " " & 1
 
 
         _lblCodigo_1.Text = ""
@@ -205,7 +205,7 @@ Partial Public Class AdmIndicadores_Fondo
         _cboOpComparacion2_1.SelectedIndex = 0
         _txtValor2_1.Text = ""
         _chkEstadoUsar_1.CheckState = 1
-        _txtDescripcion_1.Text = Idioma.BuscaIdioma(452, "Nivel") & " " & (i + 1)
+        _txtDescripcion_1.Text = Idioma.BuscaIdioma(452, "Nivel") & " " & 2
 
 
         _lblCodigo_2.Text = ""
@@ -216,7 +216,7 @@ Partial Public Class AdmIndicadores_Fondo
         _cboOpComparacion2_2.SelectedIndex = 0
         _txtValor2_2.Text = ""
         _chkEstadoUsar_2.CheckState = 1
-        _txtDescripcion_2.Text = Idioma.BuscaIdioma(452, "Nivel") & " " & (i + 1)
+        _txtDescripcion_2.Text = Idioma.BuscaIdioma(452, "Nivel") & " " & 3
 
         _lblCodigo_3.Text = ""
         _lblCodigo2_3.Text = ""
@@ -226,7 +226,7 @@ Partial Public Class AdmIndicadores_Fondo
         _cboOpComparacion2_3.SelectedIndex = 0
         _txtValor2_3.Text = ""
         _chkEstadoUsar_3.CheckState = 1
-        _txtDescripcion_3.Text = Idioma.BuscaIdioma(452, "Nivel") & " " & (i + 1)
+        _txtDescripcion_3.Text = Idioma.BuscaIdioma(452, "Nivel") & " " & 4
 
         _lblCodigo_4.Text = ""
         _lblCodigo2_4.Text = ""
@@ -237,7 +237,7 @@ Partial Public Class AdmIndicadores_Fondo
         _cboOpComparacion2_4.SelectedIndex = 0
         _txtValor2_4.Text = ""
         _chkEstadoUsar_4.CheckState = 1
-        _txtDescripcion_4.Text = Idioma.BuscaIdioma(452, "Nivel") & " " & (i + 1)
+        _txtDescripcion_4.Text = Idioma.BuscaIdioma(452, "Nivel") & " " & 5
 
 
         ' These are the direct children of the selected node only, because grandchildren are not
