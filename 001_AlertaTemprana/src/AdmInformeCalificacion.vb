@@ -60,8 +60,8 @@ Public Class AdmInformeCalificacion
             Compatibility.VB6.SetItemData(cmbPlantilla, i - 1, lClsAlumno.Id_Plantilla)
         Next
         ' This fires SelectedIndexChanged because Clear left the index at -1. If the user has no
-        ' templates, setting index 0 throws.
-        cmbPlantilla.SelectedIndex = 0
+        ' templates, the index stays at -1.
+        If cmbPlantilla.Items.Count > 0 Then cmbPlantilla.SelectedIndex = 0
     End Sub
     Private Sub BtSalir_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BtSalir.Click
         Me.Close()
@@ -84,6 +84,11 @@ Public Class AdmInformeCalificacion
         ' stays valid as long as the form does.
         Static mCallBack As ucErrCallback = AddressOf Me.MyErrorHandler
         uCalc(40, 0, mCallBack, 0, 0, TempThread)
+
+        If cmbPlantilla.SelectedIndex < 0 Then
+            Grilla.MaxRows = 0
+            Exit Sub
+        End If
 
         lColCAlumnos = CapaNegocio.ListarCN.Ponderacion_Calificacion(Compatibility.VB6.GetItemData(cmbPlantilla, cmbPlantilla.SelectedIndex), GId_Pais)
         ' Clears every row before refilling. Rows are then appended one at a time by growing
@@ -213,7 +218,13 @@ Error_Renamed:
     Private Sub txtFormula_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtFormula.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' The +1 accounts for the character being typed, which lands after SelectionStart.
-        mlngPosCursor = txtFormula.SelectionStart + 1
+        ' Backspace removes the selection, or the character before the caret when none.
+        If KeyAscii = 8 Then
+            mlngPosCursor = txtFormula.SelectionStart
+            If txtFormula.SelectionLength = 0 And mlngPosCursor > 0 Then mlngPosCursor = mlngPosCursor - 1
+        Else
+            mlngPosCursor = txtFormula.SelectionStart + 1
+        End If
         eventArgs.KeyChar = Chr(KeyAscii)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
@@ -233,6 +244,7 @@ Error_Renamed:
         txtFormula.Text = ""
         txtPorcentaje.Text = ""
         BtIndicador.Text = ""
+        BtIndicador.Tag = ""
         Llena_Grilla()
     End Sub
 
