@@ -48,10 +48,9 @@ Public Class AdmInforme_Dinamico
             ' 1.
             SetItemData(cmbPlantilla, i - 1, obj.Id_Plantilla)
         Next
-        ' This needs at least one template, because index 0 on an empty list throws. Setting it
-        ' raises SelectedIndexChanged, which already fills the grid before Load calls
-        ' Llena_Grilla.
-        cmbPlantilla.SelectedIndex = 0
+        ' Index 0 exists only when there is a template. Setting it raises SelectedIndexChanged,
+        ' which already fills the grid before Load calls Llena_Grilla.
+        If cmbPlantilla.Items.Count > 0 Then cmbPlantilla.SelectedIndex = 0
     End Sub
     Private Sub Llena_Grilla()
         Dim col As Collection
@@ -68,6 +67,7 @@ Public Class AdmInforme_Dinamico
         ' Column 3 has zero width so it stays hidden. It holds the raw Estado that
         ' Grilla_ClickEvent loads into ChkEstado.
         Grilla.set_ColWidth(3, 0)
+        If cmbPlantilla.SelectedIndex < 0 Then Exit Sub
         col = ListarCN.Informe_Dinamico(GetItemData(cmbPlantilla, cmbPlantilla.SelectedIndex), GId_Pais, -1)
         ' Only header row 0 is kept, so the headers written above survive and each report is added
         ' after it.
@@ -119,7 +119,7 @@ Public Class AdmInforme_Dinamico
         End If
     End Sub
     Private Sub BtEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtEliminar.Click
-        If Trim(txtDescripcion.Text) = "" Then
+        If Trim(txtDescripcion.Text) = "" Or txtCodigo.Text = "" Then
             MsgBox(BuscaIdioma(363, "Debe seleccionar un registro"), MsgBoxStyle.Information, "Alerta Temprana ")
             Exit Sub
         End If
@@ -158,6 +158,7 @@ Public Class AdmInforme_Dinamico
         F.ShowInTaskbar = False
         If F.ShowDialog(Me) = DialogResult.OK Then
         End If
+        F.Dispose()
     End Sub
 
     Private Sub BtSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtSalir.Click
