@@ -36,9 +36,9 @@ Public Class AdmMarcadores
             ' Collection items are 1-based while combo indexes are 0-based, hence Cont - 1.
             SetItemData(cmbPlantilla, Cont - 1, PlantillaOB.Id_Plantilla)
         Next
-        ' Throws when the user has no templates. Changing the index raises SelectedIndexChanged,
+        ' Selects the first template when there is one. Changing the index raises SelectedIndexChanged,
         ' which already fills the tree.
-        cmbPlantilla.SelectedIndex = 0
+        If cmbPlantilla.Items.Count > 0 Then cmbPlantilla.SelectedIndex = 0
     End Sub
 
   
@@ -92,6 +92,7 @@ Public Class AdmMarcadores
         Dim AuxDesc2 = ""
 
         Arbol.Nodes.Clear()
+        If cmbPlantilla.SelectedIndex < 0 Then Exit Sub
 
         ColPromedio = ListarCN.Marcadores(GId_Usuario, GetItemData(cmbPlantilla, cmbPlantilla.SelectedIndex), GId_Pais)
         For Cont = 1 To ColPromedio.Count
