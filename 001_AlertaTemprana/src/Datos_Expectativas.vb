@@ -46,7 +46,7 @@ Public Class Datos_Expectativas
         Next
         ' This raises SelectedIndexChanged. Both fills then exit early because no institution has
         ' been chosen yet.
-        cmbPlantilla.SelectedIndex = 0
+        If cmbPlantilla.Items.Count > 0 Then cmbPlantilla.SelectedIndex = 0
     End Sub
 
     Private Sub CmdInstituciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdInstituciones.Click
