@@ -39,8 +39,8 @@ Public Class Datos_IngresoMetasIndicador
             ' the stored Id_Plantilla is what BtAceptar_Click reads back.
             VB6.SetItemData(cmbPlantilla, i - 1, D_Plantilla.Id_Plantilla)
         Next
-        ' Assumes at least one template is returned; with an empty list there is no index 0.
-        cmbPlantilla.SelectedIndex = 0
+        ' The first template is preselected only when at least one is returned.
+        If cmbPlantilla.Items.Count > 0 Then cmbPlantilla.SelectedIndex = 0
     End Sub
     Private Sub CmdInstituciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdInstituciones.Click
         FrmInstituciones.ShowDialog()
