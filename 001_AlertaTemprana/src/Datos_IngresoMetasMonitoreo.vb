@@ -48,9 +48,10 @@ Public Class Datos_IngresoMetasMonitoreo
             ' on the item just added.
             Call SetItemData(cmbPlantilla, I - 1, Plantilla.Id_Plantilla)
         Next
-        ' With no templates for the user, index 0 does not exist and this assignment raises an
-        ' exception.
-        cmbPlantilla.SelectedIndex = 0
+        ' With no templates for the user, index 0 does not exist, so nothing is selected.
+        If cmbPlantilla.Items.Count > 0 Then
+            cmbPlantilla.SelectedIndex = 0
+        End If
 
     End Sub
 
