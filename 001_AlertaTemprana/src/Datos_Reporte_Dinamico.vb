@@ -45,7 +45,9 @@ Public Class Datos_Reporte_Dinamico
 
         ' Setting the index raises SelectedIndexChanged, which loads periods and reports for this
         ' template.
-        Me.cmbPlantilla.SelectedIndex = 0
+        If Me.cmbPlantilla.Items.Count > 0 Then
+            Me.cmbPlantilla.SelectedIndex = 0
+        End If
     End Sub
 
     Private Sub Llena_Combo_Informe()
