@@ -50,7 +50,7 @@ Public Class Datos_Reporte_Dinamico_Instituciones
             ' Collection items are 1-based and combo indexes are 0-based, hence I - 1.
             VB6.SetItemData(cmbPlantilla, I - 1, Plantillas.Id_Plantilla)
         Next
-        cmbPlantilla.SelectedIndex = 0
+        If cmbPlantilla.Items.Count > 0 Then cmbPlantilla.SelectedIndex = 0
 
     End Sub
 
@@ -82,8 +82,8 @@ Public Class Datos_Reporte_Dinamico_Instituciones
             J += 1
         Next
         ' Setting SelectedIndex to 0 throws if the combo is empty, which can happen here when a
-        ' user has no associated federations.
-        cmbFederacion.SelectedIndex = 0
+        ' user has no associated federations, so it is only set when there are items.
+        If cmbFederacion.Items.Count > 0 Then cmbFederacion.SelectedIndex = 0
 
 
     End Sub
@@ -110,6 +110,7 @@ Public Class Datos_Reporte_Dinamico_Instituciones
         Dim I As Integer
 
         CmbFecha.Items.Clear()
+        If cmbPlantilla.SelectedIndex = -1 Then Exit Sub
         Resp = CapaNegocio.ListarCN.Listado_Fecha_Evaluaciones(VB6.GetItemData(cmbPlantilla, cmbPlantilla.SelectedIndex), GId_Pais)
         CmbFecha.Items.Add(BuscaIdioma(542, "Todas las Fechas"))
         ' The "all dates" entry carries 0, which Llena_Lista passes on as the date filter.
@@ -131,7 +132,7 @@ Public Class Datos_Reporte_Dinamico_Instituciones
         Dim I As Integer
 
         ' Guards the selection events raised during load, before the date combo has any items.
-        If CmbFecha.SelectedIndex = -1 Or cmbPlantilla.SelectedIndex = -1 Then Exit Sub
+        If CmbFecha.SelectedIndex = -1 Or cmbPlantilla.SelectedIndex = -1 Or cmbFederacion.SelectedIndex = -1 Then Exit Sub
         ListFecha.Items.Clear()
         Resp = CapaNegocio.ListarCN.Listado_Informe_Distintas_Instituciones(GId_Usuario, VB6.GetItemData(cmbPlantilla, cmbPlantilla.SelectedIndex), GId_Pais, VB6.GetItemData(CmbFecha, CmbFecha.SelectedIndex), VB6.GetItemData(cmbTipoCooperativa, cmbTipoCooperativa.SelectedIndex), VB6.GetItemData(cmbFederacion, cmbFederacion.SelectedIndex))
         For I = 1 To Resp.Count
@@ -144,6 +145,7 @@ Public Class Datos_Reporte_Dinamico_Instituciones
     End Sub
 
     Private Sub cmbPlantilla_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPlantilla.SelectedIndexChanged
+        If CmbFecha.Items.Count > 0 Then LLena_Combo_Fecha()
         Llena_Lista()
         ' Rebuilding the report list resets it to the placeholder, so the user must pick a report
         ' again after changing template.
