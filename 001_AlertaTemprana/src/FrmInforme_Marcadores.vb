@@ -47,7 +47,7 @@ Public Class FrmInforme_Marcadores
 
         ' Setting the index raises SelectedIndexChanged, which calls Llena_Lista. Until an
         ' institution is chosen, that call exits at once.
-        cmbPlantilla.SelectedIndex = 0
+        If cmbPlantilla.Items.Count > 0 Then cmbPlantilla.SelectedIndex = 0
 
 
     End Sub
@@ -231,6 +231,7 @@ Public Class FrmInforme_Marcadores
                                                       Globales.GId_Pais)
 
         mWApp = CreateObject("Word.Application")
+        Try
 
         mWDoc = mWApp.Documents.Open(mRutaAux)
 
@@ -262,6 +263,10 @@ Public Class FrmInforme_Marcadores
 
 
         mWApp.Documents.Item(1).SaveAs(mNuevo)
+        Catch
+            mWApp.Quit(False)
+            Throw
+        End Try
         ' Word is left open and visible so the user can see the new document.
         mWApp.Visible = True
 

@@ -28,6 +28,11 @@ Public Class Application
             Return mSelection
         End Get
     End Property
+
+    ''' <summary>Ends the session: the open documents are closed unsaved.</summary>
+    Public Sub Quit(Optional ByVal SaveChanges As Object = Nothing)
+        mDocuments.Close()
+    End Sub
 End Class
 
 Public Class Documents
@@ -48,6 +53,10 @@ Public Class Documents
     Public Function Item(ByVal Index As Object) As Document
         Return Items(CInt(Index) - 1)
     End Function
+
+    Friend Sub Close()
+        Items.Clear()
+    End Sub
 End Class
 
 Public Class Document
