@@ -3,12 +3,20 @@ Public Class FrmInstituciones
     Public AuxId_Usuario As Short
     Private Aux_Tipo_Listado As Short
     Dim AuxInstituciones As String
+    Private Confirmado As Boolean
 
     Private Sub BtSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtSalir.Click
         ' Clearing both values tells the caller that nothing was chosen.
         gstrCodigo_Seleccionado = ""
         gstrTexto_Seleccionado = ""
         Me.Close()
+    End Sub
+
+    Private Sub FrmInstituciones_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If Not Confirmado Then
+            gstrCodigo_Seleccionado = ""
+            gstrTexto_Seleccionado = ""
+        End If
     End Sub
 
     Private Sub Recorre_Arbol()
@@ -58,6 +66,7 @@ Public Class FrmInstituciones
         txtTitulo.Text = BuscaIdioma(224, txtTitulo.Text)
         ToolTip1.SetToolTip(BtAceptar, BuscaIdioma(185, "Aceptar"))
         ToolTip1.SetToolTip(BtSalir, BuscaIdioma(67, "Salir"))
+        Confirmado = False
         gstrCodigo_Seleccionado = ""
         gstrTexto_Seleccionado = ""
 
@@ -125,9 +134,16 @@ Public Class FrmInstituciones
             '  (Para el caso cuando se carga el nodo de la jerarquia mas alta)
             If La_institucion.Id_Tipo_Institucion = 1 Then
                 Arbol.Nodes.Add(j, La_institucion.Descripcion).Tag = La_institucion.Id_Institucion
+                el_nodo_padre_nivel_2 = j
             Else
-                '   Agrega Nodos
-                Arbol.Nodes.Find(el_nodo_padre_nivel_1, True)(0).Nodes.Add(j, La_institucion.Descripcion).Tag = La_institucion.Id_Institucion
+                Dim Padres() As TreeNode = Nothing
+                If el_nodo_padre_nivel_1 <> "" Then Padres = Arbol.Nodes.Find(el_nodo_padre_nivel_1, True)
+                If Padres Is Nothing OrElse Padres.Length = 0 Then
+                    Arbol.Nodes.Add(j, La_institucion.Descripcion).Tag = La_institucion.Id_Institucion
+                Else
+                    '   Agrega Nodos
+                    Padres(0).Nodes.Add(j, La_institucion.Descripcion).Tag = La_institucion.Id_Institucion
+                End If
             End If
 
             ' Ticking a node does not tick its children, so each permitted item is ticked on its
@@ -193,6 +209,7 @@ Public Class FrmInstituciones
             '  (Para el caso cuando se carga el nodo de la jerarquia mas alta)
             If La_institucion.Id_Tipo_Institucion = 1 Then
                 Arbol.Nodes.Add(j, La_institucion.Descripcion).Tag = La_institucion.Id_Institucion
+                el_nodo_padre_nivel_2 = j
             Else
                 If el_nodo_padre_nivel_1 = "N" Then
                     Arbol.Nodes.Add(j, La_institucion.Descripcion).Tag = La_institucion.Id_Institucion
@@ -208,6 +225,7 @@ Public Class FrmInstituciones
 
         Exit Sub
 ArmaArbolSinJerarquia:
+        Arbol.Nodes.Clear()
         ColInstituciones = CapaNegocio.ListarCN.Intituciones(GId_Usuario, GId_Pais, 0)
         Arbol.Nodes.Add("Instituciones", BuscaIdioma(195, "Instituciones"))
 
@@ -232,6 +250,7 @@ ArmaArbolSinJerarquia:
             Exit Sub
         End If
 
+        Confirmado = True
         Me.Close()
     End Sub
 
