@@ -119,6 +119,7 @@ Public Class FrmVerEvaluacion
         Next i
     End Sub
     Private Sub SpIndicadores_ClickEvent(ByVal sender As Object, ByVal e As AxFPSpread._DSpreadEvents_ClickEvent) Handles SpIndicadores.ClickEvent
+        If e.row < 1 Then Exit Sub
         SpIndicadores.Row = 1
         SpIndicadores.Col = -1
         SpIndicadores.Row2 = SpIndicadores.MaxRows
@@ -162,8 +163,8 @@ Public Class FrmVerEvaluacion
         Menu_Principal.ProgressBar.Visible = True
         For i = 1 To ColecPeriodos.Count
             Cta = CType(ColecPeriodos.Item(i), ObjetosBD.IndicadorOBD)
-            Menu_Principal.ProgressBar.Value = i
-            Menu_Principal.ProgressBar.Increment(i)
+            Menu_Principal.ProgressBar.Value = i - 1
+            Menu_Principal.ProgressBar.Increment(1)
             ' These are overwritten each period, so the last period's comment and description
             ' remain.
             txtParametros.Text = Cta.Comentario
@@ -298,6 +299,15 @@ Public Class FrmVerEvaluacion
                 End Select
                 txtEstado2.Text = CStr(Cta.TextoSemaforo)
             End If
+        Next i
+        For i = ColecPeriodos.Count + 1 To grdRiesgo.MaxRows
+            grdRiesgo.Row = i
+            For nCol As Integer = 1 To 14
+                grdRiesgo.Col = nCol
+                grdRiesgo.Text = ""
+            Next nCol
+            grdRiesgo.Col = 3
+            grdRiesgo.TypePictPicture = Nothing
         Next i
         Menu_Principal.ProgressBar.Visible = False
         ' AuxTipoRango holds the last period's range type here. With no periods it stays 0 and the
