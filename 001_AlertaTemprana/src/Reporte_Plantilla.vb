@@ -36,9 +36,9 @@ Public Class Reporte_Plantilla
             ' item data, not from the caption.
             VB6.SetItemData(cmbPlantilla, i - 1, CInt(obPlantilla.Id_Plantilla))
         Next
-        ' Requires at least one template for this user and country, because index 0 does not exist
-        ' on an empty list.
-        Me.cmbPlantilla.SelectedIndex = 0
+        ' Selects the first template only when this user and country have one, because index 0
+        ' does not exist on an empty list.
+        If Me.cmbPlantilla.Items.Count > 0 Then Me.cmbPlantilla.SelectedIndex = 0
 
     End Sub
 
