@@ -118,7 +118,8 @@ Public Class Informe_CalificacionCD
         Try
             cn.Open()
             cm.Connection = cn
-            cm.CommandText = "SP_MANTENEDOR_PONDERACION_CALIFICACION @Id_Indicador,@Formula," & Porcentaje & "," & Id_Plantilla & "," & Id_Pais & "," & Tipomantencion
+            cm.CommandText = "SP_MANTENEDOR_PONDERACION_CALIFICACION @Id_Indicador,@Formula,@Porcentaje," & Id_Plantilla & "," & Id_Pais & "," & Tipomantencion
+            cm.Parameters.AddWithValue("@Porcentaje", Porcentaje)
             cm.Parameters.AddWithValue("@Id_Indicador", If(Id_Indicador, ""))
             cm.Parameters.AddWithValue("@Formula", If(Formula, ""))
             If (cm.ExecuteNonQuery <> 0) Then
