@@ -12,7 +12,7 @@ Module ModuleConexion
     ''' </summary>
     Public Sub MensajeError(ByVal eState As Integer, ByVal sCommandText As String)
 
-        Throw New Exception("Error al ejecutar " + ControlChars.CrLf + "StringConexion: " + StringConexion + ControlChars.CrLf + "estado de la conexión: " + eState.ToString + ControlChars.CrLf + "executaquery: " + sCommandText)
+        Throw New Exception("Error al ejecutar " + ControlChars.CrLf + "estado de la conexión: " + eState.ToString + ControlChars.CrLf + "executaquery: " + sCommandText)
     End Sub
 
 
