@@ -99,7 +99,7 @@ Public Class Datos_Reporte_Graficos
             VB6.SetItemData(cmbPlantilla, (iCont - 1), ObjPlantillaOBD.Id_Plantilla)
         Next
         ' This raises SelectedIndexChanged, which reloads the dates and the tree.
-        cmbPlantilla.SelectedIndex = 0
+        If cmbPlantilla.Items.Count > 0 Then cmbPlantilla.SelectedIndex = 0
     End Sub
 
     Private Sub Llena_Combo_Grafico()
