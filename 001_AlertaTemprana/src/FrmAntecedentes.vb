@@ -59,7 +59,7 @@ Public Class FrmAntecedentes
             cmbPlantilla.Items.Add(D_Plantilla.Id_Plantilla & ".- " & D_Plantilla.Descripcion)
             VB6.SetItemData(cmbPlantilla, i - 1, D_Plantilla.Id_Plantilla)
         Next
-        cmbPlantilla.SelectedIndex = 0
+        If cmbPlantilla.Items.Count > 0 Then cmbPlantilla.SelectedIndex = 0
     End Sub
 
     Private Sub Llena_Combo_Tipo()
