@@ -7,12 +7,14 @@ Public Class FrmSeleccionDatos
 
     Public AuxTipoListado As Integer
     Public PId_Plantilla As Integer
+    Private Confirmado As Boolean
     Private Sub FrmSeleccionDatos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BtAceptar.Image = My.Resources.Resource1.aceptar
         BtSalir.Image = My.Resources.Resource1.Salir
         ToolTip1.SetToolTip(BtAceptar, Idioma.BuscaIdioma(185, "Aceptar"))
         ToolTip1.SetToolTip(BtSalir, Idioma.BuscaIdioma(67, "Salir"))
         ' Callers read the globals however the dialog closes, so each opening starts with none.
+        Confirmado = False
         gstrCodigo_Seleccionado = ""
         gstrTexto_Seleccionado = ""
         ' AuxTipoListado and PId_Plantilla must be set before the form is shown: 1 loads
@@ -106,6 +108,13 @@ Public Class FrmSeleccionDatos
         Me.Close()
     End Sub
 
+    Private Sub FrmSeleccionDatos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If Not Confirmado Then
+            gstrCodigo_Seleccionado = ""
+            gstrTexto_Seleccionado = ""
+        End If
+    End Sub
+
     Private Sub Arbol_NodeClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles Arbol.NodeMouseClick
         Dim arboInfo As System.Windows.Forms.TreeNode = eventArgs.Node
         'Solo se aceptan nodos hijos, nunca la raíz del arbol
@@ -124,6 +133,7 @@ Public Class FrmSeleccionDatos
         If Trim(gstrCodigo_Seleccionado) = "" Then
             MsgBox(Idioma.BuscaIdioma(352, "Debe seleccionar algun Item"), MsgBoxStyle.Information, "Alerta Temprana ")
         Else
+            Confirmado = True
             Me.Close()
         End If
     End Sub
