@@ -304,6 +304,17 @@ Public Class PantallasTests
         Assert.Equal("IC1/IIF(IC1 > 1, 100, 50)/25", Fila.Id_Indicador & "/" & Fila.Formula & "/" & Fila.Porcentaje)
         Pulsa(F, "Grilla_DblClick", New AxFPSpread._DSpreadEvents_DblClickEvent(1, 1))
         Assert.Equal("IC1/IIF(IC1 > 1, 100, 50)", F.BtIndicador.Text & "/" & F.txtFormula.Text)
+
+        ' A decimal percentage, on a machine that writes decimals with a comma.
+        Dim Cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-CL")
+        F.txtPorcentaje.Text = "12,5"
+        Try
+            Assert.Equal({"Indicador Ingresado"}, Pulsa(F, "BtGrabar_Click"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+        End Try
+        Assert.Equal(12.5, ListarCN.Ponderacion_Calificacion(T, P).Cast(Of Ponderacion_CalificacionOBD)().Single().Porcentaje)
     End Sub
 
     ' A report header, then its lines in the detail screen: a group line, and a data line that
@@ -321,7 +332,7 @@ Public Class PantallasTests
         Assert.Equal("Resumen 78/Activo", Grilla.get_TextMatrix(1, 1) & "/" & Grilla.get_TextMatrix(1, 2))
 
         Dim Lineas As New List(Of String)
-        Dim Negativa As List(Of String) = Nothing
+        Dim Negativa, Sin_Registro As List(Of String)
         Pulsa(F, "BtDetalle_Click", Dialogos:={
             Sub(D As AdmDetalle_Informe_Dinamico)
                 D.CmbInforme.SelectedIndex = 1
@@ -331,6 +342,7 @@ Public Class PantallasTests
                 Pulsa(D, "BtAgregar_Click")
                 D.CmbTipo.SelectedIndex = 1
                 D.txtTitulo.Text = "Caja"
+                Sin_Registro = Pulsa(D, "BtEliminar_Click")
                 Negativa = Pulsa(D, "BtGrabar_Click")
                 Pulsa(D, "_OptMarcador_2_Click", Dialogos:={Elige("A100")})
                 Pulsa(D, "BtGrabar_Click")
@@ -341,6 +353,7 @@ Public Class PantallasTests
                 D.Close()
             End Sub})
         Assert.Equal({"Debe seleccionar un tipo de dato"}, Negativa)
+        Assert.Equal({"Debe seleccionar un registro"}, Sin_Registro)
         Assert.Equal({"Activos//192", "Caja/A100/0"}, Lineas)
     End Sub
 
@@ -359,6 +372,13 @@ Public Class PantallasTests
             End Sub)
         Assert.Equal("Fed 78>Coop 78>Suc 78", Arbol)
         Assert.Equal(Inst(1) & "/Coop 78", Globales.gstrCodigo_Seleccionado & "/" & Globales.gstrTexto_Seleccionado)
+        ' Closed from its window after a click: nothing is chosen.
+        Haz(Sub() Formas.FrmInstituciones.ShowDialog(),
+            Sub(D As FrmInstituciones)
+                Pulsa(D, "Arbol_NodeMouseClick", Clic(D.Arbol.Nodes(0).Nodes(0)))
+                D.Close()
+            End Sub)
+        Assert.Equal("", Globales.gstrCodigo_Seleccionado)
 
         Formas.FrmInstituciones.Dispose()
         Sql("INSERT INTO Restriccion_Usuario (Id_Pais, Id_Usuario, Id_Institucion) VALUES (78, 7802, @0)", Inst(1))

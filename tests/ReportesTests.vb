@@ -177,6 +177,9 @@ Public Class ReportesTests
 
     <Fact>
     Public Sub Mapa_del_cubo()
+        CapaDatos.PlantillaCD.Mantenedor_Plantilla(0, "Plant Rep 2", 1, P, 1, 1, 1)
+        Dim Otra = ListarCN.Plantilla(P).Cast(Of PlantillaOBD)().Max(Function(x) x.Id_Plantilla)
+        Sql("UPDATE Usuario SET Id_Tipo_Plantilla = 2, Id_Plantilla_Multiple = @0 WHERE Id_Usuario = @1", T & "," & Otra, U)
         Pulsa(Menu, "MnuCubo_Click")
         Dim Cubo = Formas.AdmCubo
         Pulsa(Cubo, "BtAgregar_Click")
@@ -205,6 +208,12 @@ Public Class ReportesTests
         Assert.Equal({"¿Esta seguro de eliminar este item?"}, Pulsa(Cubo, "BtEliminar_Click"))
         Assert.Equal({"I1 LIQUIDEZ"}, Lineas())
         Assert.Equal({"IMF_ID;CTA_ID;VALOR/|"}, Filas("SELECT Cabecera, Separador FROM Cubo WHERE Id_Pais = 79"))
+        ' A line selected, then the other template: the line is no longer the selection.
+        Cubo.Grilla.Row = 1
+        Pulsa(Cubo, "Grilla_ClickEvent")
+        Cubo.cmbPlantilla.SelectedIndex = 1
+        Assert.Equal({"Debe seleccionar un elemento para poder eliminarlo"}, Pulsa(Cubo, "BtEliminar_Click"))
+        Assert.Single(Filas("SELECT D.Id_Detalle_Cubo FROM Detalle_Cubo D JOIN Cubo C ON C.Id_Cubo = D.Id_Cubo WHERE C.Id_Pais = 79"))
         Cubo.Close()
     End Sub
 
@@ -264,6 +273,14 @@ Public Class ReportesTests
         Pulsa(Esquema, "BtEditar_Click")
         Graba("Total 2", 0)
         Assert.Equal({"Disponible/No Sumar", "Total 2/No Sumar"}, Grilla())
+        ' A plain add right after an insert goes last.
+        Esquema.GrillaActivos.Row = 1
+        Pulsa(Esquema, "GrillaActivos_ClickEvent")
+        Pulsa(Esquema, "BtInsertar_Click")
+        Graba("Inicio", 0)
+        Pulsa(Esquema, "BtAgregar_Click")
+        Graba("Fin", 0)
+        Assert.Equal({"Inicio/No Sumar", "Disponible/No Sumar", "Total 2/No Sumar", "Fin/No Sumar"}, Grilla())
         Esquema.Close()
     End Sub
 
