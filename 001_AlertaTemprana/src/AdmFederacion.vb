@@ -53,14 +53,14 @@ Public Class AdmFederacion
         Dim Lista As New Collection
         Lista = CapaNegocio.ListarCN.Federacion(GId_Pais)
 
-        Dim Prueba As ObjetosBD.InstitucionOBD
+        Dim Federacion As ObjetosBD.InstitucionOBD
         ' The Collection is 1-based, hence 1 To Count.
         For w = 1 To Lista.Count
-            Prueba = Lista.Item(w)
-            Grilla.set_TextMatrix((Grilla.Rows - 1), 0, Prueba.Id_Institucion)
-            Grilla.set_TextMatrix((Grilla.Rows - 1), 1, Prueba.Descripcion)
+            Federacion = Lista.Item(w)
+            Grilla.set_TextMatrix((Grilla.Rows - 1), 0, Federacion.Id_Institucion)
+            Grilla.set_TextMatrix((Grilla.Rows - 1), 1, Federacion.Descripcion)
 
-            Grilla.set_TextMatrix((Grilla.Rows - 1), 2, IIf(Prueba.Permitir_Bloqueo = 1, BuscaIdioma(533, "Si"), BuscaIdioma(606, "No")))
+            Grilla.set_TextMatrix((Grilla.Rows - 1), 2, IIf(Federacion.Permitir_Bloqueo = 1, BuscaIdioma(533, "Si"), BuscaIdioma(606, "No")))
             Grilla.Rows = Grilla.Rows + 1
         Next
 

@@ -47,17 +47,17 @@ Public Class AdmInformeCalificacion
         Llena_Grilla()
     End Sub
     Private Sub Llena_Combo_Plantilla()
-        Dim lColCAlumnos As Collection
-        Dim lClsAlumno As ObjetosBD.PlantillaOBD
+        Dim lColPlantillas As Collection
+        Dim lClsPlantilla As ObjetosBD.PlantillaOBD
         Dim i As Integer
         cmbPlantilla.Items.Clear()
-        lColCAlumnos = CapaNegocio.ListarCN.Listar_Plantilla_Usuario(GId_Usuario, GId_Pais, 0)
-        For i = 1 To lColCAlumnos.Count
+        lColPlantillas = CapaNegocio.ListarCN.Listar_Plantilla_Usuario(GId_Usuario, GId_Pais, 0)
+        For i = 1 To lColPlantillas.Count
             ' The Collection is 1-based and the combo is 0-based, so item i is stored at index i -
             ' 1 and carries Id_Plantilla as its ItemData.
-            lClsAlumno = lColCAlumnos.Item(i)
-            cmbPlantilla.Items.Add(lClsAlumno.Id_Plantilla & ".- " & lClsAlumno.Descripcion)
-            Compatibility.VB6.SetItemData(cmbPlantilla, i - 1, lClsAlumno.Id_Plantilla)
+            lClsPlantilla = lColPlantillas.Item(i)
+            cmbPlantilla.Items.Add(lClsPlantilla.Id_Plantilla & ".- " & lClsPlantilla.Descripcion)
+            Compatibility.VB6.SetItemData(cmbPlantilla, i - 1, lClsPlantilla.Id_Plantilla)
         Next
         ' This fires SelectedIndexChanged because Clear left the index at -1. If the user has no
         ' templates, the index stays at -1.
@@ -71,7 +71,7 @@ Public Class AdmInformeCalificacion
     ''' or validates relies on this thread holding all current indicator codes.
     ''' </summary>
     Private Sub Llena_Grilla()
-        Dim lColCAlumnos As Collection
+        Dim lColPonderaciones As Collection
         Dim i As Integer
         Dim lclsponderacion As ObjetosBD.Ponderacion_CalificacionOBD
         Dim aux As String
@@ -90,13 +90,13 @@ Public Class AdmInformeCalificacion
             Exit Sub
         End If
 
-        lColCAlumnos = CapaNegocio.ListarCN.Ponderacion_Calificacion(Compatibility.VB6.GetItemData(cmbPlantilla, cmbPlantilla.SelectedIndex), GId_Pais)
+        lColPonderaciones = CapaNegocio.ListarCN.Ponderacion_Calificacion(Compatibility.VB6.GetItemData(cmbPlantilla, cmbPlantilla.SelectedIndex), GId_Pais)
         ' Clears every row before refilling. Rows are then appended one at a time by growing
         ' MaxRows.
         Grilla.MaxRows = 0
 
-        For i = 1 To lColCAlumnos.Count
-            lclsponderacion = lColCAlumnos.Item(i)
+        For i = 1 To lColPonderaciones.Count
+            lclsponderacion = lColPonderaciones.Item(i)
             Me.Grilla.MaxRows = Me.Grilla.MaxRows + 1
 
 

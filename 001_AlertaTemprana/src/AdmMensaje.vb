@@ -59,7 +59,7 @@ Public Class AdmMensaje
 
     Private Sub Llena_Combos()
 
-        Dim Tipo_Usuario As ObjetosBD.Tipo_MensajeOBD
+        Dim Tipo_Mensaje As ObjetosBD.Tipo_MensajeOBD
         Dim Coleccion As Collection
         Dim i As Integer
 
@@ -74,12 +74,12 @@ Public Class AdmMensaje
         Coleccion = CapaNegocio.ListarCN.Tipo_Mensaje
 
         For i = 1 To Coleccion.Count
-            Tipo_Usuario = Coleccion.Item(i)
-            Me.cmbTipo.Items.Add(Tipo_Usuario.Descripcion)
+            Tipo_Mensaje = Coleccion.Item(i)
+            Me.cmbTipo.Items.Add(Tipo_Mensaje.Descripcion)
             ' The Collection is 1-based and the combo 0-based, so item i goes to index i-1.
             ' ItemData holds Id_Tipo_Mensaje, the value that is saved and matched against grid
             ' column 4.
-            VB6.SetItemData(Me.cmbTipo, (i - 1), Tipo_Usuario.Id_Tipo_Mensaje)
+            VB6.SetItemData(Me.cmbTipo, (i - 1), Tipo_Mensaje.Id_Tipo_Mensaje)
         Next
 
         cmbEstado.SelectedIndex = 0

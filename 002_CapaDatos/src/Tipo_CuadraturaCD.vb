@@ -12,18 +12,18 @@ Public Class Tipo_CuadraturaCD
         Dim Comando As New SqlCommand
         Dim Resultados As SqlDataReader
         Dim Lista_Tipo_Cuadratura As New Collection
-        Dim ObjTipoUsu As Tipo_CuadraturaOBD
+        Dim ObjTipoCuadratura As Tipo_CuadraturaOBD
         Try
             Conex.Open()
             Comando.Connection = Conex
             Comando.CommandText = "select * from Tipo_Cuadratura order by Id_Tipo_Cuadratura"
             Resultados = Comando.ExecuteReader
             While Resultados.Read
-                ObjTipoUsu = New Tipo_CuadraturaOBD
+                ObjTipoCuadratura = New Tipo_CuadraturaOBD
                 ' Only these two columns are copied, despite select *.
-                ObjTipoUsu.Id_Tipo_Cuadratura = Resultados.Item("Id_Tipo_Cuadratura")
-                ObjTipoUsu.Descripcion = Resultados.Item("Descripcion")
-                Lista_Tipo_Cuadratura.Add(ObjTipoUsu)
+                ObjTipoCuadratura.Id_Tipo_Cuadratura = Resultados.Item("Id_Tipo_Cuadratura")
+                ObjTipoCuadratura.Descripcion = Resultados.Item("Descripcion")
+                Lista_Tipo_Cuadratura.Add(ObjTipoCuadratura)
             End While
         Catch ex As Exception
             MensajeError(Conex.State, Comando.CommandText)

@@ -15,7 +15,7 @@ Public Class VarPromedio_CuentaCD
         Dim cn As SqlConnection
         Dim cmd As SqlCommand
         Dim dr As SqlDataReader
-        Dim VarPeriodo_Cuenta As VarPromedio_CuentaOBD
+        Dim VarPromedio_Cuenta As VarPromedio_CuentaOBD
         Dim Lista_VarPromedio_Cuenta As New Collection
 
         Dim sConn As String
@@ -30,14 +30,14 @@ Public Class VarPromedio_CuentaCD
             cmd.Parameters.AddWithValue("@Id_Pais", Id_Pais)
             dr = cmd.ExecuteReader()
             While dr.Read
-                VarPeriodo_Cuenta = New VarPromedio_CuentaOBD
-                VarPeriodo_Cuenta.Id_VarPromedio_Cuenta = dr("Id_Varpromedio_cuenta")
-                VarPeriodo_Cuenta.Descripcion = dr("Descripcion")
-                VarPeriodo_Cuenta.Id_Origen = dr("Id_Origen")
-                VarPeriodo_Cuenta.Periodo = dr("Periodo")
-                VarPeriodo_Cuenta.Incluir_Evaluacion = dr("Incluir_Evaluacion")
-                VarPeriodo_Cuenta.Mes = dr("Mes")
-                Lista_VarPromedio_Cuenta.Add(VarPeriodo_Cuenta)
+                VarPromedio_Cuenta = New VarPromedio_CuentaOBD
+                VarPromedio_Cuenta.Id_VarPromedio_Cuenta = dr("Id_Varpromedio_cuenta")
+                VarPromedio_Cuenta.Descripcion = dr("Descripcion")
+                VarPromedio_Cuenta.Id_Origen = dr("Id_Origen")
+                VarPromedio_Cuenta.Periodo = dr("Periodo")
+                VarPromedio_Cuenta.Incluir_Evaluacion = dr("Incluir_Evaluacion")
+                VarPromedio_Cuenta.Mes = dr("Mes")
+                Lista_VarPromedio_Cuenta.Add(VarPromedio_Cuenta)
             End While
         Catch ex As Exception
             MensajeError(CInt(cn.State), cmd.CommandText)

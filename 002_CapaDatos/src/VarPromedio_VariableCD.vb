@@ -15,7 +15,7 @@ Public Class VarPromedio_VariableCD
         Dim cn As SqlConnection
         Dim cmd As SqlCommand
         Dim dr As SqlDataReader
-        Dim VarPeriodo_Variable As VarPromedio_VariableOBD
+        Dim VarPromedio_Variable As VarPromedio_VariableOBD
         Dim Lista_VarPromedio_Variable As New Collection
 
         Dim sConn As String
@@ -30,16 +30,16 @@ Public Class VarPromedio_VariableCD
             cmd.Parameters.AddWithValue("@Id_Pais", Id_Pais)
             dr = cmd.ExecuteReader()
             While dr.Read
-                VarPeriodo_Variable = New VarPromedio_VariableOBD
-                VarPeriodo_Variable.Id_VarPromedio_Variable = dr("Id_VarPromedio_Variable")
-                VarPeriodo_Variable.Descripcion = dr("Descripcion")
-                VarPeriodo_Variable.Id_Origen = dr("Id_Origen")
-                VarPeriodo_Variable.Periodo = dr("Periodo")
-                VarPeriodo_Variable.Incluir_Evaluacion = dr("Incluir_Evaluacion")
+                VarPromedio_Variable = New VarPromedio_VariableOBD
+                VarPromedio_Variable.Id_VarPromedio_Variable = dr("Id_VarPromedio_Variable")
+                VarPromedio_Variable.Descripcion = dr("Descripcion")
+                VarPromedio_Variable.Id_Origen = dr("Id_Origen")
+                VarPromedio_Variable.Periodo = dr("Periodo")
+                VarPromedio_Variable.Incluir_Evaluacion = dr("Incluir_Evaluacion")
                 ' The reader falls back to a case-insensitive match when no exact column name
                 ' exists, so "mes" still finds Mes.
-                VarPeriodo_Variable.Mes = dr("mes")
-                Lista_VarPromedio_Variable.Add(VarPeriodo_Variable)
+                VarPromedio_Variable.Mes = dr("mes")
+                Lista_VarPromedio_Variable.Add(VarPromedio_Variable)
             End While
         Catch ex As Exception
             MensajeError(CInt(cn.State), cmd.CommandText)
