@@ -163,8 +163,7 @@ Public Class FrmVerEvaluacion
         Menu_Principal.ProgressBar.Visible = True
         For i = 1 To ColecPeriodos.Count
             Cta = CType(ColecPeriodos.Item(i), ObjetosBD.IndicadorOBD)
-            Menu_Principal.ProgressBar.Value = i - 1
-            Menu_Principal.ProgressBar.Increment(1)
+            Menu_Principal.ProgressBar.Value = i
             ' These are overwritten each period, so the last period's comment and description
             ' remain.
             txtParametros.Text = Cta.Comentario
