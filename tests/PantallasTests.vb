@@ -231,6 +231,10 @@ Public Class PantallasTests
         Clic(F.Grilla, 1, 2)
         Assert.Equal("Aviso/False/True", F.txtDescripcion.Text & "/" & Arbol.Nodes.Find("@7801", True)(0).Checked & "/" & Arbol.Nodes.Find("@7802", True)(0).Checked)
         Pulsa(F, "BtEditar_Click")
+        ' A click on the type combo with no other type picked keeps the ticks.
+        Arbol.Nodes.Find("@7801", True)(0).Checked = True
+        GetType(ComboBox).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.cmbTipo, {EventArgs.Empty})
+        Assert.True(Arbol.Nodes.Find("@7801", True)(0).Checked)
         F.cmbTipo.SelectedIndex = 1
         Dim Fed = Arbol.Nodes(0)
         Assert.Equal("Fed 78>Coop 78>Suc 78", Fed.Text & ">" & Fed.Nodes(0).Text & ">" & Fed.Nodes(0).Nodes(0).Text)

@@ -347,7 +347,7 @@ Public Class AdmMensaje
 
     End Sub
 
-    Private Sub cmbTipo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTipo.Click
+    Private Sub cmbTipo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         If Sw = 1 Then
 
