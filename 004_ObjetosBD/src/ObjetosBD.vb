@@ -2000,11 +2000,11 @@ Public Class VolatilidadOBD
     '
     '=====================================================
     '
-    Public Property Desviacion() As String
+    Public Property Desviacion() As Double
         Get
             Return ODesviacion
         End Get
-        Set(ByVal value As String)
+        Set(ByVal value As Double)
             ODesviacion = value
         End Set
     End Property
