@@ -40,8 +40,8 @@ Public Class AdmMensaje
         Validaciones.Valida_Menu_Administracion(BtGrabar)
         Validaciones.Valida_Menu_Administracion(BtEliminar)
 
-        ' Sw stays 0 while the combos are filled, so the cmbTipo handlers don't build a tree
-        ' during load; setting it to 1 afterwards turns that reload on.
+        ' Sw stays 0 while the combos are filled, so cmbTipo_SelectedIndexChanged doesn't build a
+        ' tree during load; setting it to 1 afterwards turns that reload on.
         Sw = 0
 
         Me.txtDescripcion.Enabled = False
